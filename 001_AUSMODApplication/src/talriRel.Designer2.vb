@@ -1,0 +1,4 @@
+Partial Class talriRel
+    Inherits System.Windows.Forms.Form
+
+End Class
