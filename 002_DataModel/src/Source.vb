@@ -76,7 +76,7 @@ Public Class Source
         If IsNullOrWrongSize(HourOfDayEmissionFactors, 24) Then
             ' Initialise the hour-of-day list
             HourOfDayEmissionFactors = New List(Of HourOfDayEmissionFactor)
-            For hour = 1 To 24
+            For hour As Integer = 1 To 24
                 Dim factor As New HourOfDayEmissionFactor() With {
                     .Hour = hour
                 }
@@ -87,7 +87,7 @@ Public Class Source
         If IsNullOrWrongSize(HourAndSeasonEmissionFactors, 24) Then
             ' Initialise the hour-of-day and season list
             HourAndSeasonEmissionFactors = New List(Of HourAndSeasonEmissionFactor)
-            For hour = 1 To 24
+            For hour As Integer = 1 To 24
                 Dim factor As New HourAndSeasonEmissionFactor() With {
                     .Hour = hour
                 }
@@ -98,7 +98,7 @@ Public Class Source
         If IsNullOrWrongSize(MonthEmissionFactors, 12) Then
             ' Initialise the monthly emission factors list
             MonthEmissionFactors = New List(Of MonthEmissionFactor)
-            For month = 1 To 12
+            For month As Integer = 1 To 12
                 Dim factor As New MonthEmissionFactor() With {
                     .Month = month
                 }
@@ -109,7 +109,7 @@ Public Class Source
         ' Six entries, numbered 1 to 6 through the Hour field.
         If IsNullOrWrongSize(WindCatFactors, 6) Then
             WindCatFactors = New List(Of HourAndWindCatFactor)
-            For hour = 1 To 6
+            For hour As Integer = 1 To 6
                 Dim factor As New HourAndWindCatFactor
                 factor.Hour = hour
                 WindCatFactors.Add(factor)
@@ -122,14 +122,14 @@ Public Class Source
             For dayOfWeek = 1 To 7
                 Dim factor As New HourDayOfWeekFactor
                 factor.Factors = New List(Of Double)
-                For hour = 1 To 24
+                For hour As Integer = 1 To 24
                     factor.Factors.Add(0.0)
                 Next
                 HourDayOfWeekFactors.Add(factor)
             Next
         End If
 
-        GravitationalSettings = New List(Of GravitationalSetting)
+        If GravitationalSettings Is Nothing Then GravitationalSettings = New List(Of GravitationalSetting)
     End Sub
 
     ''' <summary>

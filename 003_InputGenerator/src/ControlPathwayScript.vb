@@ -8,7 +8,7 @@ Public Class ControlPathwayScript
 
         ' The cast assumes every source whose SourceType is PointSource is a PointSource instance;
         ' any other object tagged that way throws InvalidCastException here.
-        Dim hasPointSourceWithTurbulance = sources.Where(Function(s) s.SourceType = SourceTypes.PointSource).Cast(Of PointSource).Any(Function(s) s.ExitType = ExitType.WithHorizontal Or s.ExitType = ExitType.WithVertical)
+        Dim hasPointSourceWithTurbulance = sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.ExitType = ExitType.Horizontal Or s.ExitType = ExitType.Capped)
 
         script.AddComment("AERMOD Control Pathway")
         script.AddLoopStarting("CO")
@@ -68,7 +68,7 @@ Public Class ControlPathwayScript
 
             ' The in-stack and equilibrium ratios are written only for ARM2. Other conversion
             ' types get neither line.
-            If modelControl.NoxConversionInfo.NoxConversionType = NoxConversionTypes.ARM2 Then
+            If modelControl.NoxConversionInfo.NoxConversionType = NoxConversionTypes.OzoneLimiting Then
                 script.AddIndent().AddKeyword("NO2STACK").AddKeyword(modelControl.NoxConversionInfo.InStackRatio.ToString("0.0")).NewLine()
                 script.AddIndent().AddKeyword("NO2EQUIL").AddKeyword(modelControl.NoxConversionInfo.AmbientRatio.ToString("0.0")).NewLine()
             End If

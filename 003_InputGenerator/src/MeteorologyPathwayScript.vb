@@ -17,7 +17,7 @@ Public Class MeteorologyPathwayScript
         script.AddIndent().AddKeyword("UAIRDATA").AddKeyword(metfiles.UpperairStationNumber).AddKeyword(metfiles.UpperairStationYear).NewLine()
         script.AddIndent().AddKeyword("PROFBASE").AddKeyword(metfiles.BaseAnemometerElevation).AddKeyword("METERS").NewLine()
 
-        If (modelSetup.RunPeriodType = RunPeriodType.MultiYear) Then
+        If (modelSetup.RunPeriodType = RunPeriodType.SpecifyPeriod) Then
             ' Hours 1 and 24 make the window span whole days, in year, month, day, hour order.
             ' Other run-period types write no STARTEND.
             script.AddIndent().AddKeyword("STARTEND").AddKeyword(modelSetup.StartDate.Year).AddKeyword(modelSetup.StartDate.Month).AddKeyword(modelSetup.StartDate.Day).AddKeyword(1).AddKeyword(modelSetup.EndDate.Year).AddKeyword(modelSetup.EndDate.Month).AddKeyword(modelSetup.EndDate.Day).AddKeyword(24).NewLine()

@@ -10,7 +10,7 @@ Public Class ReceptorPathwayScript
 
         ' With elevated terrain the Cartesian grids are not written here. Receptors come from the
         ' project-named .REL include instead, while polar grids below are still written.
-        If (modelControl.TerrainType = TerrainTypes.ELEV) Then
+        If (modelControl.TerrainType = TerrainTypes.Elevated) Then
             Dim relFilename = IO.Path.GetFileNameWithoutExtension(projectFilename) & ".REL"
             script.AddIndent().AddKeyword("INCLUDED").AddKeyword("""" & relFilename & """").NewLine()
         Else
@@ -101,9 +101,9 @@ Public Class ReceptorPathwayScript
 
             script.AddComment("Discrete receptors")
 
-            Dim carts = discreteReceptors.DiscreteGrids.Where(Function(s) s.ReceptorType = DiscreteReceptorType.DiscreteCartesianReceptor)
-            Dim polars = discreteReceptors.DiscreteGrids.Where(Function(s) s.ReceptorType = DiscreteReceptorType.DiscretePolarReceptor)
-            Dim terrains = discreteReceptors.DiscreteGrids.Where(Function(s) s.ReceptorType = DiscreteReceptorType.DiscreteTerrainReceptor)
+            Dim carts = discreteReceptors.DiscreteGrids.Where(Function(s) s.ReceptorType = DiscreteReceptorType.Cartesian)
+            Dim polars = discreteReceptors.DiscreteGrids.Where(Function(s) s.ReceptorType = DiscreteReceptorType.Polar)
+            Dim terrains = discreteReceptors.DiscreteGrids.Where(Function(s) s.ReceptorType = DiscreteReceptorType.SiteBoundary)
 
             ' The output is grouped by type (Cartesian, polar, then terrain) regardless of the
             ' order in DiscreteGrids.
@@ -135,7 +135,7 @@ Public Class ReceptorPathwayScript
             script.AddIndent().AddEnum(discreteGrid.ReceptorType)
             ' Cartesian and terrain receptors take no grid id, so six spaces pad the line instead.
             ' Polar receptors name the grid they are relative to.
-            If discreteGrid.ReceptorType = DiscreteReceptorType.DiscreteCartesianReceptor Or discreteGrid.ReceptorType = DiscreteReceptorType.DiscreteTerrainReceptor Then
+            If discreteGrid.ReceptorType = DiscreteReceptorType.Cartesian Or discreteGrid.ReceptorType = DiscreteReceptorType.SiteBoundary Then
                 script.AddIndent(6)
             Else
                 script.AddKeyword(discreteGrid.GridId)

@@ -95,7 +95,7 @@ Public Class SourcePathwayScript
         For Each source As AreaSource In areaSources
             ' A rectangular area writes its vertex count. Other shapes write the circle radius and
             ' a fixed count of 20 vertices.
-            If source.Shape = Shapes.Rectangular Then
+            If source.Shape = Shapes.Polygon Then
                 sourceScript.AddIndent().AddKeyword("SRCPARAM").AddKeyword(source.ID.Replace(" ", "")).
                             AddKeyword(source.ConstantEmissionFactor.ToString("0.00000")).AddKeyword(source.Height.ToString("0.000")).
                             AddKeyword((source.Vertices.Count)).AddKeyword(source.VerticalSpread.ToString("0.000")).NewLine()
@@ -109,7 +109,7 @@ Public Class SourcePathwayScript
 
         'Areavert
         For Each source As AreaSource In areaSources
-            If source.Shape = Shapes.Rectangular Then
+            If source.Shape = Shapes.Polygon Then
                 sourceScript.AddIndent.AddKeyword("AREAVERT").AddKeyword(source.ID.Replace(" ", ""))
 
                 ' Each AREAVERT line holds two vertices. A new line starts after every odd index
@@ -179,7 +179,7 @@ Public Class SourcePathwayScript
             End If
 
             'Emission Factors
-            If source.EmissionType <> EmissionType.None Then
+            If source.EmissionType <> EmissionType.Constant Then
                 If source.EmissionType = EmissionType.Hourofday Then
                     For index = 0 To source.HourOfDayEmissionFactors.Count - 1
                         ' Six values per line, so 24 hourly factors take four lines.
@@ -206,11 +206,11 @@ Public Class SourcePathwayScript
                     For index = 0 To source.MonthEmissionFactors.Count - 1
                         AddEmissionFactor(sourceScript, source.ID, "MONTH", index, source.MonthEmissionFactors(index).Factor, 6)
                     Next
-                ElseIf source.EmissionType = EmissionType.WindSpeedCategory Then
+                ElseIf source.EmissionType = EmissionType.HourAndWindCat Then
                     For index = 0 To source.WindCatFactors.Count - 1
                         AddEmissionFactor(sourceScript, source.ID, "WSPEED", index, source.WindCatFactors(index).WindCatFactor, 6)
                     Next
-                ElseIf source.EmissionType = EmissionType.HourofDayofWeek Then
+                ElseIf source.EmissionType = EmissionType.HourDayOfWeek Then
                     For index = 0 To source.HourDayOfWeekFactors.Count - 1
                         ' Each day restarts j at 0 with eight values per line, so 24 factors per
                         ' day take three lines.
@@ -230,10 +230,10 @@ Public Class SourcePathwayScript
         Dim concentrationunit = Script.GetEnumDescription(modelControl.ConcentrationUnit)
         ' These four units get fixed text. Any other unit keeps its Description text.
         Select Case modelControl.ConcentrationUnit
-            Case ConcentrationUnits.ugm3 : concentrationunit = "ug/m3"
-            Case ConcentrationUnits.mgm3 : concentrationunit = "mg/m3"
-            Case ConcentrationUnits.ugm2 : concentrationunit = "ug/m2"
-            Case ConcentrationUnits.mgm2 : concentrationunit = "mg/m2"
+            Case ConcentrationUnits.MicrogramsPerCubicMetre : concentrationunit = "ug/m3"
+            Case ConcentrationUnits.MilligramsPerCubicMetre : concentrationunit = "mg/m3"
+            Case ConcentrationUnits.MicrogramsPerSquareMetre : concentrationunit = "ug/m2"
+            Case ConcentrationUnits.MilligramsPerSquareMetre : concentrationunit = "mg/m2"
         End Select
         sourceScript.AddIndent().AddKeyword("CONCUNIT").AddKeyword(modelControl.ConversionFactor).
                      AddEnum(modelControl.EmissionRateUnit).AddKeyword(concentrationunit).NewLine()
@@ -252,7 +252,7 @@ Public Class SourcePathwayScript
         End If
 
         'Gravitational Settings 
-        If modelControl.OutputType = ModelOutputType.GridBlock Or
+        If modelControl.OutputType = ModelOutputType.Deposition Or
             modelControl.IsDepletionWet Or modelControl.IsDepletionDry Then
             ' The particle lines are written for every source once the condition holds. A source
             ' with no settings gets keyword lines holding only its ID. All three lines list values
