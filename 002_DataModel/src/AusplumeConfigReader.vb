@@ -62,6 +62,7 @@ Public Class AusplumeConfigReader
                 Case Else
                     Throw New InvalidOperationException
             End Select
+            objAusModProject.ModelControl.ConversionFactor = ModelControlHelper.CalculateConversionFactor(objAusModProject.ModelControl.EmissionRateUnit, objAusModProject.ModelControl.ConcentrationUnit)
 
             objAusModProject.ModelControl.BackgroundConstant = vls(3)
 

@@ -108,18 +108,18 @@ Public Class GenericAermodReader
             Case "TITLEONE"
                 control.SimulationTitle1 = JoinTokens(1, tokens)
             Case "TITLETWO"
-                control.SimulationTitle1 = JoinTokens(1, tokens)
+                control.SimulationTitle2 = JoinTokens(1, tokens)
             Case "MODELOPT"
                 ' The first token whose text matches a description of the enum wins, including
                 ' the keyword token itself.
                 Dim outputType As Object = GetEnumValueIfDescriptionFound(GetType(ModelOutputType), tokens)
-                If outputType <> Nothing Then control.OutputType = DirectCast(outputType, ModelOutputType)
+                If outputType IsNot Nothing Then control.OutputType = DirectCast(outputType, ModelOutputType)
                 control.IsDepletionDry = tokens.Contains("DRYDPLT")
                 control.IsDepletionWet = tokens.Contains("WETDPLT")
                 control.IsDepositionDry = tokens.Contains("DDEP")
                 control.IsDepositionWet = tokens.Contains("WDEP")
                 Dim terrainType As Object = GetEnumValueIfDescriptionFound(GetType(TerrainTypes), tokens)
-                If terrainType <> Nothing Then control.TerrainType = DirectCast(terrainType, TerrainTypes)
+                If terrainType IsNot Nothing Then control.TerrainType = DirectCast(terrainType, TerrainTypes)
             ' Each flag is set from this line alone, so periods not listed are turned off.
             ' Contains matches whole tokens, so "1" does not match "12". RECTABLE in the
             ' output pathway can switch periods on again but never off.
@@ -138,7 +138,7 @@ Public Class GenericAermodReader
             Case "POLLUTID"
                 ' A pollutant without a matching description becomes Other.
                 Dim pollutant As Object = GetEnumValueIfDescriptionFound(GetType(PollutantType), tokens)
-                If pollutant <> Nothing Then
+                If pollutant IsNot Nothing Then
                     control.Pollutant = DirectCast(pollutant, PollutantType)
                 Else
                     control.Pollutant = PollutantType.Other
@@ -234,13 +234,13 @@ Public Class GenericAermodReader
 
                         Case "BLINE"
                             src = New BLineSource
-                            ' SourceType is set to Line, so a later SRCPARAM for this source
-                            ' is handled by the SourceTypes.Line case.
-                            src.SourceType = SourceTypes.Line
+                            ' A later SRCPARAM for this source is handled by the
+                            ' SourceTypes.BLine case.
+                            src.SourceType = SourceTypes.BLine
                             src.Xcoord = Convert.ToDouble(tokens(3))
                             src.YCoord = Convert.ToDouble(tokens(4))
                             src.ZCoord = Convert.ToDouble(tokens(7))
-                            Dim bline As LineSource = src
+                            Dim bline As BLineSource = src
                             With bline
                                 .Point1.X = Convert.ToDouble(tokens(3))
                                 .Point1.Y = Convert.ToDouble(tokens(4))
@@ -279,7 +279,7 @@ Public Class GenericAermodReader
             Case "BACKGRND"
                 Select Case tokens(1)
                     Case "ANNUAL"
-                        control.BackgroundConstant = Convert.ToDouble(2)
+                        control.BackgroundConstant = Convert.ToDouble(tokens(2))
                     Case "HOURLY"
                         ' Joined from token 2 on, so any token after the file name becomes
                         ' part of it.
@@ -860,7 +860,9 @@ Public Class GenericAermodReader
                     rangeEntry.StartDay = CInt(dateTokens(1))
                     rangeEntry.EndMonth = CInt(dateTokens(2))
                     rangeEntry.EndDay = CInt(dateTokens(3))
+                    metData.DayRanges.Add(rangeEntry)
                 Next
+                metData.UseDayRanges = True
         End Select
     End Sub
 
@@ -974,7 +976,7 @@ Public Class GenericAermodReader
 
         For Each token As String In tokens
             Dim probable As Object = EnumUtilities.GetEnumValueFromDescription(enumType, token)
-            If probable <> Nothing Then
+            If probable IsNot Nothing Then
                 Return probable
             End If
         Next
