@@ -67,7 +67,7 @@ Public Class AreaSourcePreviewControl
             ' kind alone.
             For Each iSource As DataModel.Source In SourceList.Where(Function(s) (s.SourceType = m_sourceType))
 
-                If iSource.SourceType = SourceTypes.AreaSource Then
+                If iSource.SourceType = SourceTypes.Area Then
 
                     Dim iAreaSource As AreaSource
 
@@ -150,7 +150,7 @@ Public Class AreaSourcePreviewControl
 
                     End If
 
-                ElseIf iSource.SourceType = SourceTypes.LineSource Then
+                ElseIf iSource.SourceType = SourceTypes.Line Then
 
                     Dim iLineSource As LineSource
                     iLineSource = iSource
@@ -170,7 +170,7 @@ Public Class AreaSourcePreviewControl
 
                     overviewZedGraph.GraphPane.GraphObjList.Add(iLine)
 
-                ElseIf iSource.SourceType = SourceTypes.BuildingLineSource Then
+                ElseIf iSource.SourceType = SourceTypes.BLine Then
 
                     Dim iBuildingLineSource As BLineSource
                     iBuildingLineSource = iSource
@@ -245,7 +245,7 @@ Public Class AreaSourcePreviewControl
 
             ' For building lines, X and Y share one merged range. For example, x 10..50 with y
             ' 0..20 becomes 0..50 on both axes.
-            If m_sourceType = SourceTypes.BuildingLineSource Then
+            If m_sourceType = SourceTypes.BLine Then
                 iMaxX = Math.Max(iMaxX, iMaxY)
                 iMaxY = iMaxX
                 iMinX = Math.Min(iMinX, iMinY)

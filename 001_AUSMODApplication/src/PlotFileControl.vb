@@ -90,12 +90,12 @@ Public Class PlotFileControl
 
         ' 9-hour plot and all-POS files offer only the 1-hour period. Debug gets no short periods.
         ' Each period appears only if enabled in ModelControl.
-        If FileType = OutputPlotFileType.PlotFile9Hour Or _
-            FileType = OutputPlotFileType.PosFileAll Then
+        If FileType = OutputPlotFileType.PlotFileWith9Highest Or _
+            FileType = OutputPlotFileType.OutputFileWithAllCalculations Then
 
             AddToAverageTimesComboIfSelected(modelControl.IsPolutantPeriod1Hour, "01")
 
-        ElseIf FileType <> OutputPlotFileType.Debug Then
+        ElseIf FileType <> OutputPlotFileType.PlotFileWithPeriodAnnual Then
 
             AddToAverageTimesComboIfSelected(modelControl.IsPolutantPeriod1Hour, "01")
             AddToAverageTimesComboIfSelected(modelControl.IsPolutantPeriod2Hour, "02")
@@ -110,8 +110,8 @@ Public Class PlotFileControl
         End If
 
         ' RNK and Debug files also offer PERIOD and ANNUAL.
-        If FileType = OutputPlotFileType.RnkFile100Hour Or _
-                FileType = OutputPlotFileType.Debug Then
+        If FileType = OutputPlotFileType.OutputFileWith100Table Or _
+                FileType = OutputPlotFileType.PlotFileWithPeriodAnnual Then
 
             AddToAverageTimesComboIfSelected(modelControl.IsPolutantPeriod, "PERIOD")
             AddToAverageTimesComboIfSelected(modelControl.IsPolutantYear, "ANNUAL")
@@ -159,26 +159,26 @@ Public Class PlotFileControl
         End If
 
         Select Case FileType
-            Case OutputPlotFileType.RnkFile100Hour
+            Case OutputPlotFileType.OutputFileWith100Table
                 sb.Append("_100T.RNK")
 
-            Case OutputPlotFileType.Sigma
+            Case OutputPlotFileType.OutputFileWithExceedances
 
                 Dim exceedance As String = "_" + ExceedanceLimit.ToString()
                 ' The decimal point becomes P. For example, 0.5 gives _0P5.FRQ.
                 exceedance = exceedance.Replace(".", "P")
                 sb.Append(exceedance + ".FRQ")
 
-            Case OutputPlotFileType.PosFileAll
+            Case OutputPlotFileType.OutputFileWithAllCalculations
                 sb.Append("_ALL.POS")
 
-            Case OutputPlotFileType.PlotFile9Hour
+            Case OutputPlotFileType.PlotFileWith9Highest
                 sb.Append("_9H.PLT")
 
-            Case OutputPlotFileType.PlotFile1Hour
+            Case OutputPlotFileType.PlotFileWithHighest
                 sb.Append("_1H.PLT")
 
-            Case OutputPlotFileType.Debug
+            Case OutputPlotFileType.PlotFileWithPeriodAnnual
                 sb.Append(".PLT")
         End Select
 

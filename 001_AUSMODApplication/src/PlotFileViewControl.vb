@@ -674,6 +674,7 @@ L0:
             ContourCanvasSetLineWidth(0)
 
             ContourAxisSimpleDraw()
+            grf.ReleaseHdc()
         End If
     End Sub
 

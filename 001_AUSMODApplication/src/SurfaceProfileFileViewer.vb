@@ -19,7 +19,7 @@ Public Class SurfaceProfileFileViewer
     ''' </summary>
     Private Function ReadDataFile(ByVal fileType As SurfaceProfileFileType, ByVal filename As String) As DataTable
         Dim myTable As New DataTable
-        If fileType = SurfaceProfileFileType.SurfaceMetroRegionData Then      'Asurm*.isc file
+        If fileType = SurfaceProfileFileType.SurfaceFile Then      'Asurm*.isc file
             myTable.Columns.Add("Year")
             myTable.Columns.Add("Day")
             myTable.Columns.Add("Month")

@@ -370,7 +370,7 @@ Partial Class frmCO
         'pollutantCombo
         '
         Me.pollutantCombo.FormattingEnabled = True
-        Me.pollutantCombo.Items.AddRange(New Object() {"SO2", "NO2", "NOX", "CO", "PM10", "Odour", "Other"})
+        Me.pollutantCombo.Items.AddRange(New Object() {"SO2", "NO2", "NOX", "CO", "PM10", "Odour", "TSP", "Other"})
         Me.pollutantCombo.Location = New System.Drawing.Point(9, 25)
         Me.pollutantCombo.Name = "pollutantCombo"
         Me.pollutantCombo.Size = New System.Drawing.Size(278, 21)

@@ -328,7 +328,8 @@ Public Class frmCO
             ' This must run before UpdateModelControlFromFields. It compares the checkboxes with
             ' the values still stored in the model, and once those are overwritten every
             ' comparison would be equal.
-            If HaveAveragingPeriodsChanged() Then
+            AveragingTimesChanged = HaveAveragingPeriodsChanged()
+            If AveragingTimesChanged Then
                 ' A change to any averaging period clears the period/annual plot file setting, so
                 ' it must be set up again.
                 m_currentAusModProject.OutputSpecification.PlotFileWithPeriodAnnual.IsEnabled = False
@@ -395,7 +396,7 @@ Public Class frmCO
         depositionDryCheckBox.Checked = currentModelControl.IsDepositionDry
         depositionWetCheckBox.Checked = currentModelControl.IsDepositionWet
         ' The combo's item order must match the PollutantType enum, because the index is cast to
-        ' and from it here, at save and in variableRbtn_Click. A stored value above 6 makes this
+        ' and from it here, at save and in variableRbtn_Click. A stored value above 7 makes this
         ' assignment throw.
         pollutantCombo.SelectedIndex = currentModelControl.Pollutant
         'Average times
@@ -422,9 +423,9 @@ Public Class frmCO
         terrainFlatRbtn.Checked = currentModelControl.TerrainType = TerrainTypes.Flat
         terrainElevatedRbtn.Checked = currentModelControl.TerrainType = TerrainTypes.Elevated
         enableLowWindCheckBox.Checked = currentModelControl.UseLowWind
-        lowWind1Rbtn.Checked = currentModelControl.LowWindType = LowWindTypes.One
-        lowWind2Rbtn.Checked = currentModelControl.LowWindType = LowWindTypes.Two
-        lowWind3Rbtn.Checked = currentModelControl.LowWindType = LowWindTypes.Three
+        lowWind1Rbtn.Checked = currentModelControl.LowWindType = LowWindTypes.LowWind1
+        lowWind2Rbtn.Checked = currentModelControl.LowWindType = LowWindTypes.LowWind2
+        lowWind3Rbtn.Checked = currentModelControl.LowWindType = LowWindTypes.LowWind3
         numMinWs.Value = currentModelControl.MinWindSpeed
         numSigmaV.Value = currentModelControl.SigmaV
         numMaxMeandar.Value = currentModelControl.MaxMeandar
@@ -552,11 +553,11 @@ Public Class frmCO
     Private Sub UpdatePollutantUnit()
         If constantRbtn.Checked Then
             If pollutantCombo.SelectedIndex = 1 Or pollutantCombo.SelectedIndex = 0 Then
-                m_currentAusModProject.ModelControl.PollutantUnits = DataModel.PollutantUnits.Parts_Per_Billion
+                m_currentAusModProject.ModelControl.PollutantUnits = DataModel.PollutantUnits.PPB
             ElseIf pollutantCombo.SelectedIndex = 3 Then
-                m_currentAusModProject.ModelControl.PollutantUnits = DataModel.PollutantUnits.Parts_Per_Million
+                m_currentAusModProject.ModelControl.PollutantUnits = DataModel.PollutantUnits.PPM
             Else
-                m_currentAusModProject.ModelControl.PollutantUnits = DataModel.PollutantUnits.Micrograms_Per_Cubic_Meter
+                m_currentAusModProject.ModelControl.PollutantUnits = DataModel.PollutantUnits.MicrogramsPerCubicMetre
             End If
 
         End If
@@ -613,11 +614,11 @@ Public Class frmCO
 
         ' With no low-wind option checked, the stored LowWindType is left unchanged.
         If lowWind1Rbtn.Checked Then
-            CurrentAusModProject.ModelControl.LowWindType = LowWindTypes.One
+            CurrentAusModProject.ModelControl.LowWindType = LowWindTypes.LowWind1
         ElseIf lowWind2Rbtn.Checked Then
-            CurrentAusModProject.ModelControl.LowWindType = LowWindTypes.Two
+            CurrentAusModProject.ModelControl.LowWindType = LowWindTypes.LowWind2
         ElseIf lowWind3Rbtn.Checked Then
-            CurrentAusModProject.ModelControl.LowWindType = LowWindTypes.Three
+            CurrentAusModProject.ModelControl.LowWindType = LowWindTypes.LowWind3
         End If
 
         CurrentAusModProject.ModelControl.MinWindSpeed = numMinWs.Value

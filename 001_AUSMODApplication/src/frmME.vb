@@ -93,7 +93,7 @@ Public Class frmME
             DTPEnd.Value = CurrentAusModProject.ModelSetup.EndDate
         End If
         ' Any run period type other than AllSpecifiedPeriods selects the specific period option.
-        If CurrentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.AllSpecifiedPeriods Then
+        If CurrentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.RunAll Then
             optRunPeriod.Checked = True
         Else
             chkPeriod.Checked = True
@@ -102,7 +102,7 @@ Public Class frmME
         PopulateWindSpeedCategoriesTable()
         PopulateDayRangesTable()
         ' The terrain rule overrides the stored elevation, and the forced 0 is saved back on OK.
-        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Simple Then
+        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Flat Then
             baseElevationNumeric.Value = 0
             baseElevationNumeric.Enabled = False
         Else
@@ -181,9 +181,9 @@ Public Class frmME
         CurrentAusModProject.Metfiles.WindAveragingVector = rbtnVector.Checked
 
         If optRunPeriod.Checked = True Then
-            CurrentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.AllSpecifiedPeriods
+            CurrentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.RunAll
         Else
-            CurrentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.SpecificPeriod
+            CurrentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.SpecifyPeriod
         End If
 
         'updating data from wind speed categories data grid
@@ -566,7 +566,7 @@ Public Class frmME
             ' Each range is placed in the start date's year at its start and the end date's year
             ' at its end. With both in one year, 1/12 - 31/1 ends before it starts and is
             ' rejected. In that year, 1/3 - 31/3 passes only if the period covers March.
-            If m_currentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.SpecificPeriod Then
+            If m_currentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.SpecifyPeriod Then
                 Dim startDate As Date = m_currentAusModProject.ModelSetup.StartDate
                 Dim endDate As Date = m_currentAusModProject.ModelSetup.EndDate
                 For Each day As DataModel.DayRange In m_currentAusModProject.Metfiles.DayRanges
@@ -588,7 +588,7 @@ Public Class frmME
 
         ' Complex terrain needs a non-zero elevation. Simple terrain has the value forced to 0 and
         ' the control disabled when the form is filled.
-        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Complex And baseElevationNumeric.Value = 0 Then
+        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Elevated And baseElevationNumeric.Value = 0 Then
             MessageBox.Show("Check base elavation of Anemometer site", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
         End If

@@ -212,7 +212,7 @@ Public Class frmOU
         outputSpec.ExtraPlotFiles.Clear()
         For rowNo As Integer = 0 To PlotFilesDataGrid.Rows.Count - 1
             Dim plotFileSelection As New DataModel.PlotFileSelection
-            plotFileSelection.FileType = OutputPlotFileType.OutputFileExtra
+            plotFileSelection.FileType = OutputPlotFileType.ExtraPlotFile
             plotFileSelection.SourceGroupNumber = CType(PlotFilesDataGrid.Rows(rowNo).Cells(0).Value, String)
             plotFileSelection.AverageTime = CType(PlotFilesDataGrid.Rows(rowNo).Cells(1).Value, String)
             ' An empty cell converts to 0, and text that is not a number throws, which ButOK_Click

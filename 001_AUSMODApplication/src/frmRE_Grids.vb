@@ -521,7 +521,7 @@ Public Class frmRE_Grids
 
     Private Sub DrawGridLine(ByVal zedgraph As ZedGraph.ZedGraphControl, ByVal x() As Double, ByVal y() As Double)
 
-        Dim line As New ZedGraph.LineItem("", x, y, Color.Black, ZedGraph.SymbolType.None)
+        Dim line As New ZedGraph.LineItem("", x, y, Color.Black, Global.ZedGraph.SymbolType.None)
         line.Line.Style = Drawing2D.DashStyle.Dash
         line.IsSelectable = False
         zedgraph.GraphPane.CurveList.Add(line)
@@ -933,7 +933,7 @@ Public Class frmRE_Grids
             MessageBox.Show("Computations at only active DRs", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
-        If m_currentAusModProject.ModelControl.TerrainType = TerrainTypes.Advanced Then
+        If m_currentAusModProject.ModelControl.TerrainType = TerrainTypes.Elevated Then
             MessageBox.Show("Run AERMAP. You may have to redo/redesign your regular grid in UTM", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 

@@ -202,16 +202,16 @@ Public Class frmRUN
     Private Function CheckTrialModeCompatibility() As Boolean
         Dim trialMode = True
         ' Trial mode allows at most one source of each type.
-        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.PointSource).Count > 1 Then
+        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.Point).Count > 1 Then
             trialMode = False
         End If
-        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.AreaSource).Count > 1 Then
+        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.Area).Count > 1 Then
             trialMode = False
         End If
-        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.LineSource).Count > 1 Then
+        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.Line).Count > 1 Then
             trialMode = False
         End If
-        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.VolumeSource).Count > 1 Then
+        If CurrentAusModProject.Sources.Where(Function(source) source.SourceType = SourceTypes.Volume).Count > 1 Then
             trialMode = False
         End If
         If trialMode = False Then
@@ -276,7 +276,7 @@ Public Class frmRUN
             Return False
         End If
 
-        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.SimpleTerrain AndAlso
+        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Flat AndAlso
            Not CurrentAusModProject.ModelGrids.IrregularCartesianGrid.IsEnabled And _
            Not CurrentAusModProject.ModelGrids.IrregularPolarGrid.IsEnabled And _
            Not CurrentAusModProject.ModelGrids.RegularCartesianGrid.IsEnabled And _
@@ -305,7 +305,7 @@ Public Class frmRUN
             Return False
         End If
 
-        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.ComplexTerrain Then
+        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Elevated Then
             Dim relFilename = Path.GetFileNameWithoutExtension(m_currentProjectFilename) & ".REL"
             Dim relFilePath = Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), relFilename)
             If Not File.Exists(relFilePath) Then
@@ -314,7 +314,7 @@ Public Class frmRUN
             End If
         End If
 
-        If CurrentAusModProject.ModelControl.OutputType = ModelOutputType.Dry_deposition_flux_enabled_In_model_input_option Or CurrentAusModProject.ModelControl.IsDepletionWet Or _
+        If CurrentAusModProject.ModelControl.OutputType = ModelOutputType.Deposition Or CurrentAusModProject.ModelControl.IsDepletionWet Or _
            CurrentAusModProject.ModelControl.IsDepletionDry Then
             For Each source In CurrentAusModProject.Sources
                 If source.GravitationalSettings.Count = 0 Then
@@ -407,7 +407,7 @@ Public Class frmRUN
         ' Enabled only when at least one active receptor is not of the distance-and-direction
         ' type.
         If m_currentAusModProject.DiscreteReceptors.DiscreteGrids.Any(
-            Function(p) p.IsActive And p.ReceptorType <> DiscreteReceptorType.DistanceAndDirection) Then
+            Function(p) p.IsActive And p.ReceptorType <> DiscreteReceptorType.Polar) Then
             viewResultsDRsBtn.Enabled = True
         End If
 
@@ -421,7 +421,7 @@ Public Class frmRUN
 
         ' With simple terrain and no grids enabled, only discrete receptors exist, so there is
         ' nothing to contour. Complex terrain keeps the button enabled.
-        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.SimpleTerrain AndAlso
+        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Flat AndAlso
           Not CurrentAusModProject.ModelGrids.IrregularCartesianGrid.IsEnabled And _
           Not CurrentAusModProject.ModelGrids.IrregularPolarGrid.IsEnabled And _
           Not CurrentAusModProject.ModelGrids.RegularCartesianGrid.IsEnabled And _
@@ -669,7 +669,7 @@ Public Class frmRUN
                 Dim coordinateY = discreteReceptor.Axis2
                 Dim sourceId As String
 
-                If discreteReceptor.ReceptorType = DiscreteReceptorType.DistanceAndDirection Then
+                If discreteReceptor.ReceptorType = DiscreteReceptorType.Polar Then
                     sourceId = discreteReceptor.GridId
                     Dim source = m_currentAusModProject.Sources.SingleOrDefault(Function(s) s.ID = sourceId)
                     ' The bearing is measured clockwise from north in degrees, with Axis1 as the

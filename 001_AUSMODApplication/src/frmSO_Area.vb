@@ -9,7 +9,7 @@ Public Class frmSO_Area
         Me.CurrentAusModProject = currentProject
         m_currentProjectFilename = currentProjectFilename
         Me.Initialise(GetType(AreaSource))
-        AreaSourcePreviewControl.SetSourceSources(SourceTypes.AreaSource, currentProject.Sources)
+        AreaSourcePreviewControl.SetSourceSources(SourceTypes.Area, currentProject.Sources)
         sourceCoordsGroup.Text = "Source Coordinates - SW Corner"
     End Sub
 
@@ -61,7 +61,7 @@ Public Class frmSO_Area
         If polygonRbtn.Checked = True Then
             areaSrc.Shape = Shapes.Polygon
         Else
-            areaSrc.Shape = Shapes.Circular
+            areaSrc.Shape = Shapes.Circle
         End If
 
         areaSrc.Height = numHeight.Value
@@ -102,7 +102,7 @@ Public Class frmSO_Area
             ' check circular sources stuff
             For Each src In sources
                 Dim srcArea = CType(src, AreaSource)
-                If srcArea.Shape = Shapes.Circular Then
+                If srcArea.Shape = Shapes.Circle Then
                     If srcArea.CircleRadius = 0 Then
                         MessageBox.Show("Circular area sources must have non-zero radius. source ID: " & srcArea.ID, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Return False
@@ -218,7 +218,7 @@ Public Class frmSO_Area
         For Each row In sourceData.Rows
             If row(1) = "Circle" Then
                 Dim radiusSrc = CType(CreateNewSource(), AreaSource)
-                radiusSrc.Shape = Shapes.Circular
+                radiusSrc.Shape = Shapes.Circle
                 radiusSrc.ID = row(0)
                 radiusSrc.CircleRadius = row(2)
                 radiusSrc.Xcoord = Double.Parse(row(3))
@@ -273,8 +273,8 @@ Public Class frmSO_Area
         sw.WriteLine("ID,Type,CornerID/CircleRadius,Easting,Northing,Height,Vertical Spread,Constant Emission Factor")
 
         'Source
-        For Each source As AreaSource In Me.CurrentAusModProject.Sources.Where(Function(s) s.SourceType = SourceTypes.AreaSource)
-            If source.Shape = Shapes.Circular Then
+        For Each source As AreaSource In Me.CurrentAusModProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Area)
+            If source.Shape = Shapes.Circle Then
                 Dim srcItems(8) As String
                 srcItems(0) = source.ID
                 srcItems(1) = "Circle"

@@ -20,7 +20,7 @@ Public Class frmSO_BLine
         Me.m_currentProjectFilename = currentProjectFilename
 
         Me.Initialise(GetType(DataModel.BLineSource))
-        Me.LineSourcePreviewControl.SetSourceSources(DataModel.SourceTypes.stBuildingLine, currentProject.Sources)
+        Me.LineSourcePreviewControl.SetSourceSources(DataModel.SourceTypes.BLine, currentProject.Sources)
 
         Me.sourceCoordsGroup.Text = "Source Coordinates - SW Corner"
     End Sub
@@ -171,7 +171,7 @@ Public Class frmSO_BLine
         Dim exportFile As IO.StreamWriter = New IO.StreamWriter(exportFilename)
         exportFile.WriteLine("ID,Easting,Northing,BLineWidth,ExitVelocity,ExitTemperature,AmbientTemperature,BuildingLength,BuildingWidth,BuildingHeight,BuildingSeparation,Constant Emission Factor,X1,Y1,X2,Y2")
 
-        For Each bLineSource As DataModel.BLineSource In (From s As DataModel.Source In Me.CurrentAusModProject.Sources Where s.SourceType = DataModel.SourceTypes.stBuildingLine)
+        For Each bLineSource As DataModel.BLineSource In (From s As DataModel.Source In Me.CurrentAusModProject.Sources Where s.SourceType = DataModel.SourceTypes.BLine)
             ' The field order must match the header line and the column indices in ExtractSources.
             exportFile.WriteLine("{0},{1},{2},{3},{4},{5},{6},{7},{8},{9},{10},{11},{12},{13},{14},{15}", bLineSource.ID, bLineSource.Xcoord, bLineSource.YCoord, bLineSource.BLineWidth, bLineSource.ExitVelocity, bLineSource.ExitTemperature, bLineSource.AmbientTemperature, bLineSource.BuildingLength, bLineSource.BuildingWidth, bLineSource.BuildingHeight, bLineSource.BuildingSeparation, bLineSource.ConstantEmissionFactor, bLineSource.Point1.X, bLineSource.Point1.Y, bLineSource.Point2.X, bLineSource.Point2.Y)
         Next

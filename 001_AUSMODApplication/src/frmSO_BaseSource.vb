@@ -799,11 +799,11 @@ Public Class frmSO_BaseSource
         EmissionTab.Enabled = True
         EmissionTab.TabPages(2).Enabled = True
         EmissionTab.SelectedIndex = 2
-      Case EmissionType.WindCat
+      Case EmissionType.HourAndWindCat
         EmissionTab.Enabled = True
         EmissionTab.TabPages(3).Enabled = True
         EmissionTab.SelectedIndex = 3
-      Case EmissionType.HourAndDayOfWeek
+      Case EmissionType.HourDayOfWeek
         EmissionTab.Enabled = True
         EmissionTab.TabPages(4).Enabled = True
         EmissionTab.SelectedIndex = 4

@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports Interop.Surfer
 Imports System.Drawing
 Imports ZedGraph
 Imports AERMODViewerLib
@@ -94,7 +93,7 @@ Public Class frmSO_BldInfoOverview
         Dim lstSrcCurve As New ZedGraph.PointPairList()
         ' Only point sources flagged for building wake are marked. All of them go into one shared
         ' curve.
-        For Each src As PointSource In (From s In Me.CurrentAusModProject.Sources Where s.SourceType = SourceTypes.PointSource)
+        For Each src As PointSource In (From s In Me.CurrentAusModProject.Sources Where s.SourceType = SourceTypes.Point)
             If src.IncludeBuildingWakeEffect = True Then
                 Dim x As Double = src.Xcoord
                 Dim y As Double = src.YCoord

@@ -87,10 +87,10 @@ Public Class frmSO_OpenPit
                     Return False
                 End If
             Next
-
+            Return True
         End If
 
-        Return True
+        Return False
 
     End Function
 

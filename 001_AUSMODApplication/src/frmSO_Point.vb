@@ -42,7 +42,7 @@ Public Class frmSO_Point
             Me.optTempAmbient.Checked = True
         End If
 
-        If pointSource.ExitType = ExitType.VerticalUpwardsUncapped Then
+        If pointSource.ExitType = ExitType.Vertical Then
             Me.rbtnVerticalExit.Checked = True
         ElseIf pointSource.ExitType = ExitType.Horizontal Then
             Me.rbtnHorizontalExit.Checked = True
@@ -71,11 +71,11 @@ Public Class frmSO_Point
         End If
 
         If rbtnVerticalExit.Checked Then
-            pointSource.ExitType = ExitType.VerticalUpwardsUncapped
+            pointSource.ExitType = ExitType.Vertical
         ElseIf rbtnHorizontalExit.Checked Then
             pointSource.ExitType = ExitType.Horizontal
         Else
-            pointSource.ExitType = ExitType.VerticalUpwardsCapped
+            pointSource.ExitType = ExitType.Capped
         End If
 
         pointSource.IncludeBuildingWakeEffect = Me.buildingWakeEffectCheckbox.Checked
@@ -116,12 +116,12 @@ Public Class frmSO_Point
             Return True
         End If
 
-        Return True
+        Return False
     End Function
 
     Protected Overrides Sub SourceAdded(ByVal newSource As Source)
         ' set to be the domain defaults (similar to prev. version of app.)
-        If Me.CurrentAusModProject.DomainInfo.CoordinateZone = GridCoordinateZone.MGAEasting Then
+        If Me.CurrentAusModProject.DomainInfo.CoordinateZone = GridCoordinateZone.UTM Then
             newSource.Xcoord = CurrentAusModProject.DomainInfo.Easting
             newSource.YCoord = Me.CurrentAusModProject.DomainInfo.Northing
         End If

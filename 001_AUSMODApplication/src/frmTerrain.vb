@@ -101,7 +101,7 @@ Public Class frmTerrain
             ' change form caption
             Me.Text = "My Domain"
             ' populate fields from model
-            If domainInfo.CoordinateZone = GridCoordinateZone.ProjectCoordinates Then
+            If domainInfo.CoordinateZone = GridCoordinateZone.UTM Then
                 rbtnUtm.Checked = True
             Else
                 rbtnLocal.Checked = True
@@ -109,9 +109,9 @@ Public Class frmTerrain
         Else
             ' Populate fields
             Dim terrainInfo As TerrainInfo = m_currentAusModProject.TerrainInfo
-            If terrainInfo.DataFileType = DataFileTypes.GeoScience_Australia_Single Then
+            If terrainInfo.DataFileType = DataFileTypes.SingleFile Then
                 rbtnSingle.Checked = True
-            ElseIf terrainInfo.DataFileType = DataFileTypes.Geoscience_Australia_Multiple Then
+            ElseIf terrainInfo.DataFileType = DataFileTypes.MultipleFiles Then
                 rbtnMultiple.Checked = True
             ElseIf terrainInfo.DataFileType = DataFileTypes.UserSpecified Then
                 rbtnUserSpecified.Checked = True
@@ -132,7 +132,7 @@ Public Class frmTerrain
             Me.Text = "Input Terrain Information"
             ' Enable or disable processing DRs button
             btnProcessOnlyDRs.Enabled = m_currentAusModProject.DiscreteReceptors.DiscreteGrids. _
-                Where(Function(s) (s.ReceptorType = DiscreteReceptorType.Discrete Or s.ReceptorType = DiscreteReceptorType.TerrainFollowing) _
+                Where(Function(s) (s.ReceptorType = DiscreteReceptorType.Cartesian Or s.ReceptorType = DiscreteReceptorType.SiteBoundary) _
                                   And s.IsActive = True).Count > 0
         End If
 
@@ -171,22 +171,22 @@ Public Class frmTerrain
             m_currentAusModProject.ModelGrids.RegularPolarGrid.OriginX = CDbl(numEasting.Value)
             m_currentAusModProject.ModelGrids.RegularPolarGrid.OriginY = CDbl(numNorthing.Value)
             If rbtnLocal.Checked Then
-                domainInfo.CoordinateZone = GridCoordinateZone.SpecifiedLocalCoordinates
+                domainInfo.CoordinateZone = GridCoordinateZone.Local
             Else
-                domainInfo.CoordinateZone = GridCoordinateZone.ProjectCoordinates
+                domainInfo.CoordinateZone = GridCoordinateZone.UTM
             End If
 
         Else
             ' Update terrain information
             Dim terrainInfo As TerrainInfo = m_currentAusModProject.TerrainInfo
             If rbtnSingle.Checked Then
-                terrainInfo.DataFileType = DataFileTypes.GeoScience_Australia_Single
+                terrainInfo.DataFileType = DataFileTypes.SingleFile
             ElseIf rbtnMultiple.Checked Then
-                terrainInfo.DataFileType = DataFileTypes.Geoscience_Australia_Multiple
+                terrainInfo.DataFileType = DataFileTypes.MultipleFiles
             ElseIf rbtnUserSpecified.Checked Then
                 terrainInfo.DataFileType = DataFileTypes.UserSpecified
             ElseIf rbtnProcessedFile.Checked Then
-                terrainInfo.DataFileType = DataFileTypes.Processed
+                terrainInfo.DataFileType = DataFileTypes.ProcessedFile
             End If
             terrainInfo.DataFolder = dataFolderText.Text
 
@@ -907,7 +907,7 @@ Public Class frmTerrain
         End If
 
         ' make sure that sources are still inside the new computational domain (when the terrain type is elevated terrain)
-        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.SimpleTerrain AndAlso Not m_isDomainForm Then
+        If CurrentAusModProject.ModelControl.TerrainType = TerrainTypes.Elevated AndAlso Not m_isDomainForm Then
             For Each s As Source In CurrentAusModProject.Sources
                 ' Only the first source outside the grid is reported.
                 If Not IsSourceInGrid(s) Then
@@ -923,7 +923,7 @@ Public Class frmTerrain
         'the height of discrete receptor which is already done while updating their heights
         If Not m_isDomainForm Then
             ' For a processed file no elevations are read, and the user is only warned.
-            If CurrentAusModProject.TerrainInfo.DataFileType = DataFileTypes.Processed Then
+            If CurrentAusModProject.TerrainInfo.DataFileType = DataFileTypes.ProcessedFile Then
                 MessageBox.Show("Ensure that base elevations are updated", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
                 If updateBaseElevationsCheckBox.Checked Then

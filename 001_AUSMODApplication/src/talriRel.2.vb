@@ -20,7 +20,7 @@ Partial Public Class talriRel
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub talriRel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub talriRel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Registration is checked before any project or form is created.
         CheckRegistration()
 
@@ -98,7 +98,7 @@ Partial Public Class talriRel
         Dim startForm As New frmStart()
         startForm.ShowDialog()
 
-        If startForm.Result = DataModel.FormResult.Ok Then
+        If startForm.Result = FormResult.Ok Then
             'Refresh the current project using associated xml file
 
             m_currentProject = startForm.CurrentProject

@@ -85,7 +85,7 @@ Partial Public Class talriRel
 
         c_stationYearLabel.Text = CType(m_currentProject, ModelingRun).Metfiles.SurfaceStationYear
 
-        If CType(m_currentProject, ModelingRun).ModelSetup.RunPeriodType = RunPeriodType.AllYear Then
+        If CType(m_currentProject, ModelingRun).ModelSetup.RunPeriodType = RunPeriodType.RunAll Then
 
             c_periodLabel.Text = "All"
 
@@ -109,7 +109,7 @@ Partial Public Class talriRel
 
         c_numLineLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Line).Count.ToString
 
-        c_numBLineLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.BuoyantLine).Count.ToString
+        c_numBLineLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.BLine).Count.ToString
 
         c_numGroupsLabel.Text = CType(m_currentProject, ModelingRun).SourceGroups.Count.ToString
 
@@ -284,7 +284,7 @@ Partial Public Class talriRel
 
         SaveOrReloadCurrentProject(m_blineSourceForm.Result)
 
-        PromptSourceFormNavigation(m_lineSourceForm, SourceTypes.BuoyantLine)
+        PromptSourceFormNavigation(m_blineSourceForm, SourceTypes.BLine)
 
     End Sub
 
@@ -527,13 +527,13 @@ Partial Public Class talriRel
 
             ElseIf prompt.DialogBoxResult = DialogBoxResult.Button3 Then
 
-                VolumeToolStripMenuItem1_Click(Me, EventArgs.Empty)
+                PointToolStripMenuItem_Click_1(Me, EventArgs.Empty)
 
                 Exit Sub
 
             ElseIf prompt.DialogBoxResult = DialogBoxResult.Button4 Then
 
-                PointToolStripMenuItem_Click_1(Me, EventArgs.Empty)
+                VolumeToolStripMenuItem1_Click(Me, EventArgs.Empty)
 
                 Exit Sub
 

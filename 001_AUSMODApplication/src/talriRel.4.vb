@@ -189,7 +189,7 @@ Partial Public Class talriRel
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
     End Sub
 
-    Private Sub talriRel_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs)
+    Private Sub talriRel_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
         ' F1 help shows the same overview topic as the Help menu.
         helpMenuItem_Click(Me, EventArgs.Empty)
     End Sub
