@@ -105,7 +105,7 @@ Public Class PlotFileViewControl
     Public Declare Function ContourDeleteClipRegion Lib "Contour" () As Integer
     Public Declare Function ContourAxisAdd Lib "Contour" (ByVal sAxeType As String) As Integer
     Public Declare Function ContourAxisDraw Lib "Contour" () As Integer
-    Public Declare Function ContourAxisSetTitle Lib "Contour" (ByVal nAxe As Integer, ByVal sAxeType As String) As Integer
+    Public Declare Function ContourAxisSetTitle Lib "Contour" (ByVal nAxe As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal sAxeType As String) As Integer
     Public Declare Function ContourAxisSetFontFaceName Lib "Contour" (ByVal nAxe As Integer, ByVal sFontName As String) As Integer
     Public Declare Function ContourAxisSetFontHeight Lib "Contour" (ByVal nAxe As Integer, ByVal nFontHeight As Integer) As Integer
     Public Declare Function ContourAxisSetLongTick Lib "Contour" (ByVal nAxe As Integer, ByVal nYes As Integer) As Integer

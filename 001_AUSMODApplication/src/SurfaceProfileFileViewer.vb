@@ -21,8 +21,8 @@ Public Class SurfaceProfileFileViewer
         Dim myTable As New DataTable
         If fileType = SurfaceProfileFileType.SurfaceFile Then      'Asurm*.isc file
             myTable.Columns.Add("Year")
-            myTable.Columns.Add("Day")
             myTable.Columns.Add("Month")
+            myTable.Columns.Add("Day")
             myTable.Columns.Add("JulainDay")
             myTable.Columns.Add("Hour")
             myTable.Columns.Add("SHeatFlux")

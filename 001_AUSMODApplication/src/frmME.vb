@@ -173,6 +173,7 @@ Public Class frmME
         CurrentAusModProject.Metfiles.BaseAnemometerElevation = Convert.ToDouble(baseElevationNumeric.Value)
         CurrentAusModProject.Metfiles.SurfaceStationNumber = surfaceStationNumberText.Text
         CurrentAusModProject.Metfiles.SurfaceStationYear = Convert.ToInt32(surfaceStationYearNumeric.Value)
+        CurrentAusModProject.Metfiles.UpperairStationYear = CurrentAusModProject.Metfiles.SurfaceStationYear
         CurrentAusModProject.Metfiles.SurfaceStationName = surfaceStationNameText.Text
         CurrentAusModProject.Metfiles.UpperairStationNumber = upperairStationNumberText.Text
         CurrentAusModProject.Metfiles.UpperairStationName = upperairStationNameText.Text

@@ -8,7 +8,7 @@ Public Class frmSO_BLine
     Inherits AUSMODApplication.frmSO_BaseSource
 
     ''' <summary>
-    ''' The project filename is kept so ExportSources can write AS.DAT into the same folder.
+    ''' The project filename is kept so ExportSources can write BLS.DAT into the same folder.
     ''' </summary>
     Public Sub New(ByVal currentProject As DataModel.AusModProject, ByVal currentProjectFilename As String)
 
@@ -166,8 +166,8 @@ Public Class frmSO_BLine
     End Function
 
     Protected Overrides Sub ExportSources()
-        ' The StreamWriter replaces any existing AS.DAT next to the project file.
-        Dim exportFilename = Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), "AS.DAT")
+        ' The StreamWriter replaces any existing BLS.DAT next to the project file.
+        Dim exportFilename = Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), "BLS.DAT")
         Dim exportFile As IO.StreamWriter = New IO.StreamWriter(exportFilename)
         exportFile.WriteLine("ID,Easting,Northing,BLineWidth,ExitVelocity,ExitTemperature,AmbientTemperature,BuildingLength,BuildingWidth,BuildingHeight,BuildingSeparation,Constant Emission Factor,X1,Y1,X2,Y2")
 
@@ -199,7 +199,7 @@ Public Class frmSO_BLine
         MyBase.OnSourceXCoordinateChanged()
 
         ' Update the line source X1 value
-        If Me.LineVertices.Rows.Count = 2 Then
+        If Me.LineVertices.Rows.Count = 1 Then
             Me.LineVertices.Rows(0).Cells(0).Value = Me.numX.Value
         End If
     End Sub
@@ -209,7 +209,7 @@ Public Class frmSO_BLine
         MyBase.OnSourceYCoordinateChanged()
 
         ' Update the line source Y1 value
-        If Me.LineVertices.Rows.Count = 2 Then
+        If Me.LineVertices.Rows.Count = 1 Then
             Me.LineVertices.Rows(0).Cells(1).Value = Me.numY.Value
         End If
     End Sub

@@ -327,9 +327,6 @@ Public Class frmSO_BaseSource
       DGHourDayOfWeek.Rows.Add(row.ToArray())
     Next
 
-    '' Select the right emission factor entry in the GUI
-    SelectEmissionFactorEntry(source.EmissionType)
-
     ' The particle size distribution applies only to deposition output or wet or dry depletion.
     If CurrentAusModProject.ModelControl.OutputType = ModelOutputType.Deposition _
     Or CurrentAusModProject.ModelControl.IsDepletionWet Or CurrentAusModProject.ModelControl.IsDepletionDry Then

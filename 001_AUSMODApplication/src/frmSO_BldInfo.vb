@@ -401,7 +401,7 @@ Partial Public Class frmSO_BldInfo
                 ' Every row is rewritten on any cell change, not just the edited cell. Numbers are
                 ' parsed with the current culture.
                 building.BuildingId = GridBuildings.Rows(rowIndex).Cells(0).Value.ToString()
-                building.Base = Double.Parse(GridBuildings.Rows(rowIndex).Cells(1).Value)
+                building.Base = CDbl(GridBuildings.Rows(rowIndex).Cells(1).Value)
             Next
         End If
     End Sub
@@ -412,7 +412,7 @@ Partial Public Class frmSO_BldInfo
             For rowIndex = 0 To GridTiers.Rows.Count - 1
                 ' Column 0 is the read-only tier number, and column 1 holds the height. Rows map
                 ' to Tiers by index, as PopulateTiers fills them.
-                selectedBuilding.Tiers(rowIndex).Height = Double.Parse(GridTiers.Rows(rowIndex).Cells(1).Value)
+                selectedBuilding.Tiers(rowIndex).Height = CDbl(GridTiers.Rows(rowIndex).Cells(1).Value)
             Next
         End If
     End Sub
@@ -424,8 +424,8 @@ Partial Public Class frmSO_BldInfo
                 Dim corner As DataModel.BuildingCorner = selectedTier.Corners(rowIndex)
                 ' Columns 1 and 2 are X and Y, and column 0 is the read-only corner number. Rows
                 ' map to Corners by index.
-                corner.X = Double.Parse(GridCorners.Rows(rowIndex).Cells(1).Value)
-                corner.Y = Double.Parse(GridCorners.Rows(rowIndex).Cells(2).Value)
+                corner.X = CDbl(GridCorners.Rows(rowIndex).Cells(1).Value)
+                corner.Y = CDbl(GridCorners.Rows(rowIndex).Cells(2).Value)
             Next
         End If
         RedrawBuildingTier()

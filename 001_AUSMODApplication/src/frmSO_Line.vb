@@ -272,7 +272,7 @@ Public Class frmSO_Line
         MyBase.OnSourceXCoordinateChanged()
 
         'Line sources can only have one vertice.
-        If LineVertices.Rows.Count = 2 Then
+        If LineVertices.Rows.Count = 1 Then
             LineVertices.Rows(0).Cells(0).Value = numX.Value
         End If
     End Sub
@@ -281,7 +281,7 @@ Public Class frmSO_Line
         MyBase.OnSourceYCoordinateChanged()
 
         'Line sources can only have one vertice.
-        If LineVertices.Rows.Count = 2 Then
+        If LineVertices.Rows.Count = 1 Then
             LineVertices.Rows(0).Cells(1).Value = numY.Value
         End If
     End Sub

@@ -78,11 +78,11 @@ Public Class frmSO_OpenPit
                 End If
 
                 'pit depth must be less than effective depth
-                Dim effectiveDepth As Decimal = Me.numVolume.Value / (Me.numOpenWidth.Value * Me.numOpenLength.Value)
+                Dim effectiveDepth As Decimal = Src.Volume / (Src.OpenWidth * Src.OpenLength)
                 ' Effective depth is volume divided by opening area. For example, 1000 cubic
                 ' metres over a 10 by 20 metre opening gives 5 metres, so emission depth must be
                 ' below 5.
-                If Me.numEmissionDepth.Value >= effectiveDepth Then
+                If Src.EmissionDepth >= effectiveDepth Then
                     MessageBox.Show("Depth must be less than effective depth. source ID: " & Src.ID, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
                 End If

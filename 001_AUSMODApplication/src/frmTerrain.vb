@@ -213,6 +213,9 @@ Public Class frmTerrain
             terrainInfo.GridSpacingY = CInt(numSpacingY.Value)
             terrainInfo.GridSWCornerY = CInt(numSWCornerY.Value)
             terrainInfo.GridSizeY = CInt(numDomainSizeY.Value)
+            ' AERMAP processes this grid under the regular Cartesian grid's id (RGCART).
+            PopulateRegularCartesianGridAxis(m_currentAusModProject.ModelGrids.RegularCartesianGrid.XAxis, terrainInfo.GridSWCornerX, terrainInfo.GridSpacingX, terrainInfo.NumGridPointsX)
+            PopulateRegularCartesianGridAxis(m_currentAusModProject.ModelGrids.RegularCartesianGrid.YAxis, terrainInfo.GridSWCornerY, terrainInfo.GridSpacingY, terrainInfo.NumGridPointsY)
         End If
 
     End Sub

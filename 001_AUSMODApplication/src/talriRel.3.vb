@@ -143,10 +143,11 @@ Partial Public Class talriRel
 
         For Each s As Source In CType(m_currentProject, ModelingRun).Sources
 
-            ' Every source's mass fractions must add up to exactly 1. For example, 0.5 + 0.5
-            ' passes but 0.6 + 0.3 fails. A source with no gravitational settings sums to 0 and
-            ' fails as well. With no sources at all, the settings count as valid.
-            If s.GravitationalSettings.Sum(Function(s1) s1.MassFraction) <> 1 Then
+            ' Every source's mass fractions must add up to 1, to the three decimals MASSFRAX is
+            ' written with. For example, 0.6 + 0.3 + 0.1 passes but 0.6 + 0.3 fails. A source with
+            ' no gravitational settings sums to 0 and fails as well. With no sources at all, the
+            ' settings count as valid.
+            If Math.Round(s.GravitationalSettings.Sum(Function(s1) s1.MassFraction), 3) <> 1 Then
 
                 validGravitationalSettings = False
 
