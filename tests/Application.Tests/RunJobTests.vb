@@ -108,6 +108,27 @@ Public Class RunJobTests
     End Sub
 
     <Fact>
+    Public Sub DiscreteReceptorResultsTakeTheReceptorsRowOfEachPlotFile()
+        Dim projectFile = Path.Combine(TempFolder(), "site.xml")
+        Dim project = SmallProject(projectFile)
+        RunAermod(project, projectFile)
+        Dim plotFile = project.OutputSpecification.PlotFileWith9Highest.ActualFilename
+        Dim receptorPoint = PlotFileReader.ReadPlotFile(Path.Combine(Path.GetDirectoryName(projectFile), plotFile)).Single(Function(p) p.X = 1150 And p.Y = 2050)
+
+        ' The results viewer is closed as soon as it shows.
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub() System.Windows.Forms.Application.OpenForms.OfType(Of DiscreteReceptorFileViewer)().ToList().ForEach(Sub(f) f.Close())
+        closer.Start()
+        Using form As New frmRUN(project, projectFile)
+            form.ViewDiscreteReceptors()
+        End Using
+        closer.Stop()
+
+        Dim lines = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(projectFile), "DR_Results.csv"))
+        Assert.Equal({"ID," & plotFile, "DR1," & receptorPoint.Concentration}, lines)
+    End Sub
+
+    <Fact>
     Public Sub PlotViewContoursThePlotFileAndWritesTheSurferGrid()
         Dim projectFile = Path.Combine(TempFolder(), "site.xml")
         Dim project = SmallProject(projectFile)
