@@ -33,9 +33,6 @@ Public Class GeoUTMConverter
     ''' </summary>
     Public ReadOnly Property Longitude As Double
 
-    Public Sub New()
-    End Sub
-
     ''' <summary>
     ''' Sets Latitude and Longitude from a UTM point. The forward series has no closed inverse, so
     ''' Newton steps are taken on it from the spherical estimate until the point is met to well

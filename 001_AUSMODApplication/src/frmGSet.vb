@@ -23,11 +23,7 @@ Public Class frmGSet
         m_settings.Clear()
         sourceCombo.Items.Clear()
         For Each source In sources
-            Dim copies As New List(Of GravitationalSetting)
-            If source.GravitationalSettings IsNot Nothing Then
-                copies.AddRange(source.GravitationalSettings.Select(Function(g) New GravitationalSetting(g)))
-            End If
-            m_settings.Add(source, copies)
+            m_settings.Add(source, source.GravitationalSettings.Select(Function(g) New GravitationalSetting(g)).ToList())
             sourceCombo.Items.Add(source.ID)
         Next
     End Sub
@@ -71,18 +67,8 @@ Public Class frmGSet
         Me.Close()
     End Sub
 
-    ''' <summary>
-    ''' A source's mass fractions must add up to 1 (as written, to three decimals) unless it has no
-    ''' particle classes; otherwise the form stays open and no source is changed.
-    ''' </summary>
     Private Sub ButOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButOK.Click
         StoreTable()
-        For Each pair In m_settings
-            If pair.Value.Count > 0 AndAlso Math.Round(pair.Value.Sum(Function(g) g.MassFraction), 3) <> 1 Then
-                MessageBox.Show("The mass fractions of source " & pair.Key.ID & " must add up to 1", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Exit Sub
-            End If
-        Next
         For Each pair In m_settings
             pair.Key.GravitationalSettings = pair.Value
         Next

@@ -83,7 +83,6 @@ Namespace Global.Utilities
         ''' One button a label; pressing the n-th closes the box with Button n.
         ''' </summary>
         Public Sub SetButtons(labels As String())
-            m_buttonPanel.Controls.Clear()
             For i As Integer = 0 To labels.Length - 1
                 Dim result = CType(i + 1, DialogBoxResult)
                 Dim button As New Button With {.Text = labels(i), .AutoSize = True}

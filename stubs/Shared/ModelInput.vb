@@ -96,7 +96,7 @@ Public Module ModelInput
 
     ''' <summary>
     ''' Lays out the receptors of the RE pathway: the networks (GRIDCART with XYINC or XPNTS/YPNTS,
-    ''' GRIDPOLR with ORIG, DIST and GDIR or DDIR, each with optional ELEV, HILL and FLAG rows),
+    ''' GRIDPOLR with ORIG x y, DIST and GDIR or DDIR, each with optional ELEV and HILL rows),
     ''' then the DISCCART and DISCPOLR receptors. Lines without GRIDCART/GRIDPOLR continue the open
     ''' network.
     ''' </summary>
@@ -114,7 +114,7 @@ Public Module ModelInput
                     End If
                     Dim subLine = words.Skip(2).ToList()
                     If subLine.Count > 0 AndAlso subLine(0).ToUpperInvariant() = "END" Then
-                        LayOutNetwork(network, sources)
+                        LayOutNetwork(network)
                         receptors.AddRange(network.Receptors)
                         network = Nothing
                     ElseIf subLine.Count > 0 Then
@@ -149,40 +149,32 @@ Public Module ModelInput
         Return receptor
     End Function
 
-    Private Sub LayOutNetwork(network As ReceptorNetwork, sources As Dictionary(Of String, InputRecord))
+    Private Sub LayOutNetwork(network As ReceptorNetwork)
         Dim first As New List(Of Double)   ' x values, or distances of a polar network
         Dim second As New List(Of Double)  ' y values, or directions
-        Dim originX, originY As Double
+        Dim origin As New List(Of Double)
         Dim rows As New Dictionary(Of String, Dictionary(Of Integer, List(Of Double)))
         For Each line In network.Lines
-            Dim values = line.Skip(1).ToList()
+            Dim v = line.Skip(1).Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture)).ToList()
             Select Case line(0).ToUpperInvariant()
                 Case "XYINC"
-                    Dim v = values.Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture)).ToList()
                     first.AddRange(Enumerable.Range(0, CInt(v(1))).Select(Function(i) v(0) + i * v(2)))
                     second.AddRange(Enumerable.Range(0, CInt(v(4))).Select(Function(i) v(3) + i * v(5)))
                 Case "XPNTS", "DIST"
-                    first.AddRange(values.Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture)))
+                    first.AddRange(v)
                 Case "YPNTS", "DDIR"
-                    second.AddRange(values.Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture)))
+                    second.AddRange(v)
                 Case "GDIR"
-                    Dim v = values.Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture)).ToList()
                     second.AddRange(Enumerable.Range(0, CInt(v(0))).Select(Function(i) v(1) + i * v(2)))
                 Case "ORIG"
-                    If values.Count = 1 Then
-                        originX = sources(values(0)).Number(3)
-                        originY = sources(values(0)).Number(4)
-                    Else
-                        originX = Double.Parse(values(0), CultureInfo.InvariantCulture)
-                        originY = Double.Parse(values(1), CultureInfo.InvariantCulture)
-                    End If
-                Case "ELEV", "HILL", "FLAG"
+                    origin = v
+                Case "ELEV", "HILL"
                     ' A row's values may run over several lines, each starting with the row number.
                     Dim kind = line(0).ToUpperInvariant()
                     If Not rows.ContainsKey(kind) Then rows(kind) = New Dictionary(Of Integer, List(Of Double))
-                    Dim row = CInt(values(0))
+                    Dim row = CInt(v(0))
                     If Not rows(kind).ContainsKey(row) Then rows(kind)(row) = New List(Of Double)
-                    rows(kind)(row).AddRange(values.Skip(1).Select(Function(s) Double.Parse(s, CultureInfo.InvariantCulture)))
+                    rows(kind)(row).AddRange(v.Skip(1))
             End Select
         Next
 
@@ -197,12 +189,11 @@ Public Module ModelInput
                     receptor.Y = second(row)
                 Else
                     Dim angle = second(row) * Math.PI / 180
-                    receptor.X = originX + first(column) * Math.Sin(angle)
-                    receptor.Y = originY + first(column) * Math.Cos(angle)
+                    receptor.X = origin(0) + first(column) * Math.Sin(angle)
+                    receptor.Y = origin(1) + first(column) * Math.Cos(angle)
                 End If
                 receptor.Z = RowValue(rows, "ELEV", row, column)
                 receptor.Hill = RowValue(rows, "HILL", row, column)
-                receptor.Flag = RowValue(rows, "FLAG", row, column)
                 network.Receptors.Add(receptor)
             Next
         Next

@@ -47,7 +47,7 @@ Module Aermod
         Console.WriteLine("+Now Processing Data For Day No.   1 of " & (surfaceLines.Count - 1) \ 24 & " days")
 
         Dim factor = 1000000.0
-        For Each unitRecord In Find(records, "SO", "CONCUNIT").Concat(Find(records, "SO", "EMISUNIT"))
+        For Each unitRecord In Find(records, "SO", "CONCUNIT")
             factor = unitRecord.Number(1)
         Next
         Dim rates = Find(records, "SO", "SRCPARAM").ToDictionary(Function(r) r.Words(1), Function(r) r.Number(2), StringComparer.OrdinalIgnoreCase)

@@ -58,7 +58,7 @@ int ContourGridGetMinMax(double *dMin, double *dMax)
 static void crossing(int a, int b, double level, double *x, double *y, int *n)
 {
     double va = gv[a], vb = gv[b];
-    if ((va < level) == (vb < level) || *n >= 4) return;
+    if ((va < level) == (vb < level)) return;
     double t = (level - va) / (vb - va);
     x[*n] = gx[a % nx] + t * (gx[b % nx] - gx[a % nx]);
     y[*n] = gy[a / nx] + t * (gy[b / nx] - gy[a / nx]);

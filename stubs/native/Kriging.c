@@ -1,8 +1,9 @@
 /* Stand-in for the Kriging gridding library that PlotFileViewControl declares (Lib "Kriging"),
  * a native library this machine does not have. It keeps the data points and the grid it is
  * given and estimates each grid node by inverse-distance weighting (power 2) of all the points;
- * the range, variogram model and sill are kept but do not change the estimate. The calculation
- * runs at once, so it is finished when KrigingCalculateInThread returns.
+ * the range, variogram model and sill are kept but do not change the estimate, and block
+ * kriging is ignored. The calculation runs at once, so it is finished when
+ * KrigingCalculateInThread returns.
  * Return codes: 0 done, -1 error, -2 no memory. */
 #include <stdlib.h>
 #include <string.h>
@@ -10,12 +11,12 @@
 static double *px, *py, *pz, *gx, *gy, *values;
 static int np, nx, ny, finished;
 static double range, sillC0, sillC1 = 1.0;
-static int model = 1, blockKriging;
+static int model = 1;
 
 static int copy(double **to, const double *from, int n)
 {
     free(*to);
-    *to = malloc(sizeof(double) * (n > 0 ? n : 1));
+    *to = malloc(sizeof(double) * n);
     if (*to == NULL) return -2;
     memcpy(*to, from, sizeof(double) * n);
     return 0;
@@ -30,7 +31,7 @@ int KrigingDelete(void)
     np = nx = ny = finished = 0;
     return 0;
 }
-int KrigingSetBlockKriging(int n) { blockKriging = n; return 0; }
+int KrigingSetBlockKriging(int n) { return 0; }
 double KrigingSetRange(double d) { range = d; return range; }
 double KrigingGetRange(void) { return range; }
 int KrigingSetModel(int n) { model = n; return 0; }

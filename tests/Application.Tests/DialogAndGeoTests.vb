@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports System.Xml.Linq
 Imports InputGenerator
@@ -10,23 +9,6 @@ Imports InputGenerator
 Public Class DialogAndGeoTests
 
     Private Shared ReadOnly Kml As XNamespace = "http://www.opengis.net/kml/2.2"
-
-    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
-        Return DirectCast(form.Controls.Find(name, True).Single(), T)
-    End Function
-
-    ''' <summary>
-    ''' Runs a form's private click handler, as a click on its button does.
-    ''' </summary>
-    Private Shared Sub Click(form As Form, handler As String)
-        form.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {form, EventArgs.Empty})
-    End Sub
-
-    Private Shared Function TempFolder() As String
-        Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(folder)
-        Return folder
-    End Function
 
     ''' <summary>
     ''' "lon,lat,alt" tuples of a placemark, as (lat, lon).
@@ -48,17 +30,20 @@ Public Class DialogAndGeoTests
 
         Using cancelled As New frmNoxConversion(info, projectFile)
             Find(Of NumericUpDown)(cancelled, "numInStackRatio").Value = 0.5D
-            Click(cancelled, "ButNo_Click")
+            Invoke(cancelled, "ButNo_Click")
         End Using
         Assert.Equal(0.1, info.InStackRatio)
 
-        Using form As New frmNoxConversion(info, projectFile)
-            Find(Of NumericUpDown)(form, "numInStackRatio").Value = 0.2D
-            Find(Of NumericUpDown)(form, "numAmbientRatio").Value = 0.7D
-            Find(Of RadioButton)(form, "rbtnOzoneHourly").Checked = True
-            Find(Of TextBox)(form, "textOzoneFile").Text = ozoneFile
-            Click(form, "ButOK_Click")
-        End Using
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmNoxConversion(info, projectFile)
+                    Find(Of NumericUpDown)(form, "numInStackRatio").Value = 0.2D
+                    Find(Of NumericUpDown)(form, "numAmbientRatio").Value = 0.7D
+                    Find(Of RadioButton)(form, "rbtnOzoneHourly").Checked = True
+                    Find(Of TextBox)(form, "textOzoneFile").Text = ozoneFile
+                    Invoke(form, "ButOK_Click")
+                End Using
+            End Sub)
 
         ' The hourly file is copied next to the project and the copy is what AERMOD is given.
         Dim copy = Path.Combine(Path.GetDirectoryName(projectFile), "ozone.o3")
@@ -82,7 +67,7 @@ Public Class DialogAndGeoTests
             cancelled.SetSources(sources, New List(Of SourceGroup))
             cancelled.SetSelectedSource(Nothing)
             Find(Of DataGridView)(cancelled, "DGSettings").Rows.Add(1, 5, 2)
-            Click(cancelled, "ButNo_Click")
+            Invoke(cancelled, "ButNo_Click")
         End Using
         Assert.Empty(stack.GravitationalSettings)
 
@@ -90,14 +75,13 @@ Public Class DialogAndGeoTests
             form.SetSources(sources, New List(Of SourceGroup))
             form.SetSelectedSource(area)
             Dim grid = Find(Of DataGridView)(form, "DGSettings")
-            ' 0.6 + 0.3 + 0.1 is 0.9999999999999999 in doubles and must still count as 1.
             grid.Rows.Add(0.6, 2.5, 1.2)
             grid.Rows.Add(0.3, 10, 1.2)
             grid.Rows.Add(0.1, 30, 1.5)
             ' Moving to the other source keeps the table entered for the first.
             Find(Of ComboBox)(form, "sourceCombo").SelectedIndex = 0
             grid.Rows.Add(1, 5, 2)
-            Click(form, "ButOK_Click")
+            Invoke(form, "ButOK_Click")
         End Using
 
         Assert.Equal({1, 2, 3}, area.GravitationalSettings.Select(Function(g) g.FractionNumber))

@@ -8,14 +8,6 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Class RunJobTests
 
-    Private Shared Function Find(Of T As Control)(form As Control, name As String) As T
-        Return DirectCast(form.Controls.Find(name, True).Single(), T)
-    End Function
-
-    Private Shared Function Run(target As Object, method As String, ParamArray args As Object()) As Object
-        Return target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
-    End Function
-
     Private Shared Sub SetField(target As Object, field As String, value As Object)
         target.GetType().GetField(field, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(target, value)
     End Sub
@@ -37,12 +29,6 @@ Public Class RunJobTests
             Environment.SetEnvironmentVariable("PATH", previousPath)
         End Try
     End Sub
-
-    Private Shared Function TempFolder() As String
-        Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(folder)
-        Return folder
-    End Function
 
     ''' <summary>
     ''' A stack with building wake at (1000, 2000), a 5 x 5 grid at 100 m around it, a discrete
@@ -76,14 +62,17 @@ Public Class RunJobTests
     ''' </summary>
     Private Shared Sub RunAermod(project As AusModProject, projectFile As String)
         File.WriteAllText(projectFile.Replace(".xml", ".inp"), InputGenerator.AusModProjectScript.GenerateScript(project, projectFile, "Tester"))
-        InOutputFolder(
+        WithoutMessageBox(
             Sub()
-                Using form As New frmRUN(project, projectFile)
-                    ' The paths the Run button sets for the chosen version.
-                    SetField(form, "m_sourceAermodExecutablePath", Path.Combine(Environment.CurrentDirectory, "AERMOD", "aermod_" & project.ModelSetup.AermodVersion & ".exe"))
-                    SetField(form, "m_AermodeExecutablePath", Path.Combine(Path.GetDirectoryName(projectFile), "aermod.exe"))
-                    Run(form, "RunAermod")
-                End Using
+                InOutputFolder(
+                    Sub()
+                        Using form As New frmRUN(project, projectFile)
+                            ' The paths the Run button sets for the chosen version.
+                            SetField(form, "m_sourceAermodExecutablePath", Path.Combine(Environment.CurrentDirectory, "AERMOD", "aermod_" & project.ModelSetup.AermodVersion & ".exe"))
+                            SetField(form, "m_AermodeExecutablePath", Path.Combine(Path.GetDirectoryName(projectFile), "aermod.exe"))
+                            Invoke(form, "RunAermod")
+                        End Using
+                    End Sub)
             End Sub)
     End Sub
 
@@ -115,14 +104,17 @@ Public Class RunJobTests
         Dim plotFile = project.OutputSpecification.PlotFileWith9Highest.ActualFilename
         Dim receptorPoint = PlotFileReader.ReadPlotFile(Path.Combine(Path.GetDirectoryName(projectFile), plotFile)).Single(Function(p) p.X = 1150 And p.Y = 2050)
 
-        ' The results viewer is closed as soon as it shows.
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub() System.Windows.Forms.Application.OpenForms.OfType(Of DiscreteReceptorFileViewer)().ToList().ForEach(Sub(f) f.Close())
-        closer.Start()
-        Using form As New frmRUN(project, projectFile)
-            form.ViewDiscreteReceptors()
-        End Using
-        closer.Stop()
+        WithoutMessageBox(
+            Sub()
+                ' The results viewer is closed as soon as it shows.
+                Dim closer As New Timer With {.Interval = 100}
+                AddHandler closer.Tick, Sub() System.Windows.Forms.Application.OpenForms.OfType(Of DiscreteReceptorFileViewer)().ToList().ForEach(Sub(f) f.Close())
+                closer.Start()
+                Using form As New frmRUN(project, projectFile)
+                    form.ViewDiscreteReceptors()
+                End Using
+                closer.Stop()
+            End Sub)
 
         Dim lines = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(projectFile), "DR_Results.csv"))
         Assert.Equal({"ID," & plotFile, "DR1," & receptorPoint.Concentration}, lines)
@@ -136,18 +128,21 @@ Public Class RunJobTests
         Dim plotFile = Path.Combine(Path.GetDirectoryName(projectFile), project.OutputSpecification.PlotFileWith9Highest.ActualFilename)
         Dim highest = PlotFileReader.ReadPlotFile(plotFile).Max(Function(p) p.Concentration)
 
-        Using form As New frmPlotFiles(project, projectFile)
-            Run(form, "frmPlotFiles_Load", form, EventArgs.Empty)
-            Dim list = Find(Of ListBox)(form, "plotFileListBox")
-            Assert.Equal({Path.GetFileName(plotFile)}, list.Items.Cast(Of String)())
-            list.SelectedIndex = 0
-            ' What the view's timer does once the gridding has finished.
-            Dim view = Find(Of PlotFileViewControl)(form, "PlotFileViewControl1")
-            view.CheckThread()
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmPlotFiles(project, projectFile)
+                    Invoke(form, "frmPlotFiles_Load")
+                    Dim list = Find(Of ListBox)(form, "plotFileListBox")
+                    Assert.Equal({Path.GetFileName(plotFile)}, list.Items.Cast(Of String)())
+                    list.SelectedIndex = 0
+                    ' What the view's timer does once the gridding has finished.
+                    Dim view = Find(Of PlotFileViewControl)(form, "PlotFileViewControl1")
+                    view.CheckThread()
 
-            Assert.InRange(CDbl(Find(Of NumericUpDown)(view, "numMaxZ").Value), highest / 2, highest)
-            Assert.True(PlotFileViewControl.ContourGetPolylinesCount() > 0)
-        End Using
+                    Assert.InRange(CDbl(Find(Of NumericUpDown)(view, "numMaxZ").Value), highest / 2, highest)
+                    Assert.True(PlotFileViewControl.ContourGetPolylinesCount() > 0)
+                End Using
+            End Sub)
         Dim grid = File.ReadAllLines(Path.ChangeExtension(plotFile, ".GRD"))
         Assert.Equal({"DSAA", "5 5", "800 1200", "1800 2200"}, grid.Take(4))
     End Sub
@@ -163,24 +158,27 @@ Public Class RunJobTests
         project.BuildingInfo.Buildings.Add(New Building With {.BuildingId = "B1"})
         project.BuildingInfo.Buildings(0).Tiers.Add(tier)
 
-        Using form As New frmSO_BldInfo(project, projectFile)
-            Run(form, "btnViewInput_Click", form, EventArgs.Empty)
-            ' The program line the Run BPIP button sends, with the program copied beside the input.
-            InOutputFolder(
-                Sub()
-                    File.Copy(frmSO_BldInfo.BpipExecutable, Path.Combine(folder, "Bpipprm.exe"))
-                    Using cmd = Process.Start(New ProcessStartInfo("cmd.exe") With {
-                            .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-                        cmd.StandardInput.WriteLine(String.Join(" ", "Bpipprm.exe", frmSO_BldInfo.BpipInputFilename, frmSO_BldInfo.BpipOutputFilename, frmSO_BldInfo.BpipSummaryFilename))
-                        cmd.StandardInput.WriteLine("Exit")
-                        cmd.StandardInput.Close()
-                        cmd.StandardOutput.ReadToEnd()
-                        cmd.WaitForExit()
-                    End Using
-                End Sub)
-            Run(form, "UpdateEnabledControls")
-            Assert.True(Find(Of CheckBox)(form, "activeCheckBox").Enabled)
-        End Using
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmSO_BldInfo(project, projectFile)
+                    Invoke(form, "btnViewInput_Click")
+                    ' The program line the Run BPIP button sends, with the program copied beside the input.
+                    InOutputFolder(
+                        Sub()
+                            File.Copy(frmSO_BldInfo.BpipExecutable, Path.Combine(folder, "Bpipprm.exe"))
+                            Using cmd = Process.Start(New ProcessStartInfo("cmd.exe") With {
+                                    .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+                                cmd.StandardInput.WriteLine(String.Join(" ", "Bpipprm.exe", frmSO_BldInfo.BpipInputFilename, frmSO_BldInfo.BpipOutputFilename, frmSO_BldInfo.BpipSummaryFilename))
+                                cmd.StandardInput.WriteLine("Exit")
+                                cmd.StandardInput.Close()
+                                cmd.StandardOutput.ReadToEnd()
+                                cmd.WaitForExit()
+                            End Using
+                        End Sub)
+                    Invoke(form, "UpdateEnabledControls")
+                    Assert.True(Find(Of CheckBox)(form, "activeCheckBox").Enabled)
+                End Using
+            End Sub)
 
         Dim lines = BpipReader.ReadBpipOutput(Path.Combine(folder, frmSO_BldInfo.BpipOutputFilename))
         Assert.Equal({"BUILDHGT", "BUILDWID", "BUILDLEN", "XBADJ", "YBADJ"}, lines.Select(Function(l) l.Split(" "c)(0)).Distinct())
@@ -203,41 +201,44 @@ Public Class RunJobTests
         terrain.NumGridPointsX = 5 : terrain.NumGridPointsY = 4
         terrain.GridSpacingX = 100 : terrain.GridSpacingY = 200
 
-        Using form As New frmTerrain(project, projectFile, False)
-            ' What Process does before it opens the AERMAP form.
-            Run(form, "UpdateModelFromFields")
-            Dim x0 = terrain.GridSWCornerX, y0 = terrain.GridSWCornerY
-            Assert.Equal(Enumerable.Range(0, 5).Select(Function(i) x0 + 100.0 * i), project.ModelGrids.RegularCartesianGrid.XAxis.ActualGridLines)
-            Assert.Equal(Enumerable.Range(0, 4).Select(Function(j) y0 + 200.0 * j), project.ModelGrids.RegularCartesianGrid.YAxis.ActualGridLines)
-            ' A data point at each grid node, 10 m higher per column and 1 m per row.
-            File.WriteAllLines(Path.Combine(terrain.DataFolder, "hill.txt"),
-                From j In Enumerable.Range(0, 4) From i In Enumerable.Range(0, 5) Select String.Format("{0} {1} {2}", x0 + 100 * i, y0 + 200 * j, 10 * i + j))
-            project.Sources(0).Xcoord = x0 + 100 : project.Sources(0).YCoord = y0 + 400
-            Dim receptor = project.DiscreteReceptors.DiscreteGrids(0)
-            receptor.Axis1 = x0 + 300 : receptor.Axis2 = y0 + 200
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmTerrain(project, projectFile, False)
+                    ' What Process does before it opens the AERMAP form.
+                    Invoke(form, "UpdateModelFromFields")
+                    Dim x0 = terrain.GridSWCornerX, y0 = terrain.GridSWCornerY
+                    Assert.Equal(Enumerable.Range(0, 5).Select(Function(i) x0 + 100.0 * i), project.ModelGrids.RegularCartesianGrid.XAxis.ActualGridLines)
+                    Assert.Equal(Enumerable.Range(0, 4).Select(Function(j) y0 + 200.0 * j), project.ModelGrids.RegularCartesianGrid.YAxis.ActualGridLines)
+                    ' A data point at each grid node, 10 m higher per column and 1 m per row.
+                    File.WriteAllLines(Path.Combine(terrain.DataFolder, "hill.txt"),
+                        From j In Enumerable.Range(0, 4) From i In Enumerable.Range(0, 5) Select String.Format("{0} {1} {2}", x0 + 100 * i, y0 + 200 * j, 10 * i + j))
+                    project.Sources(0).Xcoord = x0 + 100 : project.Sources(0).YCoord = y0 + 400
+                    Dim receptor = project.DiscreteReceptors.DiscreteGrids(0)
+                    receptor.Axis1 = x0 + 300 : receptor.Axis2 = y0 + 200
 
-            File.WriteAllText(Path.Combine(Path.GetDirectoryName(projectFile), frmRUNAermap.AermapInputFilename),
-                InputGenerator.AermapPathway.GenerateScript(terrain, project.DomainInfo, False, project.Sources, project.ModelGrids, project.DiscreteReceptors, projectFile).ToString())
-            Using aermap As New frmRUNAermap(project, projectFile, False)
-                InOutputFolder(Sub() Run(aermap, "RunAermap"))
-                Run(aermap, "btnViewTerrain_Click", aermap, EventArgs.Empty)
-            End Using
-            ' The View Terrain button has opened the terrain plot beside the form.
-            System.Windows.Forms.Application.OpenForms.OfType(Of frmViewTerrain)().Single().Close()
+                    File.WriteAllText(Path.Combine(Path.GetDirectoryName(projectFile), frmRUNAermap.AermapInputFilename),
+                        InputGenerator.AermapPathway.GenerateScript(terrain, project.DomainInfo, False, project.Sources, project.ModelGrids, project.DiscreteReceptors, projectFile).ToString())
+                    Using aermap As New frmRUNAermap(project, projectFile, False)
+                        InOutputFolder(Sub() Invoke(aermap, "RunAermap"))
+                        Invoke(aermap, "btnViewTerrain_Click")
+                    End Using
+                    ' The View Terrain button has opened the terrain plot beside the form.
+                    System.Windows.Forms.Application.OpenForms.OfType(Of frmViewTerrain)().Single().Close()
 
-            Dim grid = TerrainFileReader.ReadTerrainFile(projectFile.Replace(".xml", ".REL"))
-            Assert.Equal(20, grid.Count)
-            Assert.Equal(32.0, grid.Single(Function(p) p.X = x0 + 300 And p.Y = y0 + 400).Concentration)
-            Assert.Equal("LOCATION STK1 POINT", String.Join(" ", SouReader.ReadSouOutput(projectFile.Replace(".xml", ".SOU")).Single().Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Take(3)))
-            Assert.Equal({"DSAA", "5 4"}, File.ReadAllLines(projectFile.Replace(".xml", ".GRD")).Take(2))
+                    Dim grid = TerrainFileReader.ReadTerrainFile(projectFile.Replace(".xml", ".REL"))
+                    Assert.Equal(20, grid.Count)
+                    Assert.Equal(32.0, grid.Single(Function(p) p.X = x0 + 300 And p.Y = y0 + 400).Concentration)
+                    Assert.Equal("LOCATION STK1 POINT", String.Join(" ", SouReader.ReadSouOutput(projectFile.Replace(".xml", ".SOU")).Single().Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Take(3)))
+                    Assert.Equal({"DSAA", "5 4"}, File.ReadAllLines(projectFile.Replace(".xml", ".GRD")).Take(2))
 
-            Run(form, "UpdatePointSourceHeights", False)
-            Run(form, "UpdateDiscreteReceptors")
-            Run(form, "UpdateBuildingBaseHeight")
-            Assert.Equal(12.0, project.Sources(0).ZCoord)
-            Assert.Equal(31.0, receptor.Z)
-            Assert.Equal(12.0, project.BuildingInfo.Buildings(0).Base)
-        End Using
+                    Invoke(form, "UpdatePointSourceHeights", False)
+                    Invoke(form, "UpdateDiscreteReceptors")
+                    Invoke(form, "UpdateBuildingBaseHeight")
+                    Assert.Equal(12.0, project.Sources(0).ZCoord)
+                    Assert.Equal(31.0, receptor.Z)
+                    Assert.Equal(12.0, project.BuildingInfo.Buildings(0).Base)
+                End Using
+            End Sub)
     End Sub
 
     <Fact>
@@ -248,15 +249,18 @@ Public Class RunJobTests
         Dim metFile = Path.Combine(folder, "site.met")
         File.WriteAllLines(metFile, {"15 01 01 01 270 5.0 10.0 D 800", "15 01 01 02 270 5.0 10.0 D 800"})
 
-        Using form As New frmRUNAusplume(project, projectFile)
-            Find(Of TextBox)(form, "metFileTextbox").Text = metFile
-            ' The configuration the Save button writes, with the form's default output names.
-            AusplumeConfigWriter.WriteAusplumeFile(projectFile.Replace(".xml", ".cfg"), project, Path.Combine(folder, Find(Of TextBox)(form, "outputFileText").Text),
-                                                   metFile, Path.Combine(folder, Find(Of TextBox)(form, "concentrationFileText").Text), projectFile)
-            ' The run shows its progress through Invoke, which needs the form's window.
-            Assert.NotEqual(IntPtr.Zero, form.Handle)
-            InOutputFolder(Sub() Run(form, "RunAusplume"))
-        End Using
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmRUNAusplume(project, projectFile)
+                    Find(Of TextBox)(form, "metFileTextbox").Text = metFile
+                    ' The configuration the Save button writes, with the form's default output names.
+                    AusplumeConfigWriter.WriteAusplumeFile(projectFile.Replace(".xml", ".cfg"), project, Path.Combine(folder, Find(Of TextBox)(form, "outputFileText").Text),
+                                                           metFile, Path.Combine(folder, Find(Of TextBox)(form, "concentrationFileText").Text), projectFile)
+                    ' The run shows its progress through Invoke, which needs the form's window.
+                    Assert.NotEqual(IntPtr.Zero, form.Handle)
+                    InOutputFolder(Sub() Invoke(form, "RunAusplume"))
+                End Using
+            End Sub)
 
         Assert.False(File.Exists(Path.Combine(folder, frmRUNAusplume.AusplumeErrorFile)))
         Assert.Contains("Run jobs", File.ReadAllText(Path.Combine(folder, "AUSPLUME.TXT")))

@@ -56,15 +56,18 @@ Public Class StartJobTests
     <Fact>
     Public Sub NewProjectIsSavedAsLocationNameXmlAndOpensTheDomainForm()
         Dim folder = TempFolder()
-        Using form As New frmStart()
-            Find(Of TextBox)(form, "txtProjectLocation").Text = folder
-            Find(Of TextBox)(form, "txtProjectName").Text = "site"
-            Invoke(form, "ButOK_Click")
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmStart()
+                    Find(Of TextBox)(form, "txtProjectLocation").Text = folder
+                    Find(Of TextBox)(form, "txtProjectName").Text = "site"
+                    Invoke(form, "ButOK_Click")
 
-            Assert.Equal(FormResult.Ok, form.Result)
-            Assert.Equal(Path.Combine(folder, "site.xml"), form.CurrentProjectFilename)
-            Assert.True(form.CurrentProject.ShowDomainFormOnStart)
-        End Using
+                    Assert.Equal(FormResult.Ok, form.Result)
+                    Assert.Equal(Path.Combine(folder, "site.xml"), form.CurrentProjectFilename)
+                    Assert.True(form.CurrentProject.ShowDomainFormOnStart)
+                End Using
+            End Sub)
         Dim saved = ProjectFactory.LoadProject(Path.Combine(folder, "site.xml"))
         Assert.Equal("RGCART", saved.ModelGrids.RegularCartesianGrid.GridId)
         Assert.False(saved.ShowDomainFormOnStart)
@@ -77,16 +80,19 @@ Public Class StartJobTests
         original.ModelControl.SimulationTitle1 = "Existing run"
         ProjectFactory.SaveProject(original, Path.Combine(folder, "site.xml"))
 
-        Using form As New frmStart()
-            Find(Of RadioButton)(form, "existingModelButton").Checked = True
-            Dim recent = Find(Of ListBox)(form, "recentAermodFilesList")
-            recent.Items.Add(Path.Combine(folder, "site.xml"))
-            recent.SelectedIndex = 0
-            Assert.Equal("site", Find(Of TextBox)(form, "txtProjectName").Text)
-            Find(Of TextBox)(form, "txtProjectName").Text = "site2"
-            Invoke(form, "ButOK_Click")
-            Assert.Equal(Path.Combine(folder, "site2.xml"), form.CurrentProjectFilename)
-        End Using
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmStart()
+                    Find(Of RadioButton)(form, "existingModelButton").Checked = True
+                    Dim recent = Find(Of ListBox)(form, "recentAermodFilesList")
+                    recent.Items.Add(Path.Combine(folder, "site.xml"))
+                    recent.SelectedIndex = 0
+                    Assert.Equal("site", Find(Of TextBox)(form, "txtProjectName").Text)
+                    Find(Of TextBox)(form, "txtProjectName").Text = "site2"
+                    Invoke(form, "ButOK_Click")
+                    Assert.Equal(Path.Combine(folder, "site2.xml"), form.CurrentProjectFilename)
+                End Using
+            End Sub)
 
         Assert.Equal("Existing run", ProjectFactory.LoadProject(Path.Combine(folder, "site2.xml")).ModelControl.SimulationTitle1)
         Dim backup = Directory.GetFiles(Path.Combine(folder, "ConfigHistory")).Single()

@@ -31,6 +31,7 @@ Public Class ImportTests
         Assert.Equal({"STK1", "AR1"}, project.SourceGroups.Single(Function(g) g.GroupNumber = "G1").Sources)
         Assert.Equal(100.0, project.ModelGrids.RegularCartesianGrid.YAxis.Spacing)
         Assert.Equal("met.pfl", project.Metfiles.ProfileFile)
+        Assert.True(project.Metfiles.UseDayRanges)
         Dim range = project.Metfiles.DayRanges.Single
         Assert.Equal({3, 1, 5, 31}, {range.StartMonth, range.StartDay, range.EndMonth, range.EndDay})
         Assert.Equal("run_1h.plt", project.OutputSpecification.PlotFileWithHighest.ActualFilename)
