@@ -82,7 +82,7 @@ Public Class GeoUTMConverter
         Dim nu As Double = a / (1 - Pow((e * Sin(dLat0)), 2)) ^ 0.5
         Dim M As Double = (A0 * dLat0 - A2 * Sin(2 * dLat0) + A4 * Sin(4 * dLat0) - A6 * Sin(6 * dLat0) + A8 * Sin(8 * dLat0)) * kp
 
-        Dim KNorthing2 As Double = nu * Sin(dLat0) * Cos(dLat0) / 2
+        Dim KNorthing2 As Double = nu * Sin(dLat0) * Cos(dLat0) / 2 * kp
         Dim KNorthing4 As Double = nu * Sin(dLat0) * Pow(Cos(dLat0), 3) / 24 * (5 - Pow(Tan(dLat0), 2) + 9 * ee * Pow(Cos(dLat0), 2) + 4 * ee ^ 2 * Pow(Cos(dLat0), 4)) * kp
         Dim KEasting1 As Double = nu * Cos(dLat0) * kp
         Dim KEasting3 As Double = (Pow(Cos(dLat0), 3) * (nu / 6)) * (1 - Pow(Tan(dLat0), 2) + ee * Pow(Cos(dLat0), 2)) * kp

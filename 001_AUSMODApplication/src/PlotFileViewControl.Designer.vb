@@ -113,7 +113,7 @@ Partial Class PlotFileViewControl
         Me.numInterval.DecimalPlaces = 3
         Me.numInterval.Increment = New Decimal(New Integer() {1, 0, 0, 131072})
         Me.numInterval.Location = New System.Drawing.Point(352, 10)
-        Me.numInterval.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.numInterval.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
         Me.numInterval.Name = "numInterval"
         Me.numInterval.Size = New System.Drawing.Size(89, 20)
         Me.numInterval.TabIndex = 5
@@ -132,7 +132,7 @@ Partial Class PlotFileViewControl
         Me.numMaxZ.DecimalPlaces = 3
         Me.numMaxZ.Increment = New Decimal(New Integer() {1, 0, 0, 131072})
         Me.numMaxZ.Location = New System.Drawing.Point(197, 10)
-        Me.numMaxZ.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.numMaxZ.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
         Me.numMaxZ.Name = "numMaxZ"
         Me.numMaxZ.Size = New System.Drawing.Size(89, 20)
         Me.numMaxZ.TabIndex = 3
@@ -151,7 +151,7 @@ Partial Class PlotFileViewControl
         Me.numMinZ.DecimalPlaces = 3
         Me.numMinZ.Increment = New Decimal(New Integer() {1, 0, 0, 131072})
         Me.numMinZ.Location = New System.Drawing.Point(44, 10)
-        Me.numMinZ.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
+        Me.numMinZ.Maximum = New Decimal(New Integer() {100000, 0, 0, 0})
         Me.numMinZ.Name = "numMinZ"
         Me.numMinZ.Size = New System.Drawing.Size(89, 20)
         Me.numMinZ.TabIndex = 1

@@ -402,8 +402,7 @@ L0:
         For GIX = 0 To GlnColumnCount * GlnRowCount - 1
             ' Kriging can estimate below zero between points. Clamping keeps the grid handed to
             ' CreateContours at 0 or more. numMinZ needs this, because its Minimum is 0 and
-            ' assigning a Value out of range throws. Grid values above 10000 would likewise throw
-            ' at numMaxZ and end in the handler.
+            ' assigning a Value out of range throws.
             If GlardV(GIX) < 0.0 Then
                 GlardV(GIX) = 0.0
             End If

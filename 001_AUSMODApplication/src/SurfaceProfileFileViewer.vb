@@ -64,7 +64,7 @@ Public Class SurfaceProfileFileViewer
         If File.Exists(filename) Then
             Using reader As New StreamReader(filename)
 
-                reader.ReadLine() 'Ignore the header
+                If fileType = SurfaceProfileFileType.SurfaceFile Then reader.ReadLine() 'Ignore the header
                 'Each Line represents a row in the table
                 While reader.Peek() <> -1
 

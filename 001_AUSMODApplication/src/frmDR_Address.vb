@@ -123,7 +123,7 @@ Public Class frmDR_Address
         ' by k0.
         Dim O30 As Double = (M0 * ellipsioidal_lat - M2 * Math.Sin(2 * ellipsioidal_lat) + M4 * Math.Sin(4 * ellipsioidal_lat) - M6 _
             * Math.Sin(6 * ellipsioidal_lat) + M8 * Math.Sin(8 * ellipsioidal_lat)) * scaleFactor
-        Dim O31 As Double = O29 * Math.Sin(ellipsioidal_lat) * Math.Cos(ellipsioidal_lat) / 2
+        Dim O31 As Double = O29 * Math.Sin(ellipsioidal_lat) * Math.Cos(ellipsioidal_lat) / 2 * scaleFactor
         Dim O32 As Double = O29 * Math.Sin(ellipsioidal_lat) * Math.Cos(ellipsioidal_lat) ^ 3 / 24 _
             * (5 - Math.Tan(ellipsioidal_lat) ^ 2 + 9 * square_eccentricity * Math.Cos(ellipsioidal_lat) ^ 2 + 4 * square_eccentricity ^ 2 * Math.Cos(ellipsioidal_lat) ^ 4) * scaleFactor
         Dim O33 As Double = O29 * Math.Cos(ellipsioidal_lat) * scaleFactor

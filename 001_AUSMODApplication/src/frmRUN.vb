@@ -682,9 +682,9 @@ Public Class frmRUN
                 Dim content = discreteReceptor.GridId
 
                 For Each plotFile In plotFiles
-                    ' The point must match within 0.01 on both axes. Single throws
-                    ' InvalidOperationException when no point or several points match.
-                    Dim plotPoint = plotFile.Value.Single(Function(s) Math.Abs(s.X - coordinateX) < 0.01 And Math.Abs(s.Y - coordinateY) < 0.01)
+                    ' The point must match within 0.01 on both axes; a receptor on a grid node
+                    ' matches twice with the same value. First throws when no point matches.
+                    Dim plotPoint = plotFile.Value.First(Function(s) Math.Abs(s.X - coordinateX) < 0.01 And Math.Abs(s.Y - coordinateY) < 0.01)
                     ' Column order follows the same dictionary enumeration as the header, so
                     ' values line up with the file names.
                     content += "," & plotPoint.Concentration

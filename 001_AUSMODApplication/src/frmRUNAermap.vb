@@ -154,7 +154,6 @@ Public Class frmRUNAermap
         'Delete any files from previous AERMAP run
         DeleteFilesWithExtension(projectDirectory, "*.REL")
         DeleteFilesWithExtension(projectDirectory, "*.SOU")
-        DeleteFilesWithExtension(projectDirectory, "*.OUT")
 
         'Delete aermap output
         Dim outputFilePath As String = Path.Combine(projectDirectory, AermapOutputFilename)

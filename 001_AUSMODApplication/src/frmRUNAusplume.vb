@@ -139,6 +139,7 @@ Public Class frmRUNAusplume
         viewInputButton.Enabled = False
         runBtn.Enabled = False
         viewOutputBtn.Enabled = False
+        abortButton.Visible = True
         ButOK.Enabled = False
         loadMetfileBtn.Enabled = False
         m_isAborted = False

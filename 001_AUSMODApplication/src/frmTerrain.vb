@@ -553,7 +553,7 @@ Public Class frmTerrain
         Dim KNorthing4 As Double
         Dim KPartNorthing As Double
 
-        KNorthing2 = nu * Math.Sin(dLat0) * Math.Cos(dLat0) / 2
+        KNorthing2 = nu * Math.Sin(dLat0) * Math.Cos(dLat0) / 2 * kp
         KNorthing4 = nu * Math.Sin(dLat0) * Math.Pow(Math.Cos(dLat0), 3) / 24 * (5 - Math.Pow(Math.Tan(dLat0), 2) + 9 * ee * Math.Pow(Math.Cos(dLat0), 2) + 4 * ee ^ 2 * Math.Pow(Math.Cos(dLat0), 4)) * kp
 
 

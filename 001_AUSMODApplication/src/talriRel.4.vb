@@ -110,7 +110,9 @@ Partial Public Class talriRel
             ' The building information step runs only when the terrain edit was accepted and the
             ' building base box is ticked.
             If m_terrainForm.updateBuildingBaseCheckbox.Checked Then
-                ' Triggered the same way that the building information screen is triggered
+                ' Triggered the same way that the building information screen is triggered, on a
+                ' form rebuilt to show the updated bases.
+                m_buildingForm = New frmSO_BldInfo(m_currentProject, m_currentProjectFilename)
                 BuildingInformationToolStripMenuItem_Click(Me, EventArgs.Empty)
             End If
         End If

@@ -310,6 +310,7 @@ Public Class AusplumeConfigReader
                 objDiscreteGrid.Axis1 = discreteGrid_s(0)
                 objDiscreteGrid.Axis2 = discreteGrid_s(1)
                 objDiscreteGrid.ZFlagPole = discreteGrid_s(2)
+                objDiscreteGrid.IsActive = True
             Next
             Dim regularGridType_s() As String = NextLineSplit(objReader)
             Dim radiusCount_i As Integer = Integer.Parse(regularGridType_s(1))

@@ -279,8 +279,10 @@ Public Class GenericAermodReader
             Case "BACKGRND"
                 Select Case tokens(1)
                     Case "ANNUAL"
+                        control.BackgroundType = ModelBackgroudType.Constant
                         control.BackgroundConstant = Convert.ToDouble(tokens(2))
                     Case "HOURLY"
+                        control.BackgroundType = ModelBackgroudType.Variable
                         ' Joined from token 2 on, so any token after the file name becomes
                         ' part of it.
                         control.VariableBackgroundFilename = JoinTokens(2, tokens)
@@ -588,13 +590,14 @@ Public Class GenericAermodReader
                 End If
 
             Case "SRCGROUP"
-                ' This is an exact text match on the trimmed line. Extra spaces between the
-                ' words send it to the general branch, which creates a group with ID ALL. Only
-                ' groups defined before this line are marked.
-                If currentLine = "SRCGROUP ALL BACKGROUND" Then
-                    For Each srcGroup As SourceGroup In project.SourceGroups
-                        srcGroup.IsBackground = True
-                    Next
+                ' ALL is not a project group (the generator writes it itself); only its
+                ' BACKGROUND flag is taken. Only groups defined before this line are marked.
+                If tokens(1) = "ALL" Then
+                    If tokens.Contains("BACKGROUND") Then
+                        For Each srcGroup As SourceGroup In project.SourceGroups
+                            srcGroup.IsBackground = True
+                        Next
+                    End If
                 Else
                     If tokens.Contains("BACKGROUND") Then
                         ' In this branch only the background flag is set; no source IDs from

@@ -91,9 +91,9 @@ Public Class DialogAndGeoTests
     End Sub
 
     <Theory>
-    <InlineData(-37.8136, 144.9631)>
-    <InlineData(51.5072, -0.1276)>
-    Public Sub UtmOfTheDomainFormConvertsBack(latitude As Double, longitude As Double)
+    <InlineData(-37.8136, 144.9631, 5812911.7)>
+    <InlineData(51.5072, -0.1276, 5710142.07)>
+    Public Sub UtmOfTheDomainFormConvertsBack(latitude As Double, longitude As Double, northing As Double)
         Dim project As New AusModProject()
         project.DomainInfo.Latitude = latitude
         project.DomainInfo.Longitude = longitude
@@ -106,6 +106,7 @@ Public Class DialogAndGeoTests
 
             Assert.Equal(latitude, converter.Latitude, 7)
             Assert.Equal(longitude, converter.Longitude, 7)
+            Assert.Equal(northing, CDbl(Find(Of NumericUpDown)(form, "numNorthing").Value), 0.1)
         End Using
     End Sub
 

@@ -68,7 +68,7 @@ Public Class EditorJobTests
         Dim project As New AusModProject()
         Dim folder = TempFolder()
         File.WriteAllText(Path.Combine(folder, "MySample.SFC"), "header" & vbLf)
-        File.WriteAllText(Path.Combine(folder, "MySample.PFL"), "")
+        File.WriteAllLines(Path.Combine(folder, "MySample.PFL"), {"15 01 01 01 10.0 1 270.0 5.0", "15 01 01 02 10.0 1 270.0 5.0"})
         WithoutMessageBox(
             Sub()
                 Using form As New frmME(project, Path.Combine(folder, "site.xml"))
@@ -85,6 +85,10 @@ Public Class EditorJobTests
         Dim script = MeteorologyPathwayScript.GenerateScript(project.Metfiles, project.ModelSetup).ToString()
         Assert.Contains("SURFDATA 9021 2015", script)
         Assert.Contains("UAIRDATA 94610 2015", script)
+        ' The profile file has no header line: its viewer shows every hour.
+        Using viewer As New SurfaceProfileFileViewer(project.Metfiles.ProfileFile, SurfaceProfileFileType.ProfileFile)
+            Assert.Equal(2, DirectCast(Find(Of DataGridView)(viewer, "DataGridView1").DataSource, System.Data.DataTable).Rows.Count)
+        End Using
     End Sub
 
     <Fact>

@@ -100,9 +100,12 @@ Public Class RunJobTests
     Public Sub DiscreteReceptorResultsTakeTheReceptorsRowOfEachPlotFile()
         Dim projectFile = Path.Combine(TempFolder(), "site.xml")
         Dim project = SmallProject(projectFile)
+        ' On a grid node, so two rows of each plot file match it.
+        project.DiscreteReceptors.DiscreteGrids(0).Axis1 = 1100
+        project.DiscreteReceptors.DiscreteGrids(0).Axis2 = 2000
         RunAermod(project, projectFile)
         Dim plotFile = project.OutputSpecification.PlotFileWith9Highest.ActualFilename
-        Dim receptorPoint = PlotFileReader.ReadPlotFile(Path.Combine(Path.GetDirectoryName(projectFile), plotFile)).Single(Function(p) p.X = 1150 And p.Y = 2050)
+        Dim receptorPoint = PlotFileReader.ReadPlotFile(Path.Combine(Path.GetDirectoryName(projectFile), plotFile)).First(Function(p) p.X = 1100 And p.Y = 2000)
 
         WithoutMessageBox(
             Sub()
@@ -124,9 +127,12 @@ Public Class RunJobTests
     Public Sub PlotViewContoursThePlotFileAndWritesTheSurferGrid()
         Dim projectFile = Path.Combine(TempFolder(), "site.xml")
         Dim project = SmallProject(projectFile)
+        project.Sources(0).ConstantEmissionFactor = 2000
         RunAermod(project, projectFile)
         Dim plotFile = Path.Combine(Path.GetDirectoryName(projectFile), project.OutputSpecification.PlotFileWith9Highest.ActualFilename)
         Dim highest = PlotFileReader.ReadPlotFile(plotFile).Max(Function(p) p.Concentration)
+        ' Above 10000, within the form's limit of 100000.
+        Assert.InRange(highest, 10000, 100000)
 
         WithoutMessageBox(
             Sub()
@@ -218,8 +224,10 @@ Public Class RunJobTests
 
                     File.WriteAllText(Path.Combine(Path.GetDirectoryName(projectFile), frmRUNAermap.AermapInputFilename),
                         InputGenerator.AermapPathway.GenerateScript(terrain, project.DomainInfo, False, project.Sources, project.ModelGrids, project.DiscreteReceptors, projectFile).ToString())
+                    File.WriteAllText(Path.Combine(Path.GetDirectoryName(projectFile), frmSO_BldInfo.BpipOutputFilename), "")
                     Using aermap As New frmRUNAermap(project, projectFile, False)
                         InOutputFolder(Sub() Invoke(aermap, "RunAermap"))
+                        Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(projectFile), frmSO_BldInfo.BpipOutputFilename)))
                         Invoke(aermap, "btnViewTerrain_Click")
                     End Using
                     ' The View Terrain button has opened the terrain plot beside the form.
@@ -256,9 +264,16 @@ Public Class RunJobTests
                     ' The configuration the Save button writes, with the form's default output names.
                     AusplumeConfigWriter.WriteAusplumeFile(projectFile.Replace(".xml", ".cfg"), project, Path.Combine(folder, Find(Of TextBox)(form, "outputFileText").Text),
                                                            metFile, Path.Combine(folder, Find(Of TextBox)(form, "concentrationFileText").Text), projectFile)
-                    ' The run shows its progress through Invoke, which needs the form's window.
-                    Assert.NotEqual(IntPtr.Zero, form.Handle)
-                    InOutputFolder(Sub() Invoke(form, "RunAusplume"))
+                    ' The Run button's task shows its progress through Invoke, on the form's window.
+                    form.Show()
+                    InOutputFolder(
+                        Sub()
+                            Invoke(form, "runBtn_Click")
+                            Assert.True(Find(Of Button)(form, "abortButton").Visible)
+                            While Not Find(Of Button)(form, "runBtn").Enabled
+                                System.Windows.Forms.Application.DoEvents()
+                            End While
+                        End Sub)
                 End Using
             End Sub)
 

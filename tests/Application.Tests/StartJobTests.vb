@@ -113,7 +113,7 @@ Public Class StartJobTests
             "{-}", "{-}", "{-}", "{-}", "{-}", "{-}", "{false 0 0 0 0}"})
         Dim inp = Path.Combine(folder, "other.inp")
         File.WriteAllLines(inp, {"CO STARTING", "   TITLEONE Aermod run", "   MODELOPT DFAULT CONC FLAT", "CO FINISHED",
-            "SO STARTING", "   LOCATION STK9 POINT 10 20 0", "   SRCPARAM STK9 1.5 30 400 12 2", "SO FINISHED"})
+            "SO STARTING", "   LOCATION STK9 POINT 10 20 0", "   SRCPARAM STK9 1.5 30 400 12 2", "   BACKGRND HOURLY bg.dat", "SO FINISHED"})
 
         For Each imported In {Tuple.Create("rbtnAusplume", cfg, cfg), Tuple.Create("rbtnAermod", inp, Path.Combine(folder, "other_imported.xml"))}
             WithoutMessageBox(
@@ -130,7 +130,9 @@ Public Class StartJobTests
         Next
 
         Assert.Equal("Plume run", ProjectFactory.LoadProject(Path.Combine(folder, "run.xml")).ModelControl.SimulationTitle1)
-        Assert.Equal("STK9", ProjectFactory.LoadProject(Path.Combine(folder, "other_imported.xml")).Sources.Single().ID)
+        Dim aermod = ProjectFactory.LoadProject(Path.Combine(folder, "other_imported.xml"))
+        Assert.Equal("STK9", aermod.Sources.Single().ID)
+        Assert.Equal(ModelBackgroudType.Variable, aermod.ModelControl.BackgroundType)
         Assert.False(Directory.Exists(Path.Combine(folder, "ConfigHistory")))
     End Sub
 
@@ -164,6 +166,47 @@ Public Class StartJobTests
             Assert.Equal("Saved", reloaded.ModelControl.SimulationTitle1)
             Assert.Same(reloaded, DirectCast(field("m_modelControlForm").GetValue(main), frmCO).CurrentAusModProject)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub TerrainProcessingWithBuildingBaseUpdateOpensTheBuildingFormWithTheNewBases()
+        Dim filename = Path.Combine(TempFolder(), "site.xml")
+        Dim project As New AusModProject()
+        project.BuildingInfo.Buildings.Add(New Building With {.BuildingId = "B1"})
+        ProjectFactory.SaveProject(project, filename)
+        Dim shownBase As Object = Nothing
+        WithoutMessageBox(
+            Sub()
+                Using main As New talriRel()
+                    Dim field = Function(name As String) GetType(talriRel).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
+                    field("m_currentProject").SetValue(main, project)
+                    field("m_currentProjectFilename").SetValue(main, filename)
+                    Invoke(main, "RecreateForms")
+                    ' Each dialog the menu opens is answered as it shows: the terrain form updates the
+                    ' base and closes with OK, the building form is read, the next-step prompt closed.
+                    Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+                    AddHandler answer.Tick,
+                        Sub()
+                            For Each form In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList()
+                                If TypeOf form Is frmTerrain Then
+                                    Dim terrain = DirectCast(form, frmTerrain)
+                                    terrain.CurrentAusModProject.BuildingInfo.Buildings(0).Base = 12
+                                    terrain.updateBuildingBaseCheckbox.Checked = True
+                                    terrain.Result = FormResult.Ok
+                                ElseIf TypeOf form Is frmSO_BldInfo Then
+                                    shownBase = Find(Of DataGridView)(form, "GridBuildings").Rows(0).Cells(1).Value
+                                ElseIf Not TypeOf form Is Global.Utilities.MsgBox Then
+                                    Continue For
+                                End If
+                                form.Close()
+                            Next
+                        End Sub
+                    answer.Start()
+                    Invoke(main, "TerrainProcessingToolStripMenuItem_Click")
+                    answer.Stop()
+                End Using
+            End Sub)
+        Assert.Equal(12.0, CDbl(shownBase))
     End Sub
 
     <Fact>

@@ -6,7 +6,7 @@ Public Class ImportTests
             "SO STARTING",
             "   LOCATION STK1 POINT 10 20 5", "   LOCATION AR1 AREAPOLY 0 0 0", "   LOCATION BL1 BLINE 0 0 100 0 2",
             "   SRCPARAM STK1 1.5 30 400 12 2", "   SRCPARAM AR1 0.001 3 3 1.5", "   AREAVERT AR1 0 0 10 0 10 20", "   SRCPARAM BL1 2 15",
-            "   BACKGRND ANNUAL 35", "   SRCGROUP G1 STK1 AR1", "SO FINISHED",
+            "   BACKGRND ANNUAL 35", "   SRCGROUP G1 STK1 AR1", "   SRCGROUP ALL", "SO FINISHED",
             "RE STARTING", "   GRIDCART RG1 STA", "      XYINC -500 11 100 -400 9 100", "   GRIDCART RG1 END", "RE FINISHED",
             "ME STARTING", "   SURFFILE met.sfc", "   PROFFILE met.pfl", "   DAYRANGE 3/1-5/31", "ME FINISHED",
             "OU STARTING", "   PLOTFILE 1 ALL 1ST run_1h.plt", "OU FINISHED")
@@ -20,6 +20,7 @@ Public Class ImportTests
             Assert.Equal(TerrainTypes.Elevated, .TerrainType)
             Assert.Equal(PollutantType.SO2, .Pollutant)
             Assert.Equal(35.0, .BackgroundConstant)
+            Assert.Equal(ModelBackgroudType.Constant, .BackgroundType)
         End With
         Assert.Equal({"STK1", "AR1", "BL1"}, project.Sources.Select(Function(s) s.ID))
         Dim stack = DirectCast(project.Sources(0), PointSource)
@@ -28,7 +29,7 @@ Public Class ImportTests
         Dim bline = DirectCast(project.Sources(2), BLineSource)
         Assert.Equal(SourceTypes.BLine, bline.SourceType)
         Assert.Equal({100.0F, 15.0F}, {CSng(bline.Point2.X), bline.BuildingHeight})
-        Assert.Equal({"STK1", "AR1"}, project.SourceGroups.Single(Function(g) g.GroupNumber = "G1").Sources)
+        Assert.Equal({"STK1", "AR1"}, project.SourceGroups.Single().Sources)
         Assert.Equal(100.0, project.ModelGrids.RegularCartesianGrid.YAxis.Spacing)
         Assert.Equal("met.pfl", project.Metfiles.ProfileFile)
         Assert.True(project.Metfiles.UseDayRanges)
@@ -60,6 +61,7 @@ Public Class ImportTests
         Dim stack = DirectCast(project.Sources.Single, PointSource)
         Assert.Equal({100, 20, 126.85, 2.5}, {stack.Xcoord, stack.Height, stack.Temperature, stack.ConstantEmissionFactor}, New RoundedComparer)
         Assert.Equal(50.0, project.DiscreteReceptors.DiscreteGrids.Single.Axis1)
+        Assert.True(project.DiscreteReceptors.DiscreteGrids.Single.IsActive)
         Assert.Equal(100.0, project.ModelGrids.RegularCartesianGrid.XAxis.Spacing)
     End Sub
 
