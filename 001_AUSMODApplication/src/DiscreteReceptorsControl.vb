@@ -434,14 +434,13 @@ Public Class DiscreteReceptorsControl
 
     ''' <summary>
     ''' Checks if z-flag value is greater than domain flagpole value.
-    ''' This is specifically implemented for Cartesian discrete receptors as it can be easily localized.
     ''' </summary>
     Public Function IsZFlagGreaterThanDomainFlagpole(ByVal grid As DataGridView) As Boolean
         ' With the flagpole option off, or with no rows, this returns True.
         If checkBoxFlagpole.Checked = True Then
             For rowIndex As Integer = 0 To grid.Rows.Count - 1
                 ' At least 1 flagpole value is less than domain's flagpole height--quit checking.
-                If grid.Rows(rowIndex).Cells(5).Value = allCartesianActiveCheckbox.Checked _
+                If grid.Rows(rowIndex).Cells(5).Value = True _
                     And grid.Rows(rowIndex).Cells(4).Value < flagPoleHeightNumeric.Value Then
                     Return False
                 End If

@@ -254,6 +254,7 @@ Public Class frmSGroups
             g.GroupNumber = g.GroupNumber.Replace(" ", "")
         Next
         PopulateGroupsListBox()
+        GroupsListBox.SelectedIndex = m_currentAusModProject.SourceGroups.IndexOf(m_selectedGroup)
 
         If Not AreGroupNamesUnique() Then
             Return

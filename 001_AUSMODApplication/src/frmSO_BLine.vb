@@ -199,8 +199,10 @@ Public Class frmSO_BLine
         MyBase.OnSourceXCoordinateChanged()
 
         ' Update the line source X1 value
-        If Me.LineVertices.Rows.Count = 1 Then
+        If Me.LineVertices.Rows.Count = 1 And Not m_ignoreControlChange Then
+            m_ignoreControlChange = True
             Me.LineVertices.Rows(0).Cells(0).Value = Me.numX.Value
+            m_ignoreControlChange = False
         End If
     End Sub
 
@@ -209,8 +211,10 @@ Public Class frmSO_BLine
         MyBase.OnSourceYCoordinateChanged()
 
         ' Update the line source Y1 value
-        If Me.LineVertices.Rows.Count = 1 Then
+        If Me.LineVertices.Rows.Count = 1 And Not m_ignoreControlChange Then
+            m_ignoreControlChange = True
             Me.LineVertices.Rows(0).Cells(1).Value = Me.numY.Value
+            m_ignoreControlChange = False
         End If
     End Sub
 

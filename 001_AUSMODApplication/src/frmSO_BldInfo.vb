@@ -210,6 +210,7 @@ Partial Public Class frmSO_BldInfo
                     building.Base
                 })
         Next
+        GridBuildings.RefreshEdit()
     End Sub
 
     Private Sub addBuildingButton_Click(sender As Object, e As EventArgs) Handles addBuildingButton.Click

@@ -111,8 +111,19 @@ Public Class EditorJobTests
                     Invoke(form, "ButOK_Click_1")
                     Assert.Equal(FormResult.Ok, form.Result)
                 End Using
+                ' Shown, the vertex grid has a current cell; numX and numY write the first vertex.
                 Using form As New frmSO_Line(project, Path.Combine(folder, "site.xml"))
+                    form.Show()
                     Find(Of NumericUpDown)(form, "numX").Value = 50
+                    Find(Of NumericUpDown)(form, "numY").Value = 20
+                    Invoke(form, "ButOK_Click_1")
+                    Assert.Equal(FormResult.Ok, form.Result)
+                End Using
+                Using form As New frmSO_BLine(project, Path.Combine(folder, "site.xml"))
+                    form.Show()
+                    Invoke(form, "AddSourceButtonClick")
+                    Find(Of NumericUpDown)(form, "numX").Value = 50
+                    Find(Of NumericUpDown)(form, "numY").Value = 20
                     Invoke(form, "ButOK_Click_1")
                     Assert.Equal(FormResult.Ok, form.Result)
                 End Using
@@ -121,7 +132,9 @@ Public Class EditorJobTests
         Assert.Equal({1000.0, 35.0}, {stack.Xcoord, stack.Height})
         Assert.True(stack.VrbEmissionFile)
         Assert.StartsWith("PS01,1000,0,35,1,", File.ReadAllLines(Path.Combine(folder, "PS.DAT"))(1))
-        Assert.Equal({50.0, 50.0, 100.0}, {road.Xcoord, road.Point1.X, road.Point2.X})
+        Assert.Equal({50.0, 50.0, 20.0, 100.0}, {road.Xcoord, road.Point1.X, road.Point1.Y, road.Point2.X})
+        Assert.StartsWith("LS01,50,20,", File.ReadAllLines(Path.Combine(folder, "LS.DAT"))(1))
+        Assert.StartsWith("BLS01,50,20,", File.ReadAllLines(Path.Combine(folder, "BLS.DAT"))(1))
     End Sub
 
     <Fact>
@@ -132,17 +145,48 @@ Public Class EditorJobTests
         WithoutMessageBox(
             Sub()
                 Using form As New frmSGroups(project)
+                    ' Kept open after OK, as when OK refuses a group without sources.
+                    form.Show()
+                    AddHandler form.FormClosing, Sub(sender, e) e.Cancel = True
                     Invoke(form, "addGroupButton_Click")
                     Find(Of ListBox)(form, "AvailableSourcesListBox").SelectedIndex = 1
                     Invoke(form, "btnAddSource_Click")
                     Invoke(form, "btnOK_Click")
                     Assert.Equal(FormResult.Ok, form.Result)
+                    ' OK refills the group list (also when it refuses a group without sources); the
+                    ' name box still renames the group shown.
+                    Dim name = Find(Of TextBox)(form, "grpNameTextBox")
+                    name.Text = name.Text & "A"
                 End Using
             End Sub)
 
         Dim group = project.SourceGroups.Single()
-        Assert.Equal("GP01", group.GroupNumber)
+        Assert.Equal("GP01A", group.GroupNumber)
         Assert.Equal({"PS02"}, group.Sources)
+    End Sub
+
+    <Fact>
+    Public Sub BuildingFormKeepsTheFirstBuildingIdWhenAnotherIsAdded()
+        Dim project As New AusModProject()
+        WithoutMessageBox(
+            Sub()
+                Using form As New frmSO_BldInfo(project, Path.Combine(TempFolder(), "site.xml"))
+                    ' Shown, the grid opens its editor on the ID cell of the first building added.
+                    form.Show()
+                    Invoke(form, "addBuildingButton_Click")
+                    Invoke(form, "addTierButton_Click")
+                    Find(Of DataGridView)(form, "GridTiers").Rows(0).Cells(1).Value = "12"
+                    Invoke(form, "addCornerButton_Click")
+                    Find(Of DataGridView)(form, "GridCorners").Rows(0).Cells(1).Value = "10"
+                    Invoke(form, "addBuildingButton_Click")
+                    ' Disposed with a building selected, the form redraws into its disposed preview.
+                    Find(Of DataGridView)(form, "GridBuildings").ClearSelection()
+                End Using
+            End Sub)
+
+        Assert.Equal({"BLD1", "BLD2"}, project.BuildingInfo.Buildings.Select(Function(b) b.BuildingId))
+        Dim tier = project.BuildingInfo.Buildings(0).Tiers.Single()
+        Assert.Equal({12.0, 10.0}, {tier.Height, tier.Corners.Single().X})
     End Sub
 
     <Fact>
@@ -159,7 +203,15 @@ Public Class EditorJobTests
                         axis.UpdateGridLines()
                     Next
                     Find(Of CheckBox)(form, "regularCartesianGridCheckBox").Checked = True
-                    Find(Of DataGridView)(form, "cartesianGrid").Rows.Add("R1", "250", "-75", "0", "0", True)
+                    Dim cartesian = Find(Of DataGridView)(form, "cartesianGrid")
+                    cartesian.Rows.Add("R1", "250", "-75", "0", "0", True)
+                    ' The Z-flag check reads each row's own Active cell, whatever the all-active box says.
+                    Find(Of CheckBox)(form, "checkBoxFlagpole").Checked = True
+                    Find(Of NumericUpDown)(form, "flagPoleHeightNumeric").Value = 1.5D
+                    Find(Of CheckBox)(form, "allCartesianActiveCheckbox").Checked = False
+                    Assert.False(Find(Of DiscreteReceptorsControl)(form, "DiscreteReceptorsControl").IsZFlagGreaterThanDomainFlagpole(cartesian))
+                    cartesian.Rows(0).Cells(4).Value = "2"
+                    cartesian.Rows.Add("R2", "300", "-75", "0", "0", False)
                     Invoke(form, "ButOK_Click")
                     Assert.Equal(FormResult.Ok, form.Result)
                 End Using
@@ -169,9 +221,9 @@ Public Class EditorJobTests
             Assert.True(.IsEnabled)
             Assert.Equal({0.0, 100.0, 200.0}, .YAxis.ActualGridLines)
         End With
-        Dim receptor = project.DiscreteReceptors.DiscreteGrids.Single()
-        Assert.Equal({250.0, -75.0}, {receptor.Axis1, receptor.Axis2})
-        Assert.Equal({"X,Y,ID", "250,-75,R1"}, File.ReadAllLines(Path.Combine(folder, "DR.DAT")))
+        Dim receptor = project.DiscreteReceptors.DiscreteGrids.First()
+        Assert.Equal({250.0, -75.0, 2.0}, {receptor.Axis1, receptor.Axis2, receptor.ZFlagPole})
+        Assert.Equal({"X,Y,ID", "250,-75,R1", "300,-75,R2"}, File.ReadAllLines(Path.Combine(folder, "DR.DAT")))
     End Sub
 
     <Fact>
