@@ -199,10 +199,8 @@ Public Class frmSO_BLine
         MyBase.OnSourceXCoordinateChanged()
 
         ' Update the line source X1 value
-        If Me.LineVertices.Rows.Count = 1 And Not m_ignoreControlChange Then
-            m_ignoreControlChange = True
+        If Me.LineVertices.Rows.Count = 1 Then
             Me.LineVertices.Rows(0).Cells(0).Value = Me.numX.Value
-            m_ignoreControlChange = False
         End If
     End Sub
 
@@ -211,10 +209,8 @@ Public Class frmSO_BLine
         MyBase.OnSourceYCoordinateChanged()
 
         ' Update the line source Y1 value
-        If Me.LineVertices.Rows.Count = 1 And Not m_ignoreControlChange Then
-            m_ignoreControlChange = True
+        If Me.LineVertices.Rows.Count = 1 Then
             Me.LineVertices.Rows(0).Cells(1).Value = Me.numY.Value
-            m_ignoreControlChange = False
         End If
     End Sub
 

@@ -950,7 +950,12 @@ Public Class frmSO_BaseSource
   ''' <remarks></remarks>
   Private Sub numX_ValueChanged(sender As Object, e As EventArgs) Handles numX.ValueChanged
     SourceCoordinatesChanged = True
+    ' The hook may write the coordinate into other controls; their change events are ignored
+    ' meanwhile, as they are while the controls are populated.
+    If m_ignoreControlChange Then Exit Sub
+    m_ignoreControlChange = True
     Call OnSourceXCoordinateChanged()
+    m_ignoreControlChange = False
   End Sub
 
   ''' <summary>
@@ -961,7 +966,10 @@ Public Class frmSO_BaseSource
   ''' <remarks></remarks>
   Private Sub numY_ValueChanged(sender As Object, e As EventArgs) Handles numY.ValueChanged
     SourceCoordinatesChanged = True
+    If m_ignoreControlChange Then Exit Sub
+    m_ignoreControlChange = True
     Call OnSourceYCoordinateChanged()
+    m_ignoreControlChange = False
   End Sub
 
   Protected Overridable Sub OnSourceXCoordinateChanged()

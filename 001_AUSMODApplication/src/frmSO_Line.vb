@@ -272,10 +272,8 @@ Public Class frmSO_Line
         MyBase.OnSourceXCoordinateChanged()
 
         'Line sources can only have one vertice.
-        If LineVertices.Rows.Count = 1 And Not m_ignoreControlChange Then
-            m_ignoreControlChange = True
+        If LineVertices.Rows.Count = 1 Then
             LineVertices.Rows(0).Cells(0).Value = numX.Value
-            m_ignoreControlChange = False
         End If
     End Sub
 
@@ -283,10 +281,8 @@ Public Class frmSO_Line
         MyBase.OnSourceYCoordinateChanged()
 
         'Line sources can only have one vertice.
-        If LineVertices.Rows.Count = 1 And Not m_ignoreControlChange Then
-            m_ignoreControlChange = True
+        If LineVertices.Rows.Count = 1 Then
             LineVertices.Rows(0).Cells(1).Value = numY.Value
-            m_ignoreControlChange = False
         End If
     End Sub
 
