@@ -232,6 +232,8 @@ Public Class DiscreteReceptorsControl
         Dim newGridId = idPrefix & newRowIndex.ToString
         dataGridView.Rows(newRowIndex - 1).Cells(0).Value = newGridId
         dataGridView.Rows(newRowIndex - 1).Cells(5).Value = True
+        ' The editor may already be open on the ID cell with the empty text it was added with.
+        dataGridView.RefreshEdit()
         dataGridView.ClearSelection()
         dataGridView.Rows(newRowIndex - 1).Selected = True
     End Sub

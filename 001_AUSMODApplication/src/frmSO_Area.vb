@@ -141,6 +141,7 @@ Public Class frmSO_Area
     Private Sub addPointButton_Click(sender As System.Object, e As System.EventArgs) Handles addPointButton.Click
         ' New vertices start at (0, 0), and the count shown is refreshed.
         DGVertices.Rows.Add(New String() {0, 0})
+        DGVertices.RefreshEdit()
         Me.totalVerticesText.Text = DGVertices.Rows.Count
     End Sub
 
@@ -330,7 +331,8 @@ Public Class frmSO_Area
 
     Private Sub DGVertices_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DGVertices.CellValueChanged
         If Not m_ignoreControlChange Then
-            SourceChanged()
+            ' The edit goes into the current source; the grid is not rebuilt inside its own event.
+            UpdateSourceFromControls(m_currentSource)
             AreaSourcePreviewControl.DrawPlot()
         End If
     End Sub

@@ -48,6 +48,7 @@ Public Class frmSO_BLine
             ' Row 0 is the only row read back.
             Me.LineVertices.Rows.Clear()
             Me.LineVertices.Rows.Add(New String() {CStr(.Point1.X), CStr(.Point1.Y), CStr(.Point2.X), CStr(.Point2.Y)})
+            Me.LineVertices.RefreshEdit()
         End With
         LineSourcePreviewControl.SetSelectedSource(source.ID)
         Me.LineSourcePreviewControl.DrawPlot()
@@ -190,7 +191,8 @@ Public Class frmSO_BLine
                 Me.numY.Value = Me.LineVertices.Rows(0).Cells(1).Value
             End If
         End If
-        Me.SourceChanged()
+        ' The edit goes into the current source; the grid is not rebuilt inside its own event.
+        Me.UpdateSourceFromControls(m_currentSource)
         Me.LineSourcePreviewControl.DrawPlot()
     End Sub
 

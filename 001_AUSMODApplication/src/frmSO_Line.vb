@@ -59,6 +59,7 @@ Public Class frmSO_Line
         ' The grid always holds exactly one row, with Point1 in cells 0 and 1 and Point2 in cells
         ' 2 and 3.
         LineVertices.Rows.Add(New String() {CStr(lineSource.Point1.X), CStr(lineSource.Point1.Y), CStr(lineSource.Point2.X), CStr(lineSource.Point2.Y)})
+        LineVertices.RefreshEdit()
         ' Highlight current row/area according to source selected
         LineSourcePreviewControl.SetSelectedSource(lineSource.ID)
 
@@ -260,7 +261,8 @@ Public Class frmSO_Line
                 End If
             End If
 
-            SourceChanged()
+            ' The edit goes into the current source; the grid is not rebuilt inside its own event.
+            UpdateSourceFromControls(m_currentSource)
 
             LineSourcePreviewControl.DrawPlot()
 

@@ -138,6 +138,62 @@ Public Class EditorJobTests
     End Sub
 
     <Fact>
+    Public Sub VertexGridsKeepWhatIsTypedIntoThemAndAddAnotherSource()
+        Dim folder = TempFolder()
+        Dim project As New AusModProject()
+        WithoutMessageBox(
+            Sub()
+                ' "Use the current source for the new one?" is answered No as it shows.
+                Dim answer As New Timer With {.Interval = 100}
+                AddHandler answer.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(f) Not TypeOf f Is frmSO_BaseSource).ToList().ForEach(Sub(f) f.Close())
+                answer.Start()
+                For Each form As frmSO_BaseSource In {New frmSO_Line(project, Path.Combine(folder, "site.xml")), New frmSO_BLine(project, Path.Combine(folder, "site.xml"))}
+                    Using form
+                        form.Show()
+                        Dim grid = Find(Of DataGridView)(form, "LineVertices")
+                        ' A line source needs a width.
+                        Dim add = Sub()
+                                      Invoke(form, "AddSourceButtonClick")
+                                      If TypeOf form Is frmSO_Line Then Find(Of NumericUpDown)(form, "numWidth").Value = 5
+                                  End Sub
+                        add()
+                        TypeCells(grid, 0, 2, "100", "50")
+                        add()
+                        TypeCells(grid, 0, 0, "200", "20", "300", "80")
+                        Invoke(form, "ButOK_Click_1")
+                        Assert.Equal(FormResult.Ok, form.Result)
+                    End Using
+                Next
+                Using form As New frmSO_Area(project, Path.Combine(folder, "site.xml"))
+                    form.Show()
+                    Invoke(form, "AddSourceButtonClick")
+                    Find(Of NumericUpDown)(form, "numX").Value = 100
+                    Find(Of NumericUpDown)(form, "numY").Value = 100
+                    For i = 1 To 3
+                        Invoke(form, "addPointButton_Click")
+                    Next
+                    ' Typed from the second row: leaving the first row commits its editor.
+                    Dim vertices = Find(Of DataGridView)(form, "DGVertices")
+                    TypeCells(vertices, 1, 0, "200", "100")
+                    TypeCells(vertices, 2, 0, "150", "180")
+                    TypeCells(vertices, 0, 0, "100", "100")
+                    Invoke(form, "ButOK_Click_1")
+                    Assert.Equal(FormResult.Ok, form.Result)
+                End Using
+                answer.Stop()
+            End Sub)
+
+        Dim ends = Function(s As Source) If(TypeOf s Is LineSource, {DirectCast(s, LineSource).Point1, DirectCast(s, LineSource).Point2}, {DirectCast(s, BLineSource).Point1, DirectCast(s, BLineSource).Point2})
+        Assert.Equal({"LS01", "LS02", "BLS01", "BLS02", "AS01"}, project.Sources.Select(Function(s) s.ID))
+        For Each pair In {0, 2}
+            Assert.Equal({0.0, 0.0, 100.0, 50.0}, ends(project.Sources(pair)).SelectMany(Function(c) {c.X, c.Y}))
+            Assert.Equal({200.0, 20.0, 300.0, 80.0}, ends(project.Sources(pair + 1)).SelectMany(Function(c) {c.X, c.Y}))
+        Next
+        Assert.StartsWith("BLS02,200,20,", File.ReadAllLines(Path.Combine(folder, "BLS.DAT"))(2))
+        Assert.Equal({100.0, 100.0, 200.0, 100.0, 150.0, 180.0}, DirectCast(project.Sources(4), AreaSource).Vertices.SelectMany(Function(c) {c.X, c.Y}))
+    End Sub
+
+    <Fact>
     Public Sub SourceGroupsFormSavesTheGroupWithItsSources()
         Dim project As New AusModProject()
         project.Sources.Add(New PointSource With {.ID = "PS01"})
@@ -196,6 +252,8 @@ Public Class EditorJobTests
         WithoutMessageBox(
             Sub()
                 Using form As New frmRE_Grids(project, Path.Combine(folder, "site.xml"))
+                    ' Shown, the discrete-receptor grid opens its editor on the ID of the first row added.
+                    form.Show()
                     For Each axisName In {"RegularXAxisControl", "RegularYAxisControl"}
                         Dim axis = Find(Of GridAxisControl)(form, axisName)
                         Find(Of NumericUpDown)(axis, "spacingNumeric").Value = 100
@@ -203,15 +261,20 @@ Public Class EditorJobTests
                         axis.UpdateGridLines()
                     Next
                     Find(Of CheckBox)(form, "regularCartesianGridCheckBox").Checked = True
+                    Find(Of TabControl)(form, "GridTab").SelectedTab = Find(Of TabPage)(form, "DiscreteReceptorsPage")
                     Dim cartesian = Find(Of DataGridView)(form, "cartesianGrid")
-                    cartesian.Rows.Add("R1", "250", "-75", "0", "0", True)
+                    Dim receptors = Find(Of DiscreteReceptorsControl)(form, "DiscreteReceptorsControl")
+                    Invoke(receptors, "butAddCartesian_Click")
+                    Invoke(receptors, "butAddCartesian_Click")
+                    TypeCells(cartesian, 0, 1, "250", "-75")
+                    TypeCells(cartesian, 1, 1, "300", "-75")
                     ' The Z-flag check reads each row's own Active cell, whatever the all-active box says.
                     Find(Of CheckBox)(form, "checkBoxFlagpole").Checked = True
                     Find(Of NumericUpDown)(form, "flagPoleHeightNumeric").Value = 1.5D
                     Find(Of CheckBox)(form, "allCartesianActiveCheckbox").Checked = False
-                    Assert.False(Find(Of DiscreteReceptorsControl)(form, "DiscreteReceptorsControl").IsZFlagGreaterThanDomainFlagpole(cartesian))
+                    Assert.False(receptors.IsZFlagGreaterThanDomainFlagpole(cartesian))
                     cartesian.Rows(0).Cells(4).Value = "2"
-                    cartesian.Rows.Add("R2", "300", "-75", "0", "0", False)
+                    cartesian.Rows(1).Cells(5).Value = False
                     Invoke(form, "ButOK_Click")
                     Assert.Equal(FormResult.Ok, form.Result)
                 End Using
@@ -223,7 +286,7 @@ Public Class EditorJobTests
         End With
         Dim receptor = project.DiscreteReceptors.DiscreteGrids.First()
         Assert.Equal({250.0, -75.0, 2.0}, {receptor.Axis1, receptor.Axis2, receptor.ZFlagPole})
-        Assert.Equal({"X,Y,ID", "250,-75,R1", "300,-75,R2"}, File.ReadAllLines(Path.Combine(folder, "DR.DAT")))
+        Assert.Equal({"X,Y,ID", "250,-75,CDR1", "300,-75,CDR2"}, File.ReadAllLines(Path.Combine(folder, "DR.DAT")))
     End Sub
 
     <Fact>
@@ -252,6 +315,20 @@ Public Class EditorJobTests
             Assert.Equal("ALL_01_2H.PLT", .ExtraPlotFiles.Single().ActualFilename)
             Assert.Equal(2, .ExtraPlotFiles.Single().Rank)
         End With
+    End Sub
+
+    ''' <summary>
+    ''' Types each value into the next cell of the row, each committed as Tab commits it on the way to
+    ''' the next cell, the last as Return commits it.
+    ''' </summary>
+    Private Sub TypeCells(grid As DataGridView, row As Integer, column As Integer, ParamArray values As String())
+        For Each value In values
+            grid.CurrentCell = grid.Rows(row).Cells(column)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = value
+            column += 1
+        Next
+        grid.EndEdit()
     End Sub
 
 End Class
