@@ -183,7 +183,8 @@ Public Class EditorJobTests
                 answer.Stop()
             End Sub)
 
-        Dim ends = Function(s As Source) If(TypeOf s Is LineSource, {DirectCast(s, LineSource).Point1, DirectCast(s, LineSource).Point2}, {DirectCast(s, BLineSource).Point1, DirectCast(s, BLineSource).Point2})
+        ' Line and buoyant-line sources share no type that holds the end points.
+        Dim ends = Function(s As Object) New Coordinate() {s.Point1, s.Point2}
         Assert.Equal({"LS01", "LS02", "BLS01", "BLS02", "AS01"}, project.Sources.Select(Function(s) s.ID))
         For Each pair In {0, 2}
             Assert.Equal({0.0, 0.0, 100.0, 50.0}, ends(project.Sources(pair)).SelectMany(Function(c) {c.X, c.Y}))
