@@ -218,10 +218,10 @@ Public Class AreaSourcePreviewControl
                     iPatch.Add(iBuildingLineSource.Point2.X - iWSin, iBuildingLineSource.Point2.Y + iWCos)
                     iPatch.Add(iBuildingLineSource.Point1.X - iWSin, iBuildingLineSource.Point1.Y + iWCos)
 
-                    iMinX = Math.Min(iMinX, iBuildingLineSource.Point1.X - iWSin)
-                    iMinX = Math.Min(iMinX, iBuildingLineSource.Point2.X - iWSin)
-                    iMaxX = Math.Max(iMaxX, iBuildingLineSource.Point1.X + iWSin)
-                    iMaxX = Math.Max(iMaxX, iBuildingLineSource.Point2.X + iWSin)
+                    iMinX = Math.Min(iMinX, iBuildingLineSource.Point1.X - Math.Abs(iWSin))
+                    iMinX = Math.Min(iMinX, iBuildingLineSource.Point2.X - Math.Abs(iWSin))
+                    iMaxX = Math.Max(iMaxX, iBuildingLineSource.Point1.X + Math.Abs(iWSin))
+                    iMaxX = Math.Max(iMaxX, iBuildingLineSource.Point2.X + Math.Abs(iWSin))
 
                     iMinY = Math.Min(iMinY, iBuildingLineSource.Point1.Y - iWCos)
                     iMinY = Math.Min(iMinY, iBuildingLineSource.Point2.Y - iWCos)
@@ -257,10 +257,12 @@ Public Class AreaSourcePreviewControl
             iSizeX = Math.Max(iSizeX, iSizeY)
             iSizeY = iSizeX
 
-            overviewZedGraph.GraphPane.XAxis.Scale.Min = iMinX - (iSizeX * 0.05)
-            overviewZedGraph.GraphPane.XAxis.Scale.Max = iMaxX + (iSizeX * 0.05)
-            overviewZedGraph.GraphPane.YAxis.Scale.Min = iMinY - (iSizeY * 0.05)
-            overviewZedGraph.GraphPane.YAxis.Scale.Max = iMaxY + (iSizeY * 0.05)
+            If iMinX <= iMaxX Then
+                overviewZedGraph.GraphPane.XAxis.Scale.Min = iMinX - (iSizeX * 0.05)
+                overviewZedGraph.GraphPane.XAxis.Scale.Max = iMaxX + (iSizeX * 0.05)
+                overviewZedGraph.GraphPane.YAxis.Scale.Min = iMinY - (iSizeY * 0.05)
+                overviewZedGraph.GraphPane.YAxis.Scale.Max = iMaxY + (iSizeY * 0.05)
+            End If
 
             ' AxisChange applies the new scale, then Refresh repaints now instead of waiting for
             ' the next paint.
