@@ -145,7 +145,7 @@ Public Class CompDomainForm
         Dim bottomRight As GeoUTMConverter = New GeoUTMConverter
         bottomRight.ToLatLon(CDbl(numCentreX.Value + (numExtentX.Value / 2)), CDbl(numCentreY.Value - (numExtentY.Value / 2)), m_domainInfo.UTMZone, hemisphere)
 
-        Dim filePath As String = m_currentProjectFilename.Replace("xml", "kml")
+        Dim filePath As String = System.IO.Path.ChangeExtension(m_currentProjectFilename, "kml")
 
         ' Latitudes and longitudes must be added in the same corner order so that each pair
         ' describes one corner.
