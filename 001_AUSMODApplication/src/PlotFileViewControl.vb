@@ -41,6 +41,8 @@ Public Class PlotFileViewControl
     Private m_isCountInit As Boolean
     Private m_filename As String
     Private m_useUpdatedLimits As Boolean
+    Private m_pointsRejected As Boolean
+    Private m_contoursFailed As Boolean
 
     Private m_plotPoints As List(Of PlotPoint)
 
@@ -140,6 +142,7 @@ Public Class PlotFileViewControl
         End If
 
         m_filename = plotFile
+        m_plotPoints = Nothing
         m_useUpdatedLimits = False
         m_units = units
 
@@ -170,7 +173,9 @@ Public Class PlotFileViewControl
         ' Copies the pixels on screen within the parent's bounds, since the plot exists only as
         ' drawn pixels.
         Dim bmp As New Bitmap(Me.Parent.Width, Me.Parent.Height)
-        Graphics.FromImage(bmp).CopyFromScreen(Me.Parent.Location, New Point(0, 0), Me.Parent.Size)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.CopyFromScreen(Me.Parent.Location, New Point(0, 0), Me.Parent.Size)
+        End Using
         Clipboard.SetImage(bmp)
         MessageBox.Show("Plot successfully copied", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
@@ -189,6 +194,7 @@ Public Class PlotFileViewControl
         ' them. On rejection, GlnCount and the arrays keep the previous set.
         If plotList.Count >= GlMaxCount Then
             MsgBox("Too many points (" & Trim(Str(GlMaxCount)) & "is max)")
+            m_pointsRejected = True
             Exit Sub
         End If
 
@@ -200,6 +206,7 @@ Public Class PlotFileViewControl
         Next
 
         GlnCount = plotList.Count
+        m_pointsRejected = False
 
     End Sub
 
@@ -301,7 +308,9 @@ L0:
 
     Public Sub FinishThread()
         FinishKrigingThread()
-        DrawContours()
+        If Not m_contoursFailed Then
+            DrawContours()
+        End If
 
     End Sub
 
@@ -316,6 +325,9 @@ L0:
         Dim dXmin As Double, dYmin As Double, dXmax As Double, dYmax As Double
         Dim GIX As Integer
 
+        If m_pointsRejected Then
+            Exit Sub
+        End If
         On Error GoTo L0:
         KrigingSetBlockKriging(1)
 
@@ -493,6 +505,7 @@ L0:
         GldHeight = PictureBox1.Height()
         GldWidth = PictureBox1.Width()
 
+        m_contoursFailed = False
         On Error GoTo L0:
         ' Must run before ContourGridGetMinMax, both below and in FinishKrigingThread, since those
         ' read the grid set here.
@@ -536,12 +549,12 @@ L0:
         ' red 255, green 153, blue 153, and the maximum is black.
         ContourColorScaleSetMinMaxColors(255 + 153 * 256 + 153 * 256 * 256, 0)
         ' The integer result is rounded, not truncated: 11 levels give 255/11 = 23.18, so 23, and
-        ' green falls 255, 232, … 25. From 45 levels the rounded step overshoots (255/45 = 5.67
-        ' gives 6, and 44 × 6 = 264), so Math.Max keeps g at 0 or more. At 510 or more levels the
+        ' green falls 255, 232, … 48. From 45 levels the rounded step overshoots (255/45 = 5.67
+        ' gives 6, and 43 × 6 = 258), so Math.Max keeps g at 0 or more. At 510 or more levels the
         ' step rounds to 0 and every band gets the same colour.
         Dim lStep As Integer = 255 / lCount
         Dim g As Integer
-        For GIX = 0 To lCount - 1
+        For GIX = 0 To lCount - 2
             g = Math.Max(0, 255 - GIX * lStep)
             ContourColorScaleSetColor(GIX, ColorRGB(Color.FromArgb(255, 0, g, 255)))
         Next GIX
@@ -556,7 +569,8 @@ L0:
 
         Exit Sub
 L0:
-        MsgBox("Function ContourCreate is missing")
+        m_contoursFailed = True
+        MsgBox(Err.Description)
     End Sub
 
     'can't investigate this until know max limit for concentration
@@ -674,6 +688,7 @@ L0:
 
             ContourAxisSimpleDraw()
             grf.ReleaseHdc()
+            grf.Dispose()
         End If
     End Sub
 
