@@ -77,7 +77,13 @@ Public Class frmDR_Address
         staticMap.Markers = staticMap.Center
         staticMap.MapType = CStr(mapTypeCombo.SelectedItem)
         staticMap.Sensor = "false"
-        bitMap = Image.FromStream(System.Net.WebRequest.Create(staticMap.ToUri()).GetResponse().GetResponseStream())
+        Using response As System.Net.WebResponse = System.Net.WebRequest.Create(staticMap.ToUri()).GetResponse()
+            Using stream As System.IO.Stream = response.GetResponseStream()
+                Using img As Image = Image.FromStream(stream)
+                    bitMap = New Bitmap(img)
+                End Using
+            End Using
+        End Using
         pictureMap.Image = bitMap
     End Sub
 
