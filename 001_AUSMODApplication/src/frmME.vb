@@ -245,10 +245,12 @@ Public Class frmME
                     ' the surface station number and token 3 as the upper-air number, so the line
                     ' needs at least six tokens.
                     readtextSplit = readtext.Split((" :" & vbTab).ToCharArray, StringSplitOptions.RemoveEmptyEntries)
-                    surfaceStationNumberText.Text = readtextSplit(5)
-                    ' Must follow the surface number. Setting the surface number copies it into
-                    ' the upper-air box, and this replaces it with the value from the file.
-                    upperairStationNumberText.Text = readtextSplit(3)
+                    If readtextSplit.Length > 5 Then
+                        surfaceStationNumberText.Text = readtextSplit(5)
+                        ' Must follow the surface number. Setting the surface number copies it into
+                        ' the upper-air box, and this replaces it with the value from the file.
+                        upperairStationNumberText.Text = readtextSplit(3)
+                    End If
                 End If
 
                 readtext = reader.ReadLine
@@ -257,8 +259,10 @@ Public Class frmME
                     ' The first token of the second line is a two-digit year, for example 7 gives
                     ' 2007. Setting the year numeric also shifts the start and end pickers through
                     ' its ValueChanged handler.
-                    Dim year As Integer = Integer.Parse(readtextSplit(0))
-                    surfaceStationYearNumeric.Value = New Decimal(year + 2000)
+                    Dim year As Integer
+                    If readtextSplit.Length > 0 AndAlso Integer.TryParse(readtextSplit(0), year) Then
+                        surfaceStationYearNumeric.Value = New Decimal(year + 2000)
+                    End If
                 End If
 
             End Using
@@ -285,15 +289,17 @@ Public Class frmME
 
     Private Sub viewSurfaceBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles viewSurfaceBtn.Click
         If System.IO.File.Exists(surfaceFileTextbox.Text) Then
-            Dim surfaceFileViewer As New SurfaceProfileFileViewer(surfaceFileTextbox.Text, SurfaceProfileFileType.SurfaceFile)
-            surfaceFileViewer.ShowDialog()
+            Using surfaceFileViewer As New SurfaceProfileFileViewer(surfaceFileTextbox.Text, SurfaceProfileFileType.SurfaceFile)
+                surfaceFileViewer.ShowDialog()
+            End Using
         End If
     End Sub
 
     Private Sub viewProfileBtn_Click(ByVal sender As Object, ByVal e As EventArgs) Handles viewProfileBtn.Click
         If System.IO.File.Exists(profileFileTextbox.Text) Then
-            Dim profileFileViewer As New SurfaceProfileFileViewer(profileFileTextbox.Text, SurfaceProfileFileType.ProfileFile)
-            profileFileViewer.ShowDialog()
+            Using profileFileViewer As New SurfaceProfileFileViewer(profileFileTextbox.Text, SurfaceProfileFileType.ProfileFile)
+                profileFileViewer.ShowDialog()
+            End Using
         End If
     End Sub
 
@@ -319,7 +325,7 @@ Public Class frmME
     End Sub
 
     Private Sub CopyFileToProjectDirectory(textBox As TextBox)
-        If String.IsNullOrEmpty(textBox.Text) Then
+        If String.IsNullOrEmpty(textBox.Text) OrElse Not IO.File.Exists(textBox.Text) Then
             Return
         End If
         Dim currentProjectDirectory As String = IO.Path.GetDirectoryName(m_currentProjectFilename)
@@ -327,7 +333,7 @@ Public Class frmME
         Dim destinationFile As String = IO.Path.Combine(currentProjectDirectory, surfaceFile)
 
         ' A file already in the project directory is left in place with no copy and no message.
-        If destinationFile <> textBox.Text Then
+        If Not String.Equals(IO.Path.GetFullPath(destinationFile), IO.Path.GetFullPath(textBox.Text), StringComparison.OrdinalIgnoreCase) Then
             If IO.File.Exists(destinationFile) Then
                 If MessageBox.Show(String.Format("{0} already exists. Do you want to override the existing file?", destinationFile), "talriRel", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
                     Return
@@ -344,11 +350,13 @@ Public Class frmME
     End Sub
 
     ''' <summary>
-    ''' Runs on both check and uncheck and only disables the period box. Enabling it is left to
-    ''' chkPeriod_CheckedChanged_1.
+    ''' Runs on both check and uncheck and disables the period box only when checked. Enabling it
+    ''' is left to chkPeriod_CheckedChanged_1.
     ''' </summary>
     Private Sub optRunPeriod_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optRunPeriod.CheckedChanged
-        gBoxPeriod.Enabled = False
+        If optRunPeriod.Checked Then
+            gBoxPeriod.Enabled = False
+        End If
     End Sub
 
     Private Sub chkPeriod_CheckedChanged_1(ByVal sender As Object, ByVal e As EventArgs) Handles chkPeriod.CheckedChanged
@@ -381,20 +389,20 @@ Public Class frmME
 
     ''' <summary>
     ''' Keeps each picker's month and day and swaps in the year. The year must be a valid Date year
-    ''' (1 to 9999), and 29/2 cannot move into a non-leap year.
+    ''' (1 to 9999), and 29/2 becomes 28/2 in a non-leap year.
     ''' </summary>
     Private Sub SetStartEndYear(ByVal year As Decimal)
         Dim startDate As Date = Me.DTPStart.Value
         Dim endDate As Date = Me.DTPEnd.Value
-        Me.DTPStart.Value = New Date(Convert.ToInt32(year), startDate.Month, startDate.Day)
-        Me.DTPEnd.Value = New Date(Convert.ToInt32(year), endDate.Month, endDate.Day)
+        Me.DTPStart.Value = New Date(Convert.ToInt32(year), startDate.Month, Math.Min(startDate.Day, Date.DaysInMonth(Convert.ToInt32(year), startDate.Month)))
+        Me.DTPEnd.Value = New Date(Convert.ToInt32(year), endDate.Month, Math.Min(endDate.Day, Date.DaysInMonth(Convert.ToInt32(year), endDate.Month)))
     End Sub
 
     Private Sub processMetDataBtn_Click(sender As Object, e As EventArgs) Handles processMetDataBtn.Click
         Dim wrProgram As String = "C:\\norvaTec\\norvaTecWindRoses\\norvaTecWindRoses.exe"
 
         If System.IO.File.Exists(wrProgram) Then
-            Process.Start(wrProgram, surfaceFileTextbox.Text)
+            Process.Start(wrProgram, """" & surfaceFileTextbox.Text & """")
         Else
             MessageBox.Show("norvaTecWindRoses is not installed at the expected location: " & wrProgram, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
@@ -517,7 +525,7 @@ Public Class frmME
         'Validate U*
         If System.IO.File.Exists(surfaceFileTextbox.Text) Then
             Using reader As IO.StreamReader = New IO.StreamReader(surfaceFileTextbox.Text)
-                Dim readtext As String = reader.ReadLine
+                Dim readtext As String = If(reader.ReadLine, String.Empty)
                 ' The ADJ_U* keyword is looked for in the first line only. A missing keyword can
                 ' clear the Model Control option if the user agrees. A present keyword always sets
                 ' the option.
@@ -571,8 +579,8 @@ Public Class frmME
                 Dim startDate As Date = m_currentAusModProject.ModelSetup.StartDate
                 Dim endDate As Date = m_currentAusModProject.ModelSetup.EndDate
                 For Each day As DataModel.DayRange In m_currentAusModProject.Metfiles.DayRanges
-                    Dim newStartDate As New Date(startDate.Year, day.StartMonth, day.StartDay)
-                    Dim newEndDate As New Date(endDate.Year, day.EndMonth, day.EndDay)
+                    Dim newStartDate As New Date(startDate.Year, day.StartMonth, Math.Min(day.StartDay, Date.DaysInMonth(startDate.Year, day.StartMonth)))
+                    Dim newEndDate As New Date(endDate.Year, day.EndMonth, Math.Min(day.EndDay, Date.DaysInMonth(endDate.Year, day.EndMonth)))
                     Dim dayRangeText As String = day.StartDay & "/" & day.StartMonth & " - " & day.EndDay & "/" & day.EndMonth
                     If newEndDate < newStartDate Then
                         MessageBox.Show("Start of day range is after the end of day range: " & dayRangeText, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
