@@ -398,6 +398,11 @@ Public Class frmOU
 
             Return False
         End If
+        For Each plotFile As PlotFileSelection In CurrentAusModProject.OutputSpecification.ExtraPlotFiles
+            If Not CheckPlotFileValid(plotFile) Then
+                Return False
+            End If
+        Next
         Return True
     End Function
 
