@@ -36,7 +36,10 @@ Public Class frmPlotFiles
         PopulateListBox()
         ' Grid files are removed on load and written again only when a plot file is selected.
         ' Access or IO errors end the deletion quietly, so files after the first failure remain.
-        DeleteFilesWithExtension(Path.GetDirectoryName(m_currentProjectFilename), "*.GRD")
+        Dim projectDirectory = Path.GetDirectoryName(m_currentProjectFilename)
+        If Not String.IsNullOrEmpty(projectDirectory) Then
+            DeleteFilesWithExtension(projectDirectory, "*.GRD")
+        End If
     End Sub
 
     Private Sub PopulateListBox()
@@ -140,7 +143,7 @@ Public Class frmPlotFiles
             Dim plotFilePath As String = Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), CStr(plotFileListBox.SelectedItem))
             Dim gridFilePath As String = Path.ChangeExtension(plotFilePath, ".GRD")
 
-            If File.Exists(plotFilePath) Then
+            If File.Exists(gridFilePath) Then
                 Try
                     Dim drDatPath As String = Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), "DR.DAT")
                     Dim psDatPath As String = Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), "PS.DAT")
