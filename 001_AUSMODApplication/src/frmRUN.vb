@@ -174,6 +174,7 @@ Public Class frmRUN
         viewResultsDRsBtn.Enabled = False
         ' Reset per run so an earlier abort does not mark this run as aborted.
         m_isAborted = False
+        m_processOutput = New StringBuilder
 
         ' A new token source for each run. The previous one is not reused after Cancel.
         m_cancellationTokenSource = New CancellationTokenSource
@@ -191,7 +192,13 @@ Public Class frmRUN
         ' ContinueWith runs ProcessComplete whenever the task ends: normally, faulted or canceled.
         ' If the token is canceled before the task starts, RunAermod never runs but
         ' ProcessComplete still does.
-        Task.Factory.StartNew(Sub() RunAermod(), m_cancellationToken).ContinueWith(Sub() ProcessComplete())
+        Task.Factory.StartNew(Sub() RunAermod(), m_cancellationToken).ContinueWith(
+            Sub(t)
+                If t.IsFaulted Then
+                    MessageBox.Show("Failed to run AERMOD: " & t.Exception.GetBaseException().Message, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
+                ProcessComplete()
+            End Sub)
 
         ' Cancel is only called from abortButton_Click, so this callback runs synchronously inside
         ' Cancel on the UI thread. That sets m_isAborted before the ProcessComplete call posted by
@@ -434,14 +441,21 @@ Public Class frmRUN
 
         ' Order matters. Killing cmd lets the task finish, but its ProcessComplete cannot run
         ' until this handler returns, and by then Cancel has set m_isAborted.
-        m_cmdProcess.Kill()
+        Try
+            If m_cmdProcess IsNot Nothing Then m_cmdProcess.Kill()
+        Catch ex As InvalidOperationException
+        Catch ex As System.ComponentModel.Win32Exception
+        End Try
         m_cancellationTokenSource.Cancel()
 
-        ' Killing cmd.exe does not kill the aermod child it started, so that process is looked up
-        ' by name and killed separately.
-        Dim aermodProc = Process.GetProcessesByName("aermod").SingleOrDefault
-
-        If aermodProc IsNot Nothing Then aermodProc.Kill()
+        ' Killing cmd.exe does not kill the aermod child it started, so the aermod process running
+        ' from this project's executable path is looked up and killed separately.
+        For Each aermodProc In Process.GetProcessesByName("aermod")
+            Try
+                If String.Equals(aermodProc.MainModule.FileName, m_AermodeExecutablePath, StringComparison.OrdinalIgnoreCase) Then aermodProc.Kill()
+            Catch ex As Exception
+            End Try
+        Next
     End Sub
 
     Private Sub RunAermod()
@@ -478,6 +492,10 @@ Public Class frmRUN
         ' The command line uses fixed names, so the project's .inp is copied to aermod.inp in the
         ' project directory.
         File.Copy(inputFilePath, aermodInputPath, True)
+
+        If m_cancellationToken.IsCancellationRequested Then
+            Return
+        End If
 
         '<Process Definition>
         m_cmdProcess = New Process()
@@ -593,7 +611,7 @@ Public Class frmRUN
         End If
 
         'Cannot refresh text box with high frequency. Once per second should suffice.
-        If DateTime.Now.Subtract(m_lastUpdateTime).Seconds > 1 Then
+        If DateTime.Now.Subtract(m_lastUpdateTime).TotalSeconds > 1 Then
             ' Lines that arrive between refreshes stay in the buffer. ProcessComplete writes the
             ' full text at the end.
             m_lastUpdateTime = DateTime.Now
@@ -621,6 +639,7 @@ Public Class frmRUN
         ofdPLT.Filter = "Top100 files (*.rnk)|*.rnk|All files (*.*)|*.*"
         ofdPLT.FilterIndex = 0
         ofdPLT.InitialDirectory = Path.GetDirectoryName(m_currentProjectFilename)
+        ofdPLT.RestoreDirectory = True
 
         If ofdPLT.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             Process.Start("notepad.exe", ofdPLT.FileName)
