@@ -135,7 +135,17 @@ Public Class frmRUNAermap
         ' early, faulted or cancelled. It runs on a pool thread, so ProcessComplete marshals
         ' itself to the UI thread.
         Task.Factory.StartNew(Sub() RunAermap(), m_cancellationToken).ContinueWith(
-            Sub() ProcessComplete()
+            Sub(t)
+                If t.IsFaulted Then
+                    Me.BeginInvoke(New Action(Sub()
+                                                  If m_processOutput Is Nothing Then
+                                                      m_processOutput = New System.Text.StringBuilder
+                                                  End If
+                                                  m_processOutput.AppendLine(t.Exception.GetBaseException().Message)
+                                              End Sub))
+                End If
+                ProcessComplete()
+            End Sub
         )
         ' Cancel calls this callback synchronously on the thread that cancels, which is the UI
         ' thread in abortButton_Click.
@@ -194,6 +204,10 @@ Public Class frmRUNAermap
             Exit Sub
         End If
 
+        If m_cancellationToken.IsCancellationRequested Then
+            Exit Sub
+        End If
+
         m_cmdProcess = New Process
         m_cmdProcess.StartInfo.FileName = "cmd.exe"
         m_cmdProcess.StartInfo.WorkingDirectory = Path.GetDirectoryName(m_currentProjectFilename)
@@ -205,8 +219,10 @@ Public Class frmRUNAermap
 
         m_processOutput = New System.Text.StringBuilder
         AddHandler m_cmdProcess.OutputDataReceived, AddressOf OnOutputDataReceived
+        AddHandler m_cmdProcess.ErrorDataReceived, AddressOf OnOutputDataReceived
         m_cmdProcess.Start()
         m_cmdProcess.BeginOutputReadLine()
+        m_cmdProcess.BeginErrorReadLine()
 
         Dim aswWriter As StreamWriter = m_cmdProcess.StandardInput
         Dim commandLine As String = String.Format("{0} {1}", Path.GetFileName(aermapSourcePath), AermapInputFilename)
@@ -286,18 +302,22 @@ Public Class frmRUNAermap
             End If
 
         Else
-            ' An aborted run shows no failure box and leaves IsTerrainProcessingSuccess as it was.
+            ' An aborted run shows no failure box.
             If Not m_isAborted Then
                 MessageBox.Show("AERMAP has failed. View output for details.", "talriRel",
                                MessageBoxButtons.OK, MessageBoxIcon.Error)
-                IsTerrainProcessingSuccess = False
             End If
+            IsTerrainProcessingSuccess = False
         End If
 
         'Delete DEM files
         Dim projectDirectory As String = Path.GetDirectoryName(m_currentProjectFilename)
-        ' DEM files are removed after every completion, including failure and abort.
-        DeleteFilesWithExtension(projectDirectory, "*.DEM")
+        Dim dataFolder As String = m_currentAusModProject.TerrainInfo.DataFolder
+        ' DEM files are removed after every completion, including failure and abort, unless the
+        ' data folder is the project folder and they are the originals.
+        If Not Directory.Exists(dataFolder) OrElse Not String.Equals(Path.GetFullPath(dataFolder).TrimEnd(Path.DirectorySeparatorChar), Path.GetFullPath(projectDirectory).TrimEnd(Path.DirectorySeparatorChar), StringComparison.OrdinalIgnoreCase) Then
+            DeleteFilesWithExtension(projectDirectory, "*.DEM")
+        End If
     End Sub
 
     Private Sub CancelNotification()
@@ -310,7 +330,11 @@ Public Class frmRUNAermap
     Private Sub abortButton_Click(sender As Object, e As EventArgs) Handles abortButton.Click
         Try
             'Added so admin does not need to open the Task Manager
-            m_cmdProcess.Kill()
+            Try
+                m_cmdProcess.Kill()
+            Catch ex As Exception
+
+            End Try
             m_cancellationTokenSource.Cancel()
             ' Kills only when exactly one process named aermap exists. With two or more,
             ' SingleOrDefault throws into the empty Catch.
@@ -374,9 +398,9 @@ Public Class frmRUNAermap
     End Sub
 
     Private Sub btnViewTerrain_Click(sender As Object, e As EventArgs) Handles btnViewTerrain.Click
-        ' Every "xml" in the path is replaced, case-sensitively; for example, C:\proj\site.xml
+        ' Only the file extension is replaced; for example, C:\proj\site.xml
         ' becomes C:\proj\site.REL.
-        Dim terrainFilePath As String = m_currentProjectFilename.Replace("xml", "REL")
+        Dim terrainFilePath As String = Path.ChangeExtension(m_currentProjectFilename, "REL")
         If Not File.Exists(terrainFilePath) Then
             MessageBox.Show("Unable to find terrain file: " & terrainFilePath, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
@@ -389,7 +413,7 @@ Public Class frmRUNAermap
         End If
 
         ' The grid file goes beside the project, for example C:\proj\site.GRD.
-        Dim gridFileName As String = m_currentProjectFilename.Replace("xml", "GRD")
+        Dim gridFileName As String = Path.ChangeExtension(m_currentProjectFilename, "GRD")
         GridFileWriter.WriteGridFile(plotPoints, gridFileName)
 
         Dim viewTerrainForm As New frmViewTerrain(plotPoints, terrainFilePath, m_currentAusModProject.ModelControl.GetConcentrationUnitString)
@@ -397,7 +421,7 @@ Public Class frmRUNAermap
     End Sub
 
     Private Sub btnViewReceptorFile_Click(sender As Object, e As EventArgs) Handles btnViewReceptorFile.Click
-        Dim receptorFilePath As String = m_currentProjectFilename.Replace("xml", "REL")
+        Dim receptorFilePath As String = Path.ChangeExtension(m_currentProjectFilename, "REL")
         If File.Exists(receptorFilePath) Then
             Process.Start("notepad.exe", receptorFilePath)
         End If
