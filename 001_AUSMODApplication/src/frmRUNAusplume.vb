@@ -18,6 +18,7 @@ Public Class frmRUNAusplume
     Dim m_cancellationTokenSource As CancellationTokenSource
     Dim m_cmdProcess As Process
     Dim m_isAborted As Boolean
+    Dim m_runError As String
     ''' <summary>
     ''' Shared by all instances of the form. RunAusplume replaces it at the start of each run.
     ''' </summary>
@@ -143,6 +144,7 @@ Public Class frmRUNAusplume
         ButOK.Enabled = False
         loadMetfileBtn.Enabled = False
         m_isAborted = False
+        m_runError = Nothing
 
         m_cancellationTokenSource = New CancellationTokenSource
         m_cancellationToken = m_cancellationTokenSource.Token
@@ -152,7 +154,9 @@ Public Class frmRUNAusplume
         Task.Factory.StartNew(Sub()
                                   RunAusplume()
                               End Sub, m_cancellationToken).ContinueWith(Sub(task)
-
+                                                                             If task.IsFaulted Then
+                                                                                 m_runError = task.Exception.GetBaseException().Message
+                                                                             End If
                                                                              ProcessComplete()
                                                                          End Sub)
         ' Cancel runs this callback on the calling thread, which here is the UI thread of
@@ -176,8 +180,8 @@ Public Class frmRUNAusplume
             Exit Sub
         End If
 
-        ' The error log is the only failure signal. RunAusplume deletes it before each run, so an
-        ' old log is not reported again.
+        ' The error log, an abort or an error recorded by the run signals failure. RunAusplume
+        ' deletes the log before each run, so an old log is not reported again.
         Dim errorFilename = Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), AusplumeErrorFile)
 
         If File.Exists(errorFilename) Then
@@ -185,6 +189,11 @@ Public Class frmRUNAusplume
             Using errorReader = New StreamReader(errorFilename)
                 m_processOutput.AppendLine(errorReader.ReadToEnd())
             End Using
+        ElseIf m_isAborted Then
+            m_processOutput.AppendLine("Running AUSPLUME has been aborted.")
+        ElseIf m_runError IsNot Nothing Then
+            m_processOutput.AppendLine("Error running AUSPLUME.")
+            m_processOutput.AppendLine(m_runError)
         Else
             m_processOutput.AppendLine("AUSPLUME has completed successfully.")
         End If
@@ -202,7 +211,11 @@ Public Class frmRUNAusplume
 
     Private Sub abortButton_Click(sender As Object, e As EventArgs) Handles abortButton.Click
         ' Aborts the running of AUSPLUME
-        m_cmdProcess.Kill()
+        Try
+            If m_cmdProcess IsNot Nothing Then m_cmdProcess.Kill()
+        Catch ex As InvalidOperationException
+            ' The shell has already exited or been closed.
+        End Try
         m_cancellationTokenSource.Cancel()
 
         ' SingleOrDefault throws if more than one LaunchAusplume process is running.
@@ -218,11 +231,13 @@ Public Class frmRUNAusplume
         Dim configFilename = m_currentProjectFilename.Replace(".xml", ".cfg")
         If Not File.Exists(configFilename) Then
             MessageBox.Show("Unable to find config file: " & configFilename, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            m_runError = "Unable to find config file: " & configFilename
             Exit Sub
         End If
         Dim metfileFilename = metFileTextbox.Text
         If Not File.Exists(metfileFilename) Then
             MessageBox.Show("Unable to find Meteorological file: " & metfileFilename, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            m_runError = "Unable to find Meteorological file: " & metfileFilename
             Exit Sub
         End If
 
