@@ -99,6 +99,7 @@ Public Class frmSGroups
         SelectedSourcesListBox.Items.Clear()
 
         If m_selectedGroup IsNot Nothing Then
+            SaveSelectedSourceGroup()
             For Each source As String In m_selectedGroup.Sources
                 SelectedSourcesListBox.Items.Add(source)
             Next
@@ -129,7 +130,6 @@ Public Class frmSGroups
         ' if the model background is included, add the background to each group
         If (m_currentAusModProject.ModelControl.BackgroundType <> 0) Then
             newGroup.IsBackground = True
-            backgroundChkBox.Checked = True
         End If
 
         PopulateGroupsListBox()
