@@ -124,10 +124,12 @@ Public Class frmSO_BldInfoOverview
         xLength = maxLength
         yLength = maxLength
 
-        Me.overviewZedGraph.GraphPane.XAxis.Scale.Min = minXCoord - (xLength * 0.05)
-        Me.overviewZedGraph.GraphPane.XAxis.Scale.Max = maxXCoord + (xLength * 0.05)
-        Me.overviewZedGraph.GraphPane.YAxis.Scale.Min = minYCoord - (yLength * 0.05)
-        Me.overviewZedGraph.GraphPane.YAxis.Scale.Max = maxYCoord + (yLength * 0.05)
+        If minXCoord <= maxXCoord Then
+            Me.overviewZedGraph.GraphPane.XAxis.Scale.Min = minXCoord - (xLength * 0.05)
+            Me.overviewZedGraph.GraphPane.XAxis.Scale.Max = maxXCoord + (xLength * 0.05)
+            Me.overviewZedGraph.GraphPane.YAxis.Scale.Min = minYCoord - (yLength * 0.05)
+            Me.overviewZedGraph.GraphPane.YAxis.Scale.Max = maxYCoord + (yLength * 0.05)
+        End If
 
         'Reset view
         Me.overviewZedGraph.AxisChange()
