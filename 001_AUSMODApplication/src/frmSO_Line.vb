@@ -224,7 +224,7 @@ Public Class frmSO_Line
 
         Dim writer As New IO.StreamWriter(file)
 
-        writer.WriteLine("ID,Easting,Northing,Line Height,Line Width,Vertical Spread,Constant Emission Factor,X1,Y1,X2,Y2")
+        writer.WriteLine("ID,Easting,Northing,X2,Y2,Line Height,Line Width,Constant Emission Factor")
 
         For Each src In (From src1 As Source In CurrentAusModProject.Sources
                          Where src1.SourceType = SourceTypes.Line)
