@@ -151,8 +151,8 @@ Public Class frmStart
             m_currentProject = AusplumeConfigReader.ReadAusplumeFile(openFileDialogue.FileName)
 
             'automatically save project as an xml file with the same name
-            Dim cfgFile As String = openFileDialogue.FileName.Replace(".cfg", ".xml")
-            cfgFile = cfgFile.Replace(".CFG", ".xml")
+            Dim cfgFile As String = openFileDialogue.FileName
+            cfgFile = Path.ChangeExtension(cfgFile, ".xml")
             ProjectFactory.SaveProject(m_currentProject, cfgFile)
 
             'populate
@@ -187,8 +187,8 @@ Public Class frmStart
             m_currentProject = GenericAermodReader.ReadGenericAermodFile(openFileDialogue.FileName)
 
             'automatically save project as an xml file with the same name
-            Dim cfgFile As String = openFileDialogue.FileName.Replace(".inp", "_imported.xml")
-            cfgFile = cfgFile.Replace(".INP", "_imported.xml")
+            Dim cfgFile As String = Path.GetFileNameWithoutExtension(openFileDialogue.FileName) & "_imported.xml"
+            cfgFile = Path.Combine(Path.GetDirectoryName(openFileDialogue.FileName), cfgFile)
             ProjectFactory.SaveProject(m_currentProject, cfgFile)
 
             'populate
@@ -256,6 +256,11 @@ Public Class frmStart
         If (newModelButton.Checked) Then
             Me.m_currentProject = New AusModProject
             m_currentProject.ShowDomainFormOnStart = True
+        End If
+
+        If (m_currentProject Is Nothing) Then
+            MessageBox.Show("Please load a project file first", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
         End If
 
         ' save project file
