@@ -115,6 +115,8 @@ Public Class frmTerrain
                 rbtnMultiple.Checked = True
             ElseIf terrainInfo.DataFileType = DataFileTypes.UserSpecified Then
                 rbtnUserSpecified.Checked = True
+            ElseIf terrainInfo.DataFileType = DataFileTypes.ProcessedFile Then
+                rbtnProcessedFile.Checked = True
             End If
             dataFolderText.Text = terrainInfo.DataFolder
             userDateFileText.Text = terrainInfo.UserDataFile
@@ -313,7 +315,14 @@ Public Class frmTerrain
         map.Sensor = "false"
         ' The download is synchronous, so the form is blocked until the image arrives. Every
         ' handler that refreshes the map pays this cost.
-        Dim mapImage As Image = Image.FromStream(WebRequest.Create(map.ToUri()).GetResponse().GetResponseStream())
+        Dim mapImage As Image
+        Using response As WebResponse = WebRequest.Create(map.ToUri()).GetResponse()
+            Using responseStream As Stream = response.GetResponseStream()
+                Using downloaded As Image = Image.FromStream(responseStream)
+                    mapImage = New Bitmap(downloaded)
+                End Using
+            End Using
+        End Using
 
         If m_isDomainForm Then
             pictureMapLarge.Image = mapImage
@@ -610,11 +619,19 @@ Public Class frmTerrain
 
     Private Sub zoomSlider_ValueChanged(ByVal sender As Object _
         , ByVal e As System.EventArgs) Handles zoomSlider.ValueChanged
-        If Not m_currentLocation Is Nothing Then UpdateMap(m_currentLocation)
+        Try
+            If Not m_currentLocation Is Nothing Then UpdateMap(m_currentLocation)
+        Catch ex As WebException
+            ' The map service could not be reached, so the previous map stays.
+        End Try
     End Sub
 
     Private Sub mapTypeCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mapTypeCombo.SelectedIndexChanged
-        If Not m_currentLocation Is Nothing Then UpdateMap(m_currentLocation)
+        Try
+            If Not m_currentLocation Is Nothing Then UpdateMap(m_currentLocation)
+        Catch ex As WebException
+            ' The map service could not be reached, so the previous map stays.
+        End Try
     End Sub
 
     Private Sub numLongitude_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numLongitude.ValueChanged
@@ -641,7 +658,11 @@ Public Class frmTerrain
             m_currentLocation.Longitude = numLongitude.Value
             If rbtnSouth.Checked Then m_currentLocation.Latitude = -m_currentLocation.Latitude
             If rbtnWest.Checked Then m_currentLocation.Longitude = -m_currentLocation.Longitude
-            UpdateMap(m_currentLocation)
+            Try
+                UpdateMap(m_currentLocation)
+            Catch ex As WebException
+                ' The map service could not be reached, so the previous map stays.
+            End Try
         End If
     End Sub
 
@@ -690,7 +711,7 @@ Public Class frmTerrain
 
     Private Sub browseDataFileBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles browseDataFileBtn.Click
         Dim fd As OpenFileDialog = New OpenFileDialog()
-        fd.InitialDirectory = Path.GetDirectoryName(dataFolderText.Text)
+        fd.InitialDirectory = dataFolderText.Text
         fd.Filter = "DEM files (*.DEM)|*.DEM"
         fd.FilterIndex = 0
         If fd.ShowDialog() = Windows.Forms.DialogResult.OK Then
