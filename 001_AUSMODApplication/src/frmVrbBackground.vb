@@ -126,9 +126,9 @@ Public Class frmVrbBackground
             ' C:\Proj\hourly.bgr.
             Dim backgroundFileName As String = System.IO.Path.GetFileName(textVariableBackgroundFile.Text)
             Dim currentDirectoryFilename As String = System.IO.Path.Combine(projectDirectory, backgroundFileName)
-            ' The comparison is exact and case-sensitive, so only an identical path string skips
+            ' The comparison ignores letter case, so a path that matches apart from case skips
             ' the copy.
-            If Not String.Equals(currentDirectoryFilename, textVariableBackgroundFile.Text) Then
+            If Not String.Equals(currentDirectoryFilename, textVariableBackgroundFile.Text, StringComparison.OrdinalIgnoreCase) Then
                 ' Overwrite is on, so a same-named file already in the project folder is replaced.
                 File.Copy(textVariableBackgroundFile.Text, currentDirectoryFilename, True)
             End If
