@@ -78,9 +78,9 @@ Public Class frmVrbE
             Dim emissionFilename = IO.Path.GetFileName(textVariableEmissionFile.Text)
             Dim destinationFilename As String = IO.Path.Combine(currentProjectFolder, emissionFilename)
 
-            ' When the chosen file already sits in the project folder under the same exact path,
+            ' When the chosen file already sits in the project folder under the same full path (letter case ignored),
             ' no copy is made. Otherwise any same-named file in the project folder is overwritten.
-            If Not String.Equals(destinationFilename, textVariableEmissionFile.Text) Then
+            If Not String.Equals(IO.Path.GetFullPath(destinationFilename), IO.Path.GetFullPath(textVariableEmissionFile.Text), StringComparison.OrdinalIgnoreCase) Then
                 ' Copy the file to the current project folder before updating the filename
                 IO.File.Copy(textVariableEmissionFile.Text, destinationFilename, True)
             End If
