@@ -214,7 +214,7 @@ Partial Public Class talriRel
     End Sub
 
     Private Sub NorvaTecMapToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NorvaTecMapToolStripMenuItem.Click
-        Dim exePath As String = "E:\\Projects\\DevUser\\norvaTecMap\\Deploy\\Debug\\norvaTecMap.exe"
+        Dim exePath As String = "C:\\norvaTec\\norvaTecMap\\norvaTecMap.exe"
         ' The first argument is the project's folder and base name plus the map suffix and .xml,
         ' wrapped in quotes so spaces in the path survive. For example, C:\Work\Site.ext becomes
         ' C:\Work\Site_ followed by that suffix.
@@ -255,6 +255,7 @@ Partial Public Class talriRel
     Private Sub PlotTerrainToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlotTerrainToolStripMenuItem.Click
         Dim m_viewPlotFilesForm = New frmPlotTerrain()
         m_viewPlotFilesForm.ShowDialog()
+        m_viewPlotFilesForm.Dispose()
 
     End Sub
 
