@@ -24,10 +24,10 @@ Public Class GridFileWriter
             Dim concMin As Double = cartesianReceptors.Min(Function(s) s.Concentration)
             Dim concMax As Double = cartesianReceptors.Max(Function(s) s.Concentration)
 
-            ' Example: xMin 0, xMax 1000, numX 11 gives xStep 100. CInt rounds the step to a whole
-            ' number.
-            Dim xStep As Integer = CInt((xMax - xMin) / (numX - 1))
-            Dim yStep As Integer = CInt((yMax - yMin) / (numY - 1))
+            ' Example: xMin 0, xMax 1000, numX 11 gives xStep 100. A single column or row
+            ' gives a step of 0.
+            Dim xStep As Double = If(numX > 1, (xMax - xMin) / (numX - 1), 0)
+            Dim yStep As Double = If(numY > 1, (yMax - yMin) / (numY - 1), 0)
 
             ' Header order is fixed: the DSAA tag, node counts, x range, y range, then
             ' concentration range.
@@ -44,7 +44,7 @@ Public Class GridFileWriter
                 For currentX As Integer = 0 To numX - 1
 
                     Dim currentXLoc As Double = xMin + (xStep * currentX)
-                    ' The tolerance of 1 absorbs the rounding of the step. An unmatched node
+                    ' The tolerance of 1 absorbs small coordinate differences. An unmatched node
                     ' writes the default concentration of 0.
                     Dim point As PlotPoint = cartesianReceptors.FirstOrDefault(Function(s) Math.Abs(s.X -
                                         currentXLoc) < 1 And Math.Abs(s.Y - currentYLoc) < 1) ' rounding error
