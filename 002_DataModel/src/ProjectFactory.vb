@@ -9,10 +9,10 @@ Public Class ProjectFactory
     ''' </summary>
     Public Shared Function SaveProject(project As AusModProject, filename As String) As Boolean
         Try
-            Dim s As New StreamWriter(filename)
-            Dim serializer As New XmlSerializer(project.GetType)
-            serializer.Serialize(s, project)
-            s.Close()
+            Using s As New StreamWriter(filename)
+                Dim serializer As New XmlSerializer(project.GetType)
+                serializer.Serialize(s, project)
+            End Using
         Catch ex As Exception
             MessageBox.Show("Error saving project: " & ex.Message, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
@@ -26,10 +26,11 @@ Public Class ProjectFactory
     ''' </summary>
     Public Shared Function LoadProject(filename As String) As AusModProject
         Try
-            Dim s As New StreamReader(filename)
-            Dim serializer As New XmlSerializer(GetType(AusModProject))
-            Dim obj = serializer.Deserialize(s)
-            s.Close()
+            Dim obj As Object
+            Using s As New StreamReader(filename)
+                Dim serializer As New XmlSerializer(GetType(AusModProject))
+                obj = serializer.Deserialize(s)
+            End Using
 
             Dim project = DirectCast(obj, AusModProject)
 
