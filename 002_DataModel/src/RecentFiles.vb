@@ -41,11 +41,11 @@ Public Class RecentFileFactory
     Private Shared Function LoadRecentFileList() As RecentFileList
         If File.Exists(RecentFilesFilename) Then
             Try
-                Dim s As New StreamReader(GetRecentFilesFilename)
-                Dim serializer As New XmlSerializer(GetType(RecentFileList))
-                Dim o = serializer.Deserialize(s)
-                s.Close()
-                Return DirectCast(o, RecentFileList)
+                Using s As New StreamReader(GetRecentFilesFilename)
+                    Dim serializer As New XmlSerializer(GetType(RecentFileList))
+                    Dim o = serializer.Deserialize(s)
+                    Return DirectCast(o, RecentFileList)
+                End Using
             Catch ex As Exception
                 ' Do nothing
             End Try
