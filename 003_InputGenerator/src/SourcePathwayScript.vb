@@ -281,7 +281,7 @@ Public Class SourcePathwayScript
         For Each group In sourceGroups
             sourceScript.AddIndent().AddKeyword("SRCGROUP").AddKeyword(group.GroupNumber)
             For Each s In group.Sources
-                sourceScript.AddKeyword(s)
+                sourceScript.AddKeyword(s.Replace(" ", ""))
             Next
             ' BACKGROUND is added to a group only when a background is defined and the group is
             ' flagged for it.
@@ -317,7 +317,7 @@ Public Class SourcePathwayScript
         ' With countPerLine 6, indexes 0, 6 and 12 start an EMISFACT line and indexes 5, 11 and 17
         ' close one. The caller passes indexes starting at 0 for each run of values.
         If index Mod countPerLine = 0 Then
-            script.AddIndent.AddKeyword("EMISFACT").AddKeyword(sourceId)
+            script.AddIndent.AddKeyword("EMISFACT").AddKeyword(sourceId.Replace(" ", ""))
             script.AddKeyword(keyword)
         End If
         script.AddKeyword(factor.ToString("0.00000"))
