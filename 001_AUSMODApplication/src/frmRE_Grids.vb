@@ -823,7 +823,7 @@ Public Class frmRE_Grids
         Dim gP4 As New GeoUTMConverter
         gP4.ToLatLon(centreX + extentX / 2, centreY - extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, h)
 
-        Dim baseKMLFilename As String = m_currentProjectFilename.Replace("xml", "kml")
+        Dim baseKMLFilename As String = ChangeExtension(m_currentProjectFilename, "kml")
 
         Dim gridNetworkLatList As New List(Of Double)
         gridNetworkLatList.Add(gP1.Latitude)

@@ -941,8 +941,7 @@ Partial Public Class frmSO_BldInfo
     Delegate Sub ImportBuildingsDelegate(ByVal filename As String)
 
     Private Sub linkGoogleEarth_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkGoogleEarth.LinkClicked
-        ' Replace changes every occurrence of "xml" in the path, folders included, and is
-        ' case-sensitive. Example: "C:\proj\site.xml" becomes "C:\proj\site.kml".
-        GoogleEarthInterface.OpenBuildingsInGoogleEarch(m_currentProjectFilename.Replace("xml", "kml"), m_currentAusModProject)
+        ' Only the extension changes. Example: "C:\proj\site.xml" becomes "C:\proj\site.kml".
+        GoogleEarthInterface.OpenBuildingsInGoogleEarch(Path.ChangeExtension(m_currentProjectFilename, "kml"), m_currentAusModProject)
     End Sub
 End Class

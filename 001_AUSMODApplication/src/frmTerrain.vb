@@ -823,7 +823,7 @@ Public Class frmTerrain
     ' Open model in google earth
     Private Sub linkGoogleEarth_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkGoogleEarth.LinkClicked
         ' ensure model saved to disk before loading
-        Dim outFile As String = m_currentProjectFilename.Replace("xml", "kml")
+        Dim outFile As String = Path.ChangeExtension(m_currentProjectFilename, "kml")
         ' Latitude and longitude are written to the domain only in domain mode. In the terrain
         ' form, the model's stored values are passed on.
         UpdateModelFromFields()
@@ -833,7 +833,7 @@ Public Class frmTerrain
 
     Private Sub UpdatePointSourceHeights(updateBaseAnemometerElevation As Boolean)
         ' read SOU file
-        Dim fileName = m_currentProjectFilename.Replace("xml", "SOU")
+        Dim fileName = Path.ChangeExtension(m_currentProjectFilename, "SOU")
         If File.Exists(fileName) Then
             Dim sourceTerrain = DataModel.SouReader.ReadSouOutput(fileName)
             For Each s In sourceTerrain
@@ -862,7 +862,7 @@ Public Class frmTerrain
 
     Private Sub UpdateBuildingBaseHeight()
         ' read SOU file
-        Dim fileName = m_currentProjectFilename.Replace("xml", "SOU")
+        Dim fileName = Path.ChangeExtension(m_currentProjectFilename, "SOU")
         If File.Exists(fileName) Then
             Dim souFile = DataModel.SouReader.ReadSouOutput(fileName)
             If souFile.Count > 0 Then ' There is at least one building
@@ -879,7 +879,7 @@ Public Class frmTerrain
 
     Private Sub UpdateDiscreteReceptors()
         ' read rel file
-        Dim fileName = m_currentProjectFilename.Replace("xml", "REL")
+        Dim fileName = Path.ChangeExtension(m_currentProjectFilename, "REL")
         If File.Exists(fileName) Then
             Dim receptors = DataModel.TerrainFileReader.ReadDiscreteReceptors(fileName)
             ' update terrain height
