@@ -55,7 +55,7 @@ Public Class frmNoxConversion
             End If
             Dim projectDirectory As String = Path.GetDirectoryName(m_currentProjectFilename)
             Dim currentDirectoryFilename As String = Path.Combine(projectDirectory, Path.GetFileName(textOzoneFile.Text))
-            If Not String.Equals(currentDirectoryFilename, textOzoneFile.Text) Then
+            If Not String.Equals(currentDirectoryFilename, textOzoneFile.Text, StringComparison.OrdinalIgnoreCase) Then
                 File.Copy(textOzoneFile.Text, currentDirectoryFilename, True)
             End If
             m_info.HourlyVaryingFile = currentDirectoryFilename

@@ -187,7 +187,7 @@ Public Class frmRUNAermap
                 If File.Exists(sourcePath) Then
                     ' This skips the copy when the data folder is the project folder, because
                     ' copying a file onto itself throws.
-                    If sourcePath <> destinationPath Then
+                    If Not String.Equals(sourcePath, destinationPath, StringComparison.OrdinalIgnoreCase) Then
                         File.Copy(sourcePath, destinationPath, True)
                     End If
                 Else

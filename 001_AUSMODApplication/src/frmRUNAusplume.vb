@@ -83,7 +83,7 @@ Public Class frmRUNAusplume
         Dim filename = Path.GetFileName(textBox.Text)
         Dim newFilename = Path.Combine(projectDirectory, filename)
         ' Skips copying when the selected file already sits in the project directory.
-        If (newFilename <> textBox.Text) Then
+        If Not String.Equals(Path.GetFullPath(newFilename), Path.GetFullPath(textBox.Text), StringComparison.OrdinalIgnoreCase) Then
             If File.Exists(newFilename) Then
                 If MessageBox.Show(String.Format("{0} already exists. Do you want to override the existing file?", newFilename),
                                    "talriRel", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then

@@ -735,7 +735,7 @@ Public Class frmTerrain
                 ' folder. It overwrites any existing file of that name.
                 Dim newFileName As String = Path.GetFileNameWithoutExtension(m_currentProjectFilename) & ".REL"
                 Dim newFilePath As String = Path.Combine(newFolder, newFileName)
-                If Not String.Equals(newFilePath, fd.FileName) Then
+                If Not String.Equals(newFilePath, fd.FileName, StringComparison.OrdinalIgnoreCase) Then
                     System.IO.File.Copy(fd.FileName, newFilePath, True)
                 End If
                 'update UI
