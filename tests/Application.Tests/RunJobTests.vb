@@ -202,8 +202,9 @@ Public Class RunJobTests
         project.BuildingInfo.Buildings.Add(New Building With {.BuildingId = "B1"})
         Dim terrain = project.TerrainInfo
         terrain.DataFileType = DataFileTypes.UserSpecified
-        terrain.DataFolder = TempFolder()
-        terrain.UserDataFile = "hill.txt"
+        ' The data lie in the project folder, where the run leaves them.
+        terrain.DataFolder = Path.GetDirectoryName(projectFile)
+        terrain.UserDataFile = "hill.DEM"
         terrain.NumGridPointsX = 5 : terrain.NumGridPointsY = 4
         terrain.GridSpacingX = 100 : terrain.GridSpacingY = 200
 
@@ -216,7 +217,7 @@ Public Class RunJobTests
                     Assert.Equal(Enumerable.Range(0, 5).Select(Function(i) x0 + 100.0 * i), project.ModelGrids.RegularCartesianGrid.XAxis.ActualGridLines)
                     Assert.Equal(Enumerable.Range(0, 4).Select(Function(j) y0 + 200.0 * j), project.ModelGrids.RegularCartesianGrid.YAxis.ActualGridLines)
                     ' A data point at each grid node, 10 m higher per column and 1 m per row.
-                    File.WriteAllLines(Path.Combine(terrain.DataFolder, "hill.txt"),
+                    File.WriteAllLines(Path.Combine(terrain.DataFolder, "hill.DEM"),
                         From j In Enumerable.Range(0, 4) From i In Enumerable.Range(0, 5) Select String.Format("{0} {1} {2}", x0 + 100 * i, y0 + 200 * j, 10 * i + j))
                     project.Sources(0).Xcoord = x0 + 100 : project.Sources(0).YCoord = y0 + 400
                     Dim receptor = project.DiscreteReceptors.DiscreteGrids(0)
@@ -227,6 +228,13 @@ Public Class RunJobTests
                     File.WriteAllText(Path.Combine(Path.GetDirectoryName(projectFile), frmSO_BldInfo.BpipOutputFilename), "")
                     Using aermap As New frmRUNAermap(project, projectFile, False)
                         InOutputFolder(Sub() Invoke(aermap, "RunAermap"))
+                        ' What the task does last; its success box is closed as it shows.
+                        Dim answer As New Timer With {.Interval = 100}
+                        AddHandler answer.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Close())
+                        answer.Start()
+                        Invoke(aermap, "ProcessComplete")
+                        answer.Stop()
+                        Assert.True(File.Exists(Path.Combine(terrain.DataFolder, "hill.DEM")))
                         Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(projectFile), frmSO_BldInfo.BpipOutputFilename)))
                         Invoke(aermap, "btnViewTerrain_Click")
                     End Using

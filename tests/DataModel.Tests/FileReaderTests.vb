@@ -68,5 +68,8 @@ Public Class FileReaderTests
         File.Delete(filename)
         GridFileWriter.WriteGridFile(points.Where(Function(p) p.NetId = "DISC").ToList, filename)
         Assert.False(File.Exists(filename))
+        ' A single row at a spacing that is not a whole number.
+        GridFileWriter.WriteGridFile({0, 12.5, 25}.Select(Function(x) New PlotPoint(x, 0, x, "", "RGCART")).ToList, filename)
+        Assert.Equal({"DSAA", "3 1", "0 25", "0 0", "0 25", "0 12.5 25 ", ""}, File.ReadAllLines(filename))
     End Sub
 End Class

@@ -8,7 +8,7 @@ Public Class InputFileTests
         Dim project As New AusModProject
         Dim stack As New PointSource With {.ID = "STK 1", .Xcoord = 100, .YCoord = 200, .ZCoord = 5, .Height = 30, .Diameter = 2,
                                            .Temperature = 150, .Velocity = 12, .IncludeBuildingWakeEffect = True, .ConstantEmissionFactor = 2.5}
-        Dim area As New AreaSource With {.ID = "AR1", .Xcoord = 0, .YCoord = 0, .Height = 1, .Shape = Shapes.Polygon}
+        Dim area As New AreaSource With {.ID = "AR 1", .Xcoord = 0, .YCoord = 0, .Height = 1, .Shape = Shapes.Polygon}
         area.Vertices.AddRange({New Coordinate(0, 0), New Coordinate(10, 0), New Coordinate(10, 20), New Coordinate(0, 20)})
         Dim volume As New VolumeSource With {.ID = "VOL1", .Xcoord = -50, .YCoord = 60, .ReleaseHeight = 4, .SideLength = 8,
                                              .HorizontalSpread = 1.86, .VerticalSpread = 1.5}
@@ -17,7 +17,7 @@ Public Class InputFileTests
             project.Sources.Add(source)
         Next
         project.SourceGroups.Add(New SourceGroup With {.GroupNumber = "GP01"})
-        project.SourceGroups(0).Sources.AddRange({"STK1", "AR1"})
+        project.SourceGroups(0).Sources.AddRange({"STK 1", "AR 1"})
 
         Dim grid = project.ModelGrids.RegularCartesianGrid
         grid.IsEnabled = True
