@@ -1,4 +1,0 @@
-Partial Class talriRel
-    Inherits System.Windows.Forms.Form
-
-End Class
