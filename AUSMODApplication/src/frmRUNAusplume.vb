@@ -328,10 +328,9 @@ Public Class frmRUNAusplume
         If Not String.IsNullOrEmpty(e.Data) Then
             m_processOutput.AppendLine(e.Data)
         End If
-        ' Seconds is only the 0-59 seconds part of the gap, not TotalSeconds. A 62 s gap gives 2,
-        ' but a 61 s gap gives 1. This only limits how often the text box is redrawn; every line
-        ' is still buffered, and ProcessComplete shows the full text.
-        If DateTime.Now.Subtract(m_lastUpdateTime).Seconds > 1 Then
+        ' This only limits how often the text box is redrawn; every line is still buffered, and
+        ' ProcessComplete shows the full text.
+        If DateTime.Now.Subtract(m_lastUpdateTime).TotalSeconds > 1 Then
             m_lastUpdateTime = DateTime.Now
             txtCode.Text = m_processOutput.ToString()
             txtCode.SelectionStart = txtCode.Text.Length
