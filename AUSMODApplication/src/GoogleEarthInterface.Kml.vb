@@ -50,7 +50,7 @@ Partial Public Class GoogleEarthInterface
   ''' and buoyant line sources as lines, the others as points. Source coordinates are UTM in the
   ''' domain's zone, in the hemisphere of the domain's latitude.
   ''' </summary>
-  Public Shared Sub OpenSourcesInGoogleEarch(kmlFile As String, project As AusModProject)
+  Public Shared Sub OpenSourcesInGoogleEarth(kmlFile As String, project As AusModProject)
     Dim zone As Integer = project.DomainInfo.UTMZone
     Dim hemi As GeoUTMConverter.Hemisphere = GetHemisphere(project.DomainInfo)
     WriteAndOpen(kmlFile,
@@ -86,7 +86,7 @@ Partial Public Class GoogleEarthInterface
   ''' <summary>
   ''' Writes each tier of each building as a polygon extruded to the tier height.
   ''' </summary>
-  Public Shared Sub OpenBuildingsInGoogleEarch(kmlFile As String, project As AusModProject)
+  Public Shared Sub OpenBuildingsInGoogleEarth(kmlFile As String, project As AusModProject)
     Dim zone As Integer = project.DomainInfo.UTMZone
     Dim hemi As GeoUTMConverter.Hemisphere = GetHemisphere(project.DomainInfo)
     WriteAndOpen(kmlFile,

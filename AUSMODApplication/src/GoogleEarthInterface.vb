@@ -10,7 +10,7 @@ Partial Public Class GoogleEarthInterface
   ''' <summary>
   ''' The value is in metres, so circle radii passed to GetCircleCoordinates must also be in metres.
   ''' </summary>
-  Private Const EARTH_RADIUS_NM As Double = 6371000.0
+  Private Const EARTH_RADIUS_M As Double = 6371000.0
 
   ''' <summary>
   ''' Displays the location of the kml file in Google Earth
@@ -52,7 +52,7 @@ Partial Public Class GoogleEarthInterface
     Dim lat As Double = ConvertToRadians(centreLat)
     Dim lon As Double = ConvertToRadians(centreLon)
     ' Angular distance in radians, e.g. 6371 m gives 0.001.
-    Dim d As Double = radius / EARTH_RADIUS_NM
+    Dim d As Double = radius / EARTH_RADIUS_M
     Dim i As Integer = 0
     ' Bearings run from 0 to 360 inclusive, giving 361 points with the last equal to the first, so
     ' the ring closes.

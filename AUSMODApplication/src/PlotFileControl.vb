@@ -128,7 +128,7 @@ Public Class PlotFileControl
     End Sub
 
 
-    Private Sub sourceGropsCombo_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles sourceGroupsCombo.SelectedIndexChanged
+    Private Sub sourceGroupsCombo_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles sourceGroupsCombo.SelectedIndexChanged
         ReformFilename()
     End Sub
 

@@ -221,17 +221,17 @@ Public Class frmCO
         If variableRbtn.Checked Then
             'show the variable background input form
             Dim selectedPollutant = CType(pollutantCombo.SelectedIndex, PollutantType)
-            Dim variableBackgronudInputForm As New frmVrbBackground(m_currentAusModProject.ModelControl.VariableBackgroundFilename, _
+            Dim variableBackgroundInputForm As New frmVrbBackground(m_currentAusModProject.ModelControl.VariableBackgroundFilename, _
                                                                     m_currentProjectFilename, _
                                                                     selectedPollutant, _
                                                                     m_currentAusModProject.ModelControl.PollutantUnits)
 
-            variableBackgronudInputForm.ShowDialog()
+            variableBackgroundInputForm.ShowDialog()
 
-            If variableBackgronudInputForm.Result = FormResult.Ok Then
-                m_currentAusModProject.ModelControl.VariableBackgroundFilename = variableBackgronudInputForm.VariableEmissionFile
+            If variableBackgroundInputForm.Result = FormResult.Ok Then
+                m_currentAusModProject.ModelControl.VariableBackgroundFilename = variableBackgroundInputForm.VariableEmissionFile
                 m_currentAusModProject.ModelControl.PollutantUnits = _
-                    variableBackgronudInputForm.PollutantUnits
+                    variableBackgroundInputForm.PollutantUnits
             End If
         End If
     End Sub

@@ -119,26 +119,26 @@ Public Class frmDR_Address
         ' Zone 50 gives 50*6 - 183 = 117, the middle of its 114° to 120° band.
         Dim CentralMeridian As Decimal = UtmZone * 6 - 180 - 3          'I9 L0: CENTRAL MERIDIAN
         Dim dL As Double = CDbl((longDeg - CentralMeridian)) * Math.PI / 180
-        Dim ellipsioidal_lat As Double = CDbl(latDeg) * Math.PI / 180   'G12 P: ELLIPSIOIDAL LAT
-        Dim ellipsioidal_long As Double = CDbl(longDeg) * Math.PI / 180 'G13 Q: ELLIPSIOIDAL LONG
+        Dim ellipsoidal_lat As Double = CDbl(latDeg) * Math.PI / 180   'G12 P: ELLIPSIOIDAL LAT
+        Dim ellipsoidal_long As Double = CDbl(longDeg) * Math.PI / 180 'G13 Q: ELLIPSIOIDAL LONG
 
-        Dim O28 As Double = semiMajorAxisOfEarth * (1 - eccentricity * eccentricity) / (1 - (eccentricity * Math.Sin(ellipsioidal_lat)) ^ 2) ^ 1.5    'Q27 M1 
-        Dim O29 As Double = semiMajorAxisOfEarth / (1 - (eccentricity * Math.Sin(ellipsioidal_lat)) ^ 2) ^ 0.5 'Q28 N1
+        Dim O28 As Double = semiMajorAxisOfEarth * (1 - eccentricity * eccentricity) / (1 - (eccentricity * Math.Sin(ellipsoidal_lat)) ^ 2) ^ 1.5    'Q27 M1 
+        Dim O29 As Double = semiMajorAxisOfEarth / (1 - (eccentricity * Math.Sin(ellipsoidal_lat)) ^ 2) ^ 0.5 'Q28 N1
 
         ' Meridian arc length from the equator, as a series in sine multiples of latitude, scaled
         ' by k0.
-        Dim O30 As Double = (M0 * ellipsioidal_lat - M2 * Math.Sin(2 * ellipsioidal_lat) + M4 * Math.Sin(4 * ellipsioidal_lat) - M6 _
-            * Math.Sin(6 * ellipsioidal_lat) + M8 * Math.Sin(8 * ellipsioidal_lat)) * scaleFactor
-        Dim O31 As Double = O29 * Math.Sin(ellipsioidal_lat) * Math.Cos(ellipsioidal_lat) / 2 * scaleFactor
-        Dim O32 As Double = O29 * Math.Sin(ellipsioidal_lat) * Math.Cos(ellipsioidal_lat) ^ 3 / 24 _
-            * (5 - Math.Tan(ellipsioidal_lat) ^ 2 + 9 * square_eccentricity * Math.Cos(ellipsioidal_lat) ^ 2 + 4 * square_eccentricity ^ 2 * Math.Cos(ellipsioidal_lat) ^ 4) * scaleFactor
-        Dim O33 As Double = O29 * Math.Cos(ellipsioidal_lat) * scaleFactor
-        Dim O34 As Double = Math.Cos(ellipsioidal_lat) ^ 3 * (O29 / 6) * (1 - Math.Tan(ellipsioidal_lat) ^ 2 + square_eccentricity * Math.Cos(ellipsioidal_lat) ^ 2) * scaleFactor
-        Dim O35 As Double = dL ^ 6 * O29 * Math.Sin(ellipsioidal_lat) * Math.Cos(ellipsioidal_lat) ^ 5 / 720
-        Dim O36 As Double = Math.Tan(ellipsioidal_lat) ^ 2
-        Dim O37 As Double = Math.Tan(ellipsioidal_lat) ^ 4
-        Dim O38 As Double = Math.Cos(ellipsioidal_lat) ^ 2
-        Dim O39 As Double = Math.Sin(ellipsioidal_lat) ^ 2
+        Dim O30 As Double = (M0 * ellipsoidal_lat - M2 * Math.Sin(2 * ellipsoidal_lat) + M4 * Math.Sin(4 * ellipsoidal_lat) - M6 _
+            * Math.Sin(6 * ellipsoidal_lat) + M8 * Math.Sin(8 * ellipsoidal_lat)) * scaleFactor
+        Dim O31 As Double = O29 * Math.Sin(ellipsoidal_lat) * Math.Cos(ellipsoidal_lat) / 2 * scaleFactor
+        Dim O32 As Double = O29 * Math.Sin(ellipsoidal_lat) * Math.Cos(ellipsoidal_lat) ^ 3 / 24 _
+            * (5 - Math.Tan(ellipsoidal_lat) ^ 2 + 9 * square_eccentricity * Math.Cos(ellipsoidal_lat) ^ 2 + 4 * square_eccentricity ^ 2 * Math.Cos(ellipsoidal_lat) ^ 4) * scaleFactor
+        Dim O33 As Double = O29 * Math.Cos(ellipsoidal_lat) * scaleFactor
+        Dim O34 As Double = Math.Cos(ellipsoidal_lat) ^ 3 * (O29 / 6) * (1 - Math.Tan(ellipsoidal_lat) ^ 2 + square_eccentricity * Math.Cos(ellipsoidal_lat) ^ 2) * scaleFactor
+        Dim O35 As Double = dL ^ 6 * O29 * Math.Sin(ellipsoidal_lat) * Math.Cos(ellipsoidal_lat) ^ 5 / 720
+        Dim O36 As Double = Math.Tan(ellipsoidal_lat) ^ 2
+        Dim O37 As Double = Math.Tan(ellipsoidal_lat) ^ 4
+        Dim O38 As Double = Math.Cos(ellipsoidal_lat) ^ 2
+        Dim O39 As Double = Math.Sin(ellipsoidal_lat) ^ 2
 
         Dim O41 As Double = O30 + O31 * dL * dL + O32 * dL ^ 4
         ' 500,000 m false easting puts the central meridian at easting 500,000.

@@ -40,7 +40,7 @@ Public Class frmRUN
     Private m_cancellationTokenSource As CancellationTokenSource
     Private m_cmdProcess As Process
     Private m_isAborted As Boolean
-    Private m_AermodeExecutablePath As String
+    Private m_aermodExecutablePath As String
     Private m_sourceAermodExecutablePath As String
     Private Shared m_processOutput As StringBuilder = Nothing
 
@@ -186,7 +186,7 @@ Public Class frmRUN
         Dim aermodExecutableWithVersion = AermodExecutable.Replace(".exe", "_" +
                                                                    aermodVersionCombo.SelectedItem + ".exe")
         m_sourceAermodExecutablePath = Path.Combine(Directory.GetCurrentDirectory(), aermodExecutableWithVersion)
-        m_AermodeExecutablePath = Path.Combine(projectDirectory, Path.GetFileName(AermodExecutable))
+        m_aermodExecutablePath = Path.Combine(projectDirectory, Path.GetFileName(AermodExecutable))
 
 
         ' ContinueWith runs ProcessComplete whenever the task ends: normally, faulted or canceled.
@@ -452,7 +452,7 @@ Public Class frmRUN
         ' from this project's executable path is looked up and killed separately.
         For Each aermodProc In Process.GetProcessesByName("aermod")
             Try
-                If String.Equals(aermodProc.MainModule.FileName, m_AermodeExecutablePath, StringComparison.OrdinalIgnoreCase) Then aermodProc.Kill()
+                If String.Equals(aermodProc.MainModule.FileName, m_aermodExecutablePath, StringComparison.OrdinalIgnoreCase) Then aermodProc.Kill()
             Catch ex As Exception
             End Try
         Next
@@ -468,7 +468,7 @@ Public Class frmRUN
         Dim projectDirectory = Path.GetDirectoryName(m_currentProjectFilename)
 
         'Copy the relevant AERMOD executable to the temporary working directory.
-        File.Copy(m_sourceAermodExecutablePath, m_AermodeExecutablePath, True)
+        File.Copy(m_sourceAermodExecutablePath, m_aermodExecutablePath, True)
 
         ' The backup prompt appears only when PLT files exist. Both upper- and lower-case patterns
         ' are checked.
@@ -520,7 +520,7 @@ Public Class frmRUN
         '<Command sent to process>
         ' aermod.exe aermod.inp aermod.out
         With m_cmdProcess.StandardInput
-            Dim cmdKeyText = String.Format("{0} {1} {2}", Path.GetFileName(m_AermodeExecutablePath), AermodInputFilename, AermodOutputFilename)
+            Dim cmdKeyText = String.Format("{0} {1} {2}", Path.GetFileName(m_aermodExecutablePath), AermodInputFilename, AermodOutputFilename)
             .WriteLine(cmdKeyText)
             ' "Exit" ends cmd after aermod returns, and closing stdin sends end of input.
             ' WaitForExit depends on cmd terminating.
@@ -535,7 +535,7 @@ Public Class frmRUN
         'Delete the AERMOD executable from the temporary working directory.
         Try
             ' A failed delete is ignored; the copy at the next run overwrites it.
-            File.Delete(m_AermodeExecutablePath)
+            File.Delete(m_aermodExecutablePath)
         Catch ex As Exception
         End Try
     End Sub

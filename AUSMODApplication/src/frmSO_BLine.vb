@@ -220,13 +220,13 @@ Public Class frmSO_BLine
         If m_ignoreControlChange Then Exit Sub
 
         ' Building width has its own handler because it also marks the source as changed and
-        ' redraws. It is therefore not in the Handles list of CalculateBouyancyParameter.
-        CalculateBouyancyParameter(sender, e)
+        ' redraws. It is therefore not in the Handles list of CalculateBuoyancyParameter.
+        CalculateBuoyancyParameter(sender, e)
         Me.SourceChanged()
         Me.LineSourcePreviewControl.DrawPlot()
     End Sub
 
-    Private Sub CalculateBouyancyParameter(sender As Object, e As EventArgs) Handles numBLineWidth.ValueChanged,
+    Private Sub CalculateBuoyancyParameter(sender As Object, e As EventArgs) Handles numBLineWidth.ValueChanged,
                                             numBldLength.ValueChanged, numBldHeight.ValueChanged,
                                             numExitTemp.ValueChanged, numExitVelocity.ValueChanged
 

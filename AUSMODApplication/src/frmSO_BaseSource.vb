@@ -1162,7 +1162,7 @@ Public Class frmSO_BaseSource
   Protected Sub linkGoogleEarth_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
     ' The KML path is the project path with ".xml" replaced. For example, site.xml becomes
     ' site_sources.kml.
-    GoogleEarthInterface.OpenSourcesInGoogleEarch(m_currentProjectFilename.Replace(".xml", "_sources.kml"),
+    GoogleEarthInterface.OpenSourcesInGoogleEarth(m_currentProjectFilename.Replace(".xml", "_sources.kml"),
                                                   m_currentAusModProject)
   End Sub
 End Class

@@ -667,12 +667,12 @@ Partial Public Class frmSO_BldInfo
 
         ' This path depends on the process current directory, which graphicalAidBtn_Click changes
         ' while the mapping tool runs.
-        Dim bpipExectuableFilename As String = Path.Combine(Directory.GetCurrentDirectory(), BpipExecutable)
-        Dim targetFilename As String = Path.Combine(directoryName, Path.GetFileName(bpipExectuableFilename))
+        Dim bpipExecutableFilename As String = Path.Combine(Directory.GetCurrentDirectory(), BpipExecutable)
+        Dim targetFilename As String = Path.Combine(directoryName, Path.GetFileName(bpipExecutableFilename))
 
         ' Copy the executable into the project folder so cmd.exe can start it by bare file name
         ' from that working directory. An existing copy is overwritten.
-        File.Copy(bpipExectuableFilename, targetFilename, True)
+        File.Copy(bpipExecutableFilename, targetFilename, True)
 
         ' Change the cursor to WaitCursor.
         Dim cur As Cursor
@@ -696,7 +696,7 @@ Partial Public Class frmSO_BldInfo
         ' For example, this gives "Bpipprm.exe BPIPInput.INP BPIPOutput.OUT BPIPSummary.SUM", with
         ' paths relative to the project folder.
         Dim command As String = String.Format("{0} {1} {2} {3}",
-            Path.GetFileName(bpipExectuableFilename),
+            Path.GetFileName(bpipExecutableFilename),
             BpipInputFilename,
             BpipOutputFilename,
             BpipSummaryFilename
@@ -901,7 +901,7 @@ Partial Public Class frmSO_BldInfo
             norvatecMapProcess.EnableRaisingEvents = True
             m_norvatecMapResetEvent = New AutoResetEvent(False)
 
-            AddHandler norvatecMapProcess.Exited, AddressOf OnNorvatecMapProcesExited
+            AddHandler norvatecMapProcess.Exited, AddressOf OnNorvatecMapProcessExited
 
             ' This blocks the UI thread until the launched tool exits. Exited has no
             ' SynchronizingObject here, so it fires on another thread and releases this wait from
@@ -913,7 +913,7 @@ Partial Public Class frmSO_BldInfo
 
     End Sub
 
-    Private Sub OnNorvatecMapProcesExited(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnNorvatecMapProcessExited(ByVal sender As Object, ByVal e As EventArgs)
 
         ' Setting the event lets the UI thread continue while this handler is still running on the
         ' other thread.
@@ -942,6 +942,6 @@ Partial Public Class frmSO_BldInfo
 
     Private Sub linkGoogleEarth_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkGoogleEarth.LinkClicked
         ' Only the extension changes. Example: "C:\proj\site.xml" becomes "C:\proj\site.kml".
-        GoogleEarthInterface.OpenBuildingsInGoogleEarch(Path.ChangeExtension(m_currentProjectFilename, "kml"), m_currentAusModProject)
+        GoogleEarthInterface.OpenBuildingsInGoogleEarth(Path.ChangeExtension(m_currentProjectFilename, "kml"), m_currentAusModProject)
     End Sub
 End Class

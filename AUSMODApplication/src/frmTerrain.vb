@@ -165,7 +165,7 @@ Public Class frmTerrain
         ' only terrain data. Neither writes the other's part of the model.
         If m_isDomainForm Then
             Dim domainInfo As DomainInfo = m_currentAusModProject.DomainInfo
-            UpateAddressDetailsFromFields(domainInfo)
+            UpdateAddressDetailsFromFields(domainInfo)
             ' The Cartesian grid centre and the polar grid origin both follow the computed UTM
             ' point.
             m_currentAusModProject.ModelGrids.RegularCartesianGrid.ComputationalDomain.GridCentreX = CInt(numEasting.Value)
@@ -222,7 +222,7 @@ Public Class frmTerrain
 
     End Sub
 
-    Private Sub UpateAddressDetailsFromFields(domainInfo As DomainInfo)
+    Private Sub UpdateAddressDetailsFromFields(domainInfo As DomainInfo)
         domainInfo.Address = addressNumberText.Text
         domainInfo.State = addressStateText.Text
         domainInfo.Country = addressCountryText.Text

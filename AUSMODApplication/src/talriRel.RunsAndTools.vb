@@ -23,7 +23,7 @@ Partial Public Class talriRel
     End Sub
 
     Private Sub AUSPLUMEToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AUSPLUMEToolStripMenuItem.Click
-        m_runAsuplumeForm.ShowDialog()
+        m_runAusplumeForm.ShowDialog()
 
         ' Ignore the exit option, just allow the user 
         ' to view output if they wish

@@ -163,7 +163,7 @@ Partial Public Class talriRel
         m_metFilesForm = New frmME(m_currentProject, m_currentProjectFilename)
         m_outputForm = New frmOU(m_currentProject)
         m_runForm = New frmRUN(m_currentProject, m_currentProjectFilename)
-        m_runAsuplumeForm = New frmRUNAusplume(m_currentProject, m_currentProjectFilename)
+        m_runAusplumeForm = New frmRUNAusplume(m_currentProject, m_currentProjectFilename)
         m_viewPlotFilesForm = New frmPlotFiles(m_currentProject, m_currentProjectFilename)
         ' The domain and terrain forms share one class and differ only by the Boolean argument.
         m_domainForm = New frmTerrain(m_currentProject, m_currentProjectFilename, True)

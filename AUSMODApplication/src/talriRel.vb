@@ -158,7 +158,7 @@ Partial Public Class talriRel
     Private m_outputForm As frmOU
     Private m_buildingForm As frmSO_BldInfo
     Private m_runForm As frmRUN
-    Private m_runAsuplumeForm As frmRUNAusplume
+    Private m_runAusplumeForm As frmRUNAusplume
     Private m_viewPlotFilesForm As frmPlotFiles
     Private m_terrainForm As frmTerrain
     ''' <summary>

@@ -202,8 +202,8 @@ Public Class AusplumeConfigReader
                         objAreaSource.VerticalSpread = areaSourceParams_s(0)
 
                         Dim length_s As Double = Double.Parse(areaSourceParams_s(1))
-                        Dim breath_s As Double = Double.Parse(areaSourceParams_s(2))
-                        Dim orentation_s As Double = Double.Parse(areaSourceParams_s(3))
+                        Dim breadth_s As Double = Double.Parse(areaSourceParams_s(2))
+                        Dim orientation_s As Double = Double.Parse(areaSourceParams_s(3))
                         objAreaSource.CircleRadius = Double.Parse(areaSourceParams_s(4))
                         ' For area sources, the position comes from the shape data, not from the
                         ' header coordinates. Any other shape type sets no shape and no X or Y.
@@ -214,15 +214,15 @@ Public Class AusplumeConfigReader
                                 Dim cornerX_s As Double = Double.Parse(areaSourceParams_s(0))
                                 Dim cornerY_s As Double = Double.Parse(areaSourceParams_s(1))
 
-                                Dim angleRad As Double = orentation_s * System.Math.PI / 180
+                                Dim angleRad As Double = orientation_s * System.Math.PI / 180
                                 objAreaSource.Vertices.Add(New Coordinate(cornerX_s, cornerY_s))
-                                objAreaSource.Vertices.Add(New Coordinate(cornerX_s + breath_s * Math.Cos(angleRad), cornerY_s - breath_s * Math.Sin(angleRad)))
+                                objAreaSource.Vertices.Add(New Coordinate(cornerX_s + breadth_s * Math.Cos(angleRad), cornerY_s - breadth_s * Math.Sin(angleRad)))
                                 ' The rectangle is built clockwise from the corner. Length runs
                                 ' along +Y and breadth along +X at 0°, and positive angles turn it
                                 ' clockwise. Corner (0,0), length 10, breadth 5 gives
                                 ' (0,0),(5,0),(5,10),(0,10) at 0°, and (0,0),(0,-5),(10,-5),(10,0)
                                 ' at 90°.
-                                objAreaSource.Vertices.Add(New Coordinate(cornerX_s + length_s * Math.Sin(angleRad) + breath_s * Math.Cos(angleRad), cornerY_s + length_s * Math.Cos(angleRad) - breath_s * Math.Sin(angleRad)))
+                                objAreaSource.Vertices.Add(New Coordinate(cornerX_s + length_s * Math.Sin(angleRad) + breadth_s * Math.Cos(angleRad), cornerY_s + length_s * Math.Cos(angleRad) - breadth_s * Math.Sin(angleRad)))
                                 objAreaSource.Vertices.Add(New Coordinate(cornerX_s + length_s * Math.Sin(angleRad), cornerY_s + length_s * Math.Cos(angleRad)))
                                 objSource.Xcoord = cornerX_s
                                 objSource.YCoord = cornerY_s

@@ -21,7 +21,7 @@ Public Class BLineSource
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function CalculateBouyancyParameter() As Single
+    Public Function CalculateBuoyancyParameter() As Single
 
         ' Set Flx = -999.9 to flag that an average buoyancy parameter must be input by user
         If ExitTemperature = 0.0 Then

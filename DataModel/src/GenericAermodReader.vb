@@ -395,8 +395,8 @@ Public Class GenericAermodReader
                         ' appended, so several AREAVERT lines for one source build one outline
                         ' in file order.
                         For i As Integer = 2 To tokens.Count - 1 Step +2
-                            Dim vertice As New Coordinate(Convert.ToDouble(tokens(i)), Convert.ToDouble(tokens(i + 1)))
-                            area.Vertices.Add(vertice)
+                            Dim vertex As New Coordinate(Convert.ToDouble(tokens(i)), Convert.ToDouble(tokens(i + 1)))
+                            area.Vertices.Add(vertex)
                         Next
                     End If
                 End If

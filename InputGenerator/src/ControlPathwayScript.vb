@@ -8,7 +8,7 @@ Public Class ControlPathwayScript
 
         ' The cast assumes every source whose SourceType is PointSource is a PointSource instance;
         ' any other object tagged that way throws InvalidCastException here.
-        Dim hasPointSourceWithTurbulance = sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.ExitType = ExitType.Horizontal Or s.ExitType = ExitType.Capped)
+        Dim hasCappedOrHorizontalPointSource = sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.ExitType = ExitType.Horizontal Or s.ExitType = ExitType.Capped)
 
         script.AddComment("AERMOD Control Pathway")
         script.AddLoopStarting("CO")
@@ -26,19 +26,19 @@ Public Class ControlPathwayScript
         If modelControl.OutputType = ModelOutputType.Concentration Then
             ' This branch is taken only when both low wind and NOx conversion are off.
             If Not modelControl.UseLowWind And Not modelControl.IsNoxConversionUsed Then
-                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.IsAdjustFrictionVelocity, "BETA").AddValueIf(hasPointSourceWithTurbulance, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
+                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.IsAdjustFrictionVelocity, "BETA").AddValueIf(hasCappedOrHorizontalPointSource, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
             Else
                 ' The low-wind option text is "BETA " followed by the LowWindType description.
                 ' "OLM BETA" is added whenever NOx conversion is on.
-                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.UseLowWind, "BETA " & Script.GetEnumDescription(modelControl.LowWindType)).AddValueIf(modelControl.IsNoxConversionUsed, "OLM BETA").AddValueIf(hasPointSourceWithTurbulance, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
+                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.UseLowWind, "BETA " & Script.GetEnumDescription(modelControl.LowWindType)).AddValueIf(modelControl.IsNoxConversionUsed, "OLM BETA").AddValueIf(hasCappedOrHorizontalPointSource, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
             End If
 
         ElseIf modelControl.OutputType = ModelOutputType.Deposition Then
             ' The deposition branch never adds OLM, even when IsNoxConversionUsed is set.
             If Not modelControl.UseLowWind Then
-                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddValueIf(modelControl.IsDepositionDry, "DDEP").AddValueIf(modelControl.IsDepositionWet, "WDEP").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.IsAdjustFrictionVelocity, "BETA").AddValueIf(hasPointSourceWithTurbulance, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
+                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddValueIf(modelControl.IsDepositionDry, "DDEP").AddValueIf(modelControl.IsDepositionWet, "WDEP").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.IsAdjustFrictionVelocity, "BETA").AddValueIf(hasCappedOrHorizontalPointSource, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
             Else
-                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddValueIf(modelControl.IsDepositionDry, "DDEP").AddValueIf(modelControl.IsDepositionWet, "WDEP").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.UseLowWind, "BETA " & Script.GetEnumDescription(modelControl.LowWindType)).AddValueIf(hasPointSourceWithTurbulance, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
+                script.AddIndent().AddKeyword("MODELOPT").AddEnum(modelControl.OutputType).AddValueIf(modelControl.IsDepletionDry, "DRYDPLT").AddValueIf(modelControl.IsDepletionWet, "WETDPLT").AddValueIf(modelControl.IsDepositionDry, "DDEP").AddValueIf(modelControl.IsDepositionWet, "WDEP").AddEnum(modelControl.TerrainType).AddKeyword("NOCHKD").AddValueIf(modelControl.UseLowWind, "BETA " & Script.GetEnumDescription(modelControl.LowWindType)).AddValueIf(hasCappedOrHorizontalPointSource, "BETA").AddValueIf(metfiles.WindAveragingVector, "BETA VECTORWS").NewLine()
             End If
         End If
 

@@ -165,7 +165,7 @@ Public Class SourcePathwayScript
             sourceScript.AddIndent().AddKeyword("BLPINPUT").AddKeyword(source.BuildingLength.ToString("0.000")).
                         AddKeyword(source.BuildingHeight.ToString("0.000")).AddKeyword(source.BuildingWidth.ToString("0.000")).
                         AddKeyword(source.ExitVelocity.ToString("0.000")).AddKeyword(source.BuildingSeparation.ToString("0.000")).
-                        AddKeyword(source.CalculateBouyancyParameter().ToString("0.000")).NewLine()
+                        AddKeyword(source.CalculateBuoyancyParameter().ToString("0.000")).NewLine()
         Next
 
         ' This loop follows the original source order, not the type grouping.

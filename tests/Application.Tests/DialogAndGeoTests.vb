@@ -123,7 +123,7 @@ Public Class DialogAndGeoTests
         corner.ToLatLon(321000, 5812000, 55, GeoUTMConverter.Hemisphere.South)
         Dim folder = TempFolder()
 
-        GoogleEarthInterface.OpenSourcesInGoogleEarch(Path.Combine(folder, "site_sources.kml"), project)
+        GoogleEarthInterface.OpenSourcesInGoogleEarth(Path.Combine(folder, "site_sources.kml"), project)
 
         Dim sources = XDocument.Load(Path.Combine(folder, "site_sources.kml")).Descendants(Kml + "Placemark").ToList()
         Assert.Equal({"STK1", "AR1"}, sources.Select(Function(p) p.Element(Kml + "name").Value))

@@ -69,7 +69,7 @@ Public Class RunJobTests
                         Using form As New frmRUN(project, projectFile)
                             ' The paths the Run button sets for the chosen version.
                             SetField(form, "m_sourceAermodExecutablePath", Path.Combine(Environment.CurrentDirectory, "AERMOD", "aermod_" & project.ModelSetup.AermodVersion & ".exe"))
-                            SetField(form, "m_AermodeExecutablePath", Path.Combine(Path.GetDirectoryName(projectFile), "aermod.exe"))
+                            SetField(form, "m_aermodExecutablePath", Path.Combine(Path.GetDirectoryName(projectFile), "aermod.exe"))
                             Invoke(form, "RunAermod")
                         End Using
                     End Sub)
