@@ -246,8 +246,8 @@ Public Class AusplumeConfigReader
                                 areaSourceParams_s = NextLineSplit(objReader)
                                 Dim pointsY_s() As String = areaSourceParams_s
                                 ' The X line decides the vertex count. A shorter Y line throws.
-                                For vertexCount As Integer = 0 To pointsX_s.Length - 1
-                                    Dim vertex As New Coordinate(CDbl(pointsX_s(vertexCount)), CDbl(pointsY_s(vertexCount)))
+                                For vertexID As Integer = 0 To pointsX_s.Length - 1
+                                    Dim vertex As New Coordinate(CDbl(pointsX_s(vertexID)), CDbl(pointsY_s(vertexID)))
                                     objAreaSource.Vertices.Add(vertex)
                                 Next
                                 ' The source is placed at the first vertex. An empty X line leaves

@@ -345,15 +345,15 @@ Public Class GenericAermodReader
                             With CType(src, PointSource)
                                 .ConstantEmissionFactor = Convert.ToDouble(tokens(2))
                                 .Height = Convert.ToDouble(tokens(3))
-                                Dim temp As Double = Convert.ToDouble(tokens(4))
+                                Dim exitTemperature As Double = Convert.ToDouble(tokens(4))
                                 ' Exit temperature is read in kelvin. 0 selects ambient, and
                                 ' any other value is stored in degrees Celsius, so 400 becomes
                                 ' 126.85.
-                                If temp = 0.0 Then
+                                If exitTemperature = 0.0 Then
                                     .TemperatureType = TemperatureType.Ambient
                                 Else
                                     .TemperatureType = TemperatureType.Fixed
-                                    .Temperature = temp - 273.15
+                                    .Temperature = exitTemperature - 273.15
                                 End If
                                 .Velocity = Convert.ToDouble(tokens(5))
                                 .Diameter = Convert.ToDouble(tokens(6))
@@ -691,15 +691,15 @@ Public Class GenericAermodReader
             Dim factor As List(Of String) = tokens.GetRange(3, 6)
             For iFactor As Integer = 0 To 5
                 Dim iHour As Integer = (iRow Mod 4) * 6 + iFactor
-                Dim season As HourAndSeasonEmissionFactor = src.HourAndSeasonEmissionFactors.Item(iHour)
+                Dim hourFactor As HourAndSeasonEmissionFactor = src.HourAndSeasonEmissionFactors.Item(iHour)
                 If iRow < 4 Then
-                    season.SummerFactor = factor.Item(iFactor)
+                    hourFactor.SummerFactor = factor.Item(iFactor)
                 ElseIf iRow < 8 Then
-                    season.AutumnFactor = factor.Item(iFactor)
+                    hourFactor.AutumnFactor = factor.Item(iFactor)
                 ElseIf iRow < 12 Then
-                    season.WinterFactor = factor.Item(iFactor)
+                    hourFactor.WinterFactor = factor.Item(iFactor)
                 Else
-                    season.SpringFactor = factor.Item(iFactor)
+                    hourFactor.SpringFactor = factor.Item(iFactor)
                 End If
             Next
         Next
@@ -716,12 +716,12 @@ Public Class GenericAermodReader
                 ' reader, so they must follow with no comment or blank line between.
                 If tokens(2) = "STA" Then
 
-                    Dim gridNameLine As String = reader.ReadLine.Trim
-                    Dim gridNameTokens As List(Of String) = New Regex(" +").Split(gridNameLine).ToList
+                    Dim gridPointsLine As String = reader.ReadLine.Trim
+                    Dim gridPointsTokens As List(Of String) = New Regex(" +").Split(gridPointsLine).ToList
                     ' XPNTS expects all x values on this line and all y values on the next;
                     ' the first token of the y line is skipped unchecked. A line starting with
                     ' neither XPNTS nor XYINC is consumed and nothing is set.
-                    If gridNameTokens(0) = "XPNTS" Then
+                    If gridPointsTokens(0) = "XPNTS" Then
 
                         Dim yAxisLine As String = reader.ReadLine.Trim
                         Dim yAxisTokens As List(Of String) = New Regex(" +").Split(yAxisLine).ToList
@@ -729,26 +729,26 @@ Public Class GenericAermodReader
                         grids.IrregularCartesianGrid.GridId = gridId
                         grids.IrregularCartesianGrid.GridRegularity = GridRegularity.Irregular
 
-                        For i As Integer = 1 To gridNameTokens.Count - 1
-                            grids.IrregularCartesianGrid.XAxis.ActualGridLines.Add(gridNameTokens(i))
+                        For i As Integer = 1 To gridPointsTokens.Count - 1
+                            grids.IrregularCartesianGrid.XAxis.ActualGridLines.Add(gridPointsTokens(i))
                         Next
 
                         For i As Integer = 1 To yAxisTokens.Count - 1
                             grids.IrregularCartesianGrid.YAxis.ActualGridLines.Add(yAxisTokens(i))
                         Next
-                    ElseIf gridNameTokens(0) = "XYINC" Then
+                    ElseIf gridPointsTokens(0) = "XYINC" Then
 
                         ' XYINC gives x start, x count, x spacing, y start, y count and y
                         ' spacing in tokens 1 to 6.
                         grids.RegularCartesianGrid.IsEnabled = True
                         grids.RegularCartesianGrid.GridId = gridId
                         grids.RegularCartesianGrid.GridRegularity = GridRegularity.Regular
-                        grids.RegularCartesianGrid.XAxis.MinValue = gridNameTokens(1)
-                        grids.RegularCartesianGrid.XAxis.NumberOfLines = gridNameTokens(2)
-                        grids.RegularCartesianGrid.XAxis.Spacing = gridNameTokens(3)
-                        grids.RegularCartesianGrid.YAxis.MinValue = gridNameTokens(4)
-                        grids.RegularCartesianGrid.YAxis.NumberOfLines = gridNameTokens(5)
-                        grids.RegularCartesianGrid.YAxis.Spacing = gridNameTokens(6)
+                        grids.RegularCartesianGrid.XAxis.MinValue = gridPointsTokens(1)
+                        grids.RegularCartesianGrid.XAxis.NumberOfLines = gridPointsTokens(2)
+                        grids.RegularCartesianGrid.XAxis.Spacing = gridPointsTokens(3)
+                        grids.RegularCartesianGrid.YAxis.MinValue = gridPointsTokens(4)
+                        grids.RegularCartesianGrid.YAxis.NumberOfLines = gridPointsTokens(5)
+                        grids.RegularCartesianGrid.YAxis.Spacing = gridPointsTokens(6)
                     End If
                 End If
             Case "GRIDPOLR"

@@ -10,7 +10,7 @@ Public Class PlotFileReader
     Public Shared Function ReadPlotFile(filename As String) As List(Of PlotPoint)
         Dim items As New List(Of PlotPoint)
 
-        Dim noOfColsToSkip As Integer = 9
+        Dim netIdColumnIndex As Integer = 9
         Using sr As StreamReader = New StreamReader(filename)
             Dim line As String
             Dim splitNos() As String
@@ -19,14 +19,14 @@ Public Class PlotFileReader
 
                 line = sr.ReadLine().Trim
                 ' True for data lines, meaning any line not starting with "*".
-                Dim isComment As Boolean = Not line.StartsWith("*")
+                Dim isDataLine As Boolean = Not line.StartsWith("*")
 
                 ' The three-column header contains the two-column one, so it must be tested first.
-                ' The deposition field then sits at index 11, 10 or the default 9.
+                ' The network ID then sits at index 11, 10 or the default 9.
                 If line.Contains("TOTAL DEPO      DRY DEPO      WET DEPO") Then
-                    noOfColsToSkip = 11
+                    netIdColumnIndex = 11
                 ElseIf line.Contains("TOTAL DEPO      DRY DEPO") Then
-                    noOfColsToSkip = 10
+                    netIdColumnIndex = 10
                 End If
 
                 ' Once any line mentions DATE, the last field of every later data line is taken as
@@ -35,20 +35,20 @@ Public Class PlotFileReader
                     hasDate = True
                 End If
 
-                If isComment Then
+                If isDataLine Then
                     Dim regexWhiteSpace As New Regex(" +")
                     splitNos = regexWhiteSpace.Split(line)
 
-                    Dim depositionValue As String = ""
-                    ' A line too short to reach the deposition index gets an empty string.
-                    If splitNos.Length > noOfColsToSkip Then
-                        depositionValue = splitNos(noOfColsToSkip)
+                    Dim netId As String = ""
+                    ' A line too short to reach the network ID index gets an empty string.
+                    If splitNos.Length > netIdColumnIndex Then
+                        netId = splitNos(netIdColumnIndex)
                     End If
                     Dim dateVal As String = ""
                     If hasDate Then
                         dateVal = splitNos.Last()
                     End If
-                    Dim pp As New PlotPoint(Double.Parse(splitNos(0)), Double.Parse(splitNos(1)), Double.Parse(splitNos(2)), dateVal, depositionValue)
+                    Dim pp As New PlotPoint(Double.Parse(splitNos(0)), Double.Parse(splitNos(1)), Double.Parse(splitNos(2)), dateVal, netId)
                     items.Add(pp)
 
                 End If

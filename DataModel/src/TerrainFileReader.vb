@@ -13,7 +13,7 @@ Public Class TerrainFileReader
 
         Dim numgridpntsx, numgridpntsy, gridspacingx, gridspacingy, gridSWcornerx As Integer
         Dim gridSWcornery As Integer
-        Dim station As String = ""
+        Dim netId As String = ""
 
         'Read the file and put it all into a list
         Using sr As New StreamReader(filename)
@@ -32,7 +32,7 @@ Public Class TerrainFileReader
                     ' The keyword may sit in any token position. A later STA line replaces an
                     ' earlier one.
                     If values.Contains("STA") Then
-                        station = values(1)
+                        netId = values(1)
                     End If
 
                     If values.Contains("XYINC") Then
@@ -82,7 +82,7 @@ Public Class TerrainFileReader
                 Dim index As Integer = (row * numgridpntsx) + col
 
                 ' Date.Now is read for each point, so timestamps can differ within one grid.
-                Dim p As New PlotPoint(thisx, thisy, elev(index), Date.Now, station)
+                Dim p As New PlotPoint(thisx, thisy, elev(index), Date.Now, netId)
 
                 terrainvalues.Add(p)
 

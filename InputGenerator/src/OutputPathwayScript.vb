@@ -14,11 +14,11 @@ Public Class OutputPathwayScript
         script.AddIndent().AddKeyword("RECTABLE").AddKeyword("1").AddKeyword("9TH").NewLine()
 
         'Extra plot files
-        For Each extraOne In output.ExtraPlotFiles
+        For Each extraPlotFile In output.ExtraPlotFiles
             ' Ranks 1 and 9 are compared regardless of averaging time. An extra file with either
             ' rank adds no RECTABLE line, even if its averaging time is not 1 hour.
-            If extraOne.Rank <> 1 And extraOne.Rank <> 9 Then
-                script.AddIndent().AddKeyword("RECTABLE").AddKeyword(extraOne.AverageTime).AddKeyword(extraOne.Rank).NewLine()
+            If extraPlotFile.Rank <> 1 And extraPlotFile.Rank <> 9 Then
+                script.AddIndent().AddKeyword("RECTABLE").AddKeyword(extraPlotFile.AverageTime).AddKeyword(extraPlotFile.Rank).NewLine()
             End If
         Next
 
@@ -68,8 +68,8 @@ Public Class OutputPathwayScript
 
         ' Every extra file gets a PLOTFILE line, including ranks 1 and 9 that were skipped in the
         ' RECTABLE loop above.
-        For Each ed In output.ExtraPlotFiles
-            script.AddIndent().AddKeyword("PLOTFILE").AddKeyword(ed.AverageTime).AddKeyword(ed.SourceGroupNumber).AddKeyword(ed.Rank).AddKeyword(ed.ActualFilename).NewLine()
+        For Each extraPlotFile In output.ExtraPlotFiles
+            script.AddIndent().AddKeyword("PLOTFILE").AddKeyword(extraPlotFile.AverageTime).AddKeyword(extraPlotFile.SourceGroupNumber).AddKeyword(extraPlotFile.Rank).AddKeyword(extraPlotFile.ActualFilename).NewLine()
         Next
 
         If output.OutputFileWithAllCalculations.IsEnabled Then

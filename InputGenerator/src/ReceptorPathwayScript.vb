@@ -45,8 +45,8 @@ Public Class ReceptorPathwayScript
                 script.NewLine()
 
                 script.AddIndent(indentLen).AddKeyword("YPNTS")
-                For Each x In modelGrids.IrregularCartesianGrid.YAxis.ActualGridLines
-                    script.AddKeyword(x.ToString("0.000"))
+                For Each y In modelGrids.IrregularCartesianGrid.YAxis.ActualGridLines
+                    script.AddKeyword(y.ToString("0.000"))
                 Next
                 script.NewLine()
 

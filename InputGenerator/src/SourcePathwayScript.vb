@@ -214,9 +214,9 @@ Public Class SourcePathwayScript
                     For index = 0 To source.HourDayOfWeekFactors.Count - 1
                         ' Each day restarts j at 0 with eight values per line, so 24 factors per
                         ' day take three lines.
-                        Dim Factor = source.HourDayOfWeekFactors(index)
-                        For j = 0 To Factor.Factors.Count - 1
-                            AddEmissionFactor(sourceScript, source.ID, "HRDOW7", j, Factor.Factors(j), 8)
+                        Dim dayFactors = source.HourDayOfWeekFactors(index)
+                        For j = 0 To dayFactors.Factors.Count - 1
+                            AddEmissionFactor(sourceScript, source.ID, "HRDOW7", j, dayFactors.Factors(j), 8)
                         Next
                     Next
                 End If
