@@ -191,12 +191,12 @@ Public Class AreaSourcePreviewControl
                     iLine.Line.Color = iLineColor
                     overviewZedGraph.GraphPane.GraphObjList.Add(iLine)
 
-                    Dim iB As Double = iBuildingLineSource.Point2.X - iBuildingLineSource.Point1.X
-                    Dim iA As Double = iBuildingLineSource.Point2.Y - iBuildingLineSource.Point1.Y
+                    Dim iDx As Double = iBuildingLineSource.Point2.X - iBuildingLineSource.Point1.X
+                    Dim iDy As Double = iBuildingLineSource.Point2.Y - iBuildingLineSource.Point1.Y
 
                     ' When dx is 0, dy / dx is ±Infinity for Double, and Atan returns ±π/2, so
                     ' vertical lines still get a footprint.
-                    Dim iTheta As Double = Math.Atan(iA / iB)
+                    Dim iTheta As Double = Math.Atan(iDy / iDx)
 
                     ' The footprint reaches half the building width on each side of the line.
                     Dim iW As Double = iBuildingLineSource.BuildingWidth / 2

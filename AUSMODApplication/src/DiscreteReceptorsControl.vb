@@ -58,7 +58,7 @@ Public Class DiscreteReceptorsControl
             ElseIf discreteGrid.ReceptorType = DiscreteReceptorType.Polar Then
                 ' The combo cell needs its source IDs in Items before a value is set. A value
                 ' missing from Items makes the grid raise DataError when the cell is shown.
-                Dim row As DataGridViewRow = AddPolarGridRow()
+                Dim row As DataGridViewRow = CreatePolarGridRow()
                 row.Cells.Item(0).Value = discreteGrid.GridId
                 row.Cells.Item(1).Value = discreteGrid.Axis1
                 row.Cells.Item(2).Value = discreteGrid.Axis2
@@ -111,7 +111,7 @@ Public Class DiscreteReceptorsControl
         Return False
     End Function
 
-    Private Function AddPolarGridRow() As DataGridViewRow
+    Private Function CreatePolarGridRow() As DataGridViewRow
         Dim row As New DataGridViewRow()
         Dim combo As New DataGridViewComboBoxCell()
         PopulateSrcComboBoxCell(combo)
@@ -204,10 +204,10 @@ Public Class DiscreteReceptorsControl
         ' model already holds the edited rows. Every polar row's Source ID must equal the ID of a
         ' project source.
         For Each discreteGrid In CurrentAusModProject.DiscreteReceptors.DiscreteGrids.Where(Function(s) s.ReceptorType = DiscreteReceptorType.Polar)
-            Dim receptorId As String = discreteGrid.GridId
+            Dim sourceId As String = discreteGrid.GridId
 
-            If CurrentAusModProject.Sources.Any(Function(s) s.ID = receptorId) = False Then
-                Throw New InvalidOperationException("Unknown source ID: " & receptorId)
+            If CurrentAusModProject.Sources.Any(Function(s) s.ID = sourceId) = False Then
+                Throw New InvalidOperationException("Unknown source ID: " & sourceId)
             End If
         Next
     End Sub
@@ -279,7 +279,7 @@ Public Class DiscreteReceptorsControl
             Return
         End If
 
-        Dim row As DataGridViewRow = AddPolarGridRow()
+        Dim row As DataGridViewRow = CreatePolarGridRow()
 
         ' With no sources, the Source ID cell stays empty.
         If CurrentAusModProject.Sources.Count > 0 Then
@@ -421,16 +421,16 @@ Public Class DiscreteReceptorsControl
     End Sub
 
     Private Sub addressButton_Click(sender As System.Object, e As System.EventArgs) Handles addressButton.Click
-        Dim new_add As New frmDR_Address
-        new_add.ShowDialog()
+        Dim addressForm As New frmDR_Address
+        addressForm.ShowDialog()
 
-        If new_add.Result = FormResult.Ok Then
+        If addressForm.Result = FormResult.Ok Then
             AddDiscreteReceptor(cartesianGrid, "CDR")
             Dim newRowIndex = cartesianGrid.RowCount
             ' This fills the X and Y cells of the row AddDiscreteReceptor just appended, which is
             ' the last row.
-            cartesianGrid.Rows(newRowIndex - 1).Cells(1).Value = new_add.numEasting.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
-            cartesianGrid.Rows(newRowIndex - 1).Cells(2).Value = new_add.numNorthing.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
+            cartesianGrid.Rows(newRowIndex - 1).Cells(1).Value = addressForm.numEasting.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
+            cartesianGrid.Rows(newRowIndex - 1).Cells(2).Value = addressForm.numNorthing.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
         End If
     End Sub
 

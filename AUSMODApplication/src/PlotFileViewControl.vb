@@ -38,7 +38,7 @@ Public Class PlotFileViewControl
     Dim GlardX(1000000) As Double, GlardY(1000000) As Double, GlardZ(1000000) As Double
     Dim GlnCount As Integer, GlnMaxProgress As Integer
 
-    Private m_isCountInit As Boolean
+    Private m_isInitialised As Boolean
     Private m_filename As String
     Private m_useUpdatedLimits As Boolean
     Private m_pointsRejected As Boolean
@@ -136,9 +136,9 @@ Public Class PlotFileViewControl
     Public Sub LoadPlotFile(ByVal plotFile As String, ByVal units As String)
         ' The native Kriging and Contour objects are created once per control, and FClose deletes
         ' them.
-        If (Not m_isCountInit) Then
+        If (Not m_isInitialised) Then
             Init()
-            m_isCountInit = True
+            m_isInitialised = True
         End If
 
         m_filename = plotFile
@@ -155,9 +155,9 @@ Public Class PlotFileViewControl
     End Sub
 
     Public Sub LoadPlotPoints(ByVal plotPoints As List(Of PlotPoint), ByVal terrainFileName As String, ByVal units As String)
-        If (Not m_isCountInit) Then
+        If (Not m_isInitialised) Then
             Init()
-            m_isCountInit = True
+            m_isInitialised = True
         End If
 
         m_filename = terrainFileName
@@ -283,21 +283,21 @@ L0:
     Public Sub CreateGrid()
         Dim dXmin As Double, dYmin As Double, dXmax As Double, dYmax As Double
         Dim GIX As Integer
-        Dim dX1 As Double, dX2 As Double
+        Dim dXStep As Double, dYStep As Double
 
         CalculateMinMaxPointsCoordinates(dXmin, dYmin, dXmax, dYmax)
-        dX1 = (dXmax - dXmin) / (GlnColumnCount - 1)
-        dX2 = (dYmax - dYmin) / (GlnRowCount - 1)
+        dXStep = (dXmax - dXmin) / (GlnColumnCount - 1)
+        dYStep = (dYmax - dYmin) / (GlnRowCount - 1)
 
 
         GldColumnCoord(0) = dXmin
         For GIX = 1 To GlnColumnCount - 1
-            GldColumnCoord(GIX) = GldColumnCoord(GIX - 1) + dX1
+            GldColumnCoord(GIX) = GldColumnCoord(GIX - 1) + dXStep
         Next
 
         GldRowCoord(0) = dYmin
         For GIX = 1 To GlnRowCount - 1
-            GldRowCoord(GIX) = GldRowCoord(GIX - 1) + dX2
+            GldRowCoord(GIX) = GldRowCoord(GIX - 1) + dYStep
         Next
     End Sub
 
@@ -352,8 +352,8 @@ L0:
         CalculateMinMaxPointsCoordinates(dXmin, dYmin, dXmax, dYmax)
         ' The 50 columns span the data extent with 49 gaps: X from 0 to 980 gives 20 per column.
         ' If every point shares one X, the spacing is 0 and all columns coincide.
-        Dim dX1 As Double = (dXmax - dXmin) / (GlnColumnCount - 1)
-        Dim dX2 As Double = (dYmax - dYmin) / (GlnRowCount - 1)
+        Dim dXStep As Double = (dXmax - dXmin) / (GlnColumnCount - 1)
+        Dim dYStep As Double = (dYmax - dYmin) / (GlnRowCount - 1)
         Dim X As Double
         Dim Y As Double
         X = dXmin
@@ -361,12 +361,12 @@ L0:
         ' rounding.
         For GIX = 1 To GlnColumnCount
             GldColumnCoord(GIX - 1) = X
-            X = X + dX1
+            X = X + dXStep
         Next
         Y = dYmin
         For GIX = 1 To GlnRowCount
             GldRowCoord(GIX - 1) = Y
-            Y = Y + dX2
+            Y = Y + dYStep
         Next
         lRes = KrigingSetGridCoordinate(GlnColumnCount, GldColumnCoord(0), GlnRowCount, GldRowCoord(0))
 
@@ -404,7 +404,7 @@ L0:
 
     Sub FinishKrigingThread()
         Dim lRes As Integer, GIX As Integer
-        Dim dXmin As Double, dXmax As Double
+        Dim dZmin As Double, dZmax As Double
 
         On Error GoTo L0
 
@@ -427,11 +427,11 @@ L0:
         ' with the grid's own range.
         If Not m_useUpdatedLimits Then
             ' And update the limits with calculated maxima and minima ...
-            ContourGridGetMinMax(dXmin, dXmax)
-            numMinZ.Value = dXmin
-            numMaxZ.Value = dXmax
+            ContourGridGetMinMax(dZmin, dZmax)
+            numMinZ.Value = dZmin
+            numMaxZ.Value = dZmax
 
-            Dim dInterval As Double = dXmax - dXmin
+            Dim dInterval As Double = dZmax - dZmin
             Dim lnCount As Integer = 11
             ' The default interval is a tenth of the range, for 11 levels: min 0 and max 2.5 give
             ' 0.25. The spin box shows 3 decimal places, so a finer interval is displayed rounded.
@@ -628,18 +628,18 @@ L0:
             ContourCanvasSetXYRate(0)
             ContourCanvasSetSize(Me.PictureBox1.Width, Me.PictureBox1.Height)
 
-            Dim dXmin As Double, dYmin As Double
-            ' Holds the X extent of the grid. With dXperCent at 0, the limits below are exactly
+            Dim dXExtent As Double, dYExtent As Double
+            ' Holds the X extent of the grid. With dInsetFraction at 0, the limits below are exactly
             ' the first and last grid coordinates.
-            dXmin = GldColumnCoord(GlnColumnCount - 1) - GldColumnCoord(0)
-            dYmin = GldRowCoord(GlnRowCount - 1) - GldRowCoord(0)
-            Dim dXperCent As Double
+            dXExtent = GldColumnCoord(GlnColumnCount - 1) - GldColumnCoord(0)
+            dYExtent = GldRowCoord(GlnRowCount - 1) - GldRowCoord(0)
+            Dim dInsetFraction As Double
             ' A fraction of the extent taken off each side: 0.1 would inset each limit by 10 % of
             ' the extent.
-            dXperCent = 0.0
+            dInsetFraction = 0.0
 
-            ContourCanvasSetLimits(Me.GldColumnCoord(0) + dXmin * dXperCent, Me.GldRowCoord(0) + dYmin * dXperCent, _
-                                   Me.GldColumnCoord(GlnColumnCount - 1) - dXmin * dXperCent, Me.GldRowCoord(GlnRowCount - 1) - dYmin * dXperCent)
+            ContourCanvasSetLimits(Me.GldColumnCoord(0) + dXExtent * dInsetFraction, Me.GldRowCoord(0) + dYExtent * dInsetFraction, _
+                                   Me.GldColumnCoord(GlnColumnCount - 1) - dXExtent * dInsetFraction, Me.GldRowCoord(GlnRowCount - 1) - dYExtent * dInsetFraction)
 
             GCH = "Times New Roman"
             ContourCanvasSetFontFaceName(GCH)

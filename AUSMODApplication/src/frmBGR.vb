@@ -1,6 +1,6 @@
 Public Class frmBGR
 
-    Private Sub Form13_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmBGR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
 
         ' Tip text is set at load; the designer leaves txtTip empty.

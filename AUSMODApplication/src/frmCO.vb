@@ -229,7 +229,7 @@ Public Class frmCO
             variableBackgroundInputForm.ShowDialog()
 
             If variableBackgroundInputForm.Result = FormResult.Ok Then
-                m_currentAusModProject.ModelControl.VariableBackgroundFilename = variableBackgroundInputForm.VariableEmissionFile
+                m_currentAusModProject.ModelControl.VariableBackgroundFilename = variableBackgroundInputForm.VariableBackgroundFile
                 m_currentAusModProject.ModelControl.PollutantUnits = _
                     variableBackgroundInputForm.PollutantUnits
             End If

@@ -329,8 +329,8 @@ Public Class frmME
             Return
         End If
         Dim currentProjectDirectory As String = IO.Path.GetDirectoryName(m_currentProjectFilename)
-        Dim surfaceFile As String = IO.Path.GetFileName(textBox.Text)
-        Dim destinationFile As String = IO.Path.Combine(currentProjectDirectory, surfaceFile)
+        Dim fileName As String = IO.Path.GetFileName(textBox.Text)
+        Dim destinationFile As String = IO.Path.Combine(currentProjectDirectory, fileName)
 
         ' A file already in the project directory is left in place with no copy and no message.
         If Not String.Equals(IO.Path.GetFullPath(destinationFile), IO.Path.GetFullPath(textBox.Text), StringComparison.OrdinalIgnoreCase) Then
@@ -351,7 +351,7 @@ Public Class frmME
 
     ''' <summary>
     ''' Runs on both check and uncheck and disables the period box only when checked. Enabling it
-    ''' is left to chkPeriod_CheckedChanged_1.
+    ''' is left to chkPeriod_CheckedChanged.
     ''' </summary>
     Private Sub optRunPeriod_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optRunPeriod.CheckedChanged
         If optRunPeriod.Checked Then
@@ -359,7 +359,7 @@ Public Class frmME
         End If
     End Sub
 
-    Private Sub chkPeriod_CheckedChanged_1(ByVal sender As Object, ByVal e As EventArgs) Handles chkPeriod.CheckedChanged
+    Private Sub chkPeriod_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkPeriod.CheckedChanged
         If chkPeriod.Checked = True Then
             gBoxPeriod.Enabled = True
             optRunPeriod.Checked = False
@@ -578,10 +578,10 @@ Public Class frmME
             If m_currentAusModProject.ModelSetup.RunPeriodType = RunPeriodType.SpecifyPeriod Then
                 Dim startDate As Date = m_currentAusModProject.ModelSetup.StartDate
                 Dim endDate As Date = m_currentAusModProject.ModelSetup.EndDate
-                For Each day As DataModel.DayRange In m_currentAusModProject.Metfiles.DayRanges
-                    Dim newStartDate As New Date(startDate.Year, day.StartMonth, Math.Min(day.StartDay, Date.DaysInMonth(startDate.Year, day.StartMonth)))
-                    Dim newEndDate As New Date(endDate.Year, day.EndMonth, Math.Min(day.EndDay, Date.DaysInMonth(endDate.Year, day.EndMonth)))
-                    Dim dayRangeText As String = day.StartDay & "/" & day.StartMonth & " - " & day.EndDay & "/" & day.EndMonth
+                For Each dayRange As DataModel.DayRange In m_currentAusModProject.Metfiles.DayRanges
+                    Dim newStartDate As New Date(startDate.Year, dayRange.StartMonth, Math.Min(dayRange.StartDay, Date.DaysInMonth(startDate.Year, dayRange.StartMonth)))
+                    Dim newEndDate As New Date(endDate.Year, dayRange.EndMonth, Math.Min(dayRange.EndDay, Date.DaysInMonth(endDate.Year, dayRange.EndMonth)))
+                    Dim dayRangeText As String = dayRange.StartDay & "/" & dayRange.StartMonth & " - " & dayRange.EndDay & "/" & dayRange.EndMonth
                     If newEndDate < newStartDate Then
                         MessageBox.Show("Start of day range is after the end of day range: " & dayRangeText, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Return

@@ -31,11 +31,11 @@ Public Class frmNoxConversion
     End Sub
 
     Private Sub btnLoadOzoneFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadOzoneFile.Click
-        Dim lOpenFileDialog1 As New OpenFileDialog()
-        lOpenFileDialog1.Filter = "All files (*.*)|*.*"
-        lOpenFileDialog1.RestoreDirectory = True
-        If (lOpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel) Then
-            textOzoneFile.Text = lOpenFileDialog1.FileName
+        Dim openFileDialog As New OpenFileDialog()
+        openFileDialog.Filter = "All files (*.*)|*.*"
+        openFileDialog.RestoreDirectory = True
+        If (openFileDialog.ShowDialog() <> Windows.Forms.DialogResult.Cancel) Then
+            textOzoneFile.Text = openFileDialog.FileName
         End If
     End Sub
 
@@ -54,11 +54,11 @@ Public Class frmNoxConversion
                 Exit Sub
             End If
             Dim projectDirectory As String = Path.GetDirectoryName(m_currentProjectFilename)
-            Dim currentDirectoryFilename As String = Path.Combine(projectDirectory, Path.GetFileName(textOzoneFile.Text))
-            If Not String.Equals(currentDirectoryFilename, textOzoneFile.Text, StringComparison.OrdinalIgnoreCase) Then
-                File.Copy(textOzoneFile.Text, currentDirectoryFilename, True)
+            Dim projectDirectoryFilename As String = Path.Combine(projectDirectory, Path.GetFileName(textOzoneFile.Text))
+            If Not String.Equals(projectDirectoryFilename, textOzoneFile.Text, StringComparison.OrdinalIgnoreCase) Then
+                File.Copy(textOzoneFile.Text, projectDirectoryFilename, True)
             End If
-            m_info.HourlyVaryingFile = currentDirectoryFilename
+            m_info.HourlyVaryingFile = projectDirectoryFilename
             m_info.OzoneBackgroundType = OzoneBackgroundTypes.HourlyVarying
         Else
             m_info.OzoneBackgroundType = OzoneBackgroundTypes.Constant

@@ -53,7 +53,7 @@ Public Class frmOU
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frmRE_Grids_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmOU_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Call Initialize()
     End Sub
 

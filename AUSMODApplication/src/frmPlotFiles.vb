@@ -103,7 +103,7 @@ Public Class frmPlotFiles
             ' A date that cannot be read blanks the date and time fields but does not stop the
             ' contours.
             Try
-                Dim interpretedDate = FormatConcDate(maxPoint.ConcDate)
+                Dim interpretedDate = ParseConcDate(maxPoint.ConcDate)
                 maxDateText.Text = interpretedDate.ToShortDateString()
                 maxTimeText.Text = interpretedDate.ToShortTimeString()
             Catch ex As Exception
@@ -164,7 +164,7 @@ Public Class frmPlotFiles
     ''' year. For example, "19031524" becomes 15 March 2019 at 00:00, because hour 24 wraps to 0 on
     ''' the same date.
     ''' </summary>
-    Private Function FormatConcDate(concDate As String) As DateTime
+    Private Function ParseConcDate(concDate As String) As DateTime
 
         Dim year As Integer
         Dim month As Integer

@@ -369,8 +369,8 @@ Public Class frmRE_Grids
     End Sub
     Private Sub PlotSourcePoints(ByVal zedGraphControl As ZedGraph.ZedGraphControl)
         Dim pointPointList As New PointPairList
-        Dim lineSourcePointList As New PointPairList
-        Dim areaSourcePointList As New PointPairList
+        Dim volumeSourcePointList As New PointPairList
+        Dim openPitSourcePointList As New PointPairList
 
         For Each src As Source In CurrentAusModProject.Sources
             If src.SourceType = SourceTypes.Point Then
@@ -379,10 +379,10 @@ Public Class frmRE_Grids
             ' Volume sources get triangle markers and open-pit sources get square markers in the
             ' curves below.
             If src.SourceType = SourceTypes.Volume Then
-                lineSourcePointList.Add(src.Xcoord, src.YCoord)
+                volumeSourcePointList.Add(src.Xcoord, src.YCoord)
             End If
             If src.SourceType = SourceTypes.OpenPit Then
-                areaSourcePointList.Add(src.Xcoord, src.YCoord)
+                openPitSourcePointList.Add(src.Xcoord, src.YCoord)
             End If
             If src.SourceType = SourceTypes.Area Then
                 Dim areaSource As AreaSource = CType(src, AreaSource)
@@ -438,24 +438,24 @@ Public Class frmRE_Grids
         pointGraph.Symbol.Size = 10
         pointGraph.Line.IsVisible = False
 
-        Dim lineSourceGraph As LineItem = zedGraphControl.GraphPane.AddCurve("", lineSourcePointList, Color.Blue, ZedGraph.SymbolType.Triangle)
-        lineSourceGraph.Symbol.Fill = New Fill(Color.Blue)
-        lineSourceGraph.Symbol.Size = 10
-        lineSourceGraph.Line.IsVisible = False
+        Dim volumeSourceGraph As LineItem = zedGraphControl.GraphPane.AddCurve("", volumeSourcePointList, Color.Blue, ZedGraph.SymbolType.Triangle)
+        volumeSourceGraph.Symbol.Fill = New Fill(Color.Blue)
+        volumeSourceGraph.Symbol.Size = 10
+        volumeSourceGraph.Line.IsVisible = False
 
-        Dim areaSourceGraph As LineItem = zedGraphControl.GraphPane.AddCurve("", areaSourcePointList, Color.Blue, ZedGraph.SymbolType.Square)
-        areaSourceGraph.Symbol.Fill = New Fill(Color.Blue)
-        areaSourceGraph.Symbol.Size = 10
-        areaSourceGraph.Line.IsVisible = False
+        Dim openPitSourceGraph As LineItem = zedGraphControl.GraphPane.AddCurve("", openPitSourcePointList, Color.Blue, ZedGraph.SymbolType.Square)
+        openPitSourceGraph.Symbol.Fill = New Fill(Color.Blue)
+        openPitSourceGraph.Symbol.Size = 10
+        openPitSourceGraph.Line.IsVisible = False
 
     End Sub
 
     Private Sub PlotDiscreteReceptors(ByVal zedGraphControl As ZedGraph.ZedGraphControl)
-        Dim vertexPointList As New PointPairList
+        Dim receptorPointList As New PointPairList
         For Each gs As DiscreteGrid In CurrentAusModProject.DiscreteReceptors.DiscreteGrids
             ' Site boundary entries are skipped here because PlotSiteBoundary draws them.
             If gs.ReceptorType = DiscreteReceptorType.Cartesian Then
-                vertexPointList.Add(gs.Axis1, gs.Axis2)
+                receptorPointList.Add(gs.Axis1, gs.Axis2)
             ElseIf gs.ReceptorType = DiscreteReceptorType.Polar Then
                 ' SingleOrDefault throws if two sources share the ID. A receptor whose ID matches
                 ' no source is not plotted.
@@ -467,14 +467,14 @@ Public Class frmRE_Grids
                     ' (1100, 2000).
                     Dim xPoint As Double = src.Xcoord + gs.Axis1 * Math.Sin(gs.Axis2 * Math.PI / 180)
                     Dim yPoint As Double = src.YCoord + gs.Axis1 * Math.Cos(gs.Axis2 * Math.PI / 180)
-                    vertexPointList.Add(xPoint, yPoint)
+                    receptorPointList.Add(xPoint, yPoint)
                 End If
             End If
         Next
-        Dim sbGraph As LineItem = zedGraphControl.GraphPane.AddCurve("", vertexPointList, Color.Red, ZedGraph.SymbolType.XCross)
-        sbGraph.Symbol.Fill = New Fill(Color.Red)
-        sbGraph.Symbol.Size = 10
-        sbGraph.Line.IsVisible = False
+        Dim receptorGraph As LineItem = zedGraphControl.GraphPane.AddCurve("", receptorPointList, Color.Red, ZedGraph.SymbolType.XCross)
+        receptorGraph.Symbol.Fill = New Fill(Color.Red)
+        receptorGraph.Symbol.Size = 10
+        receptorGraph.Line.IsVisible = False
     End Sub
     Private Sub PlotBuildings(ByVal zedGraphControl As ZedGraph.ZedGraphControl)
         For Each building As Building In CurrentAusModProject.BuildingInfo.Buildings
@@ -787,55 +787,55 @@ Public Class frmRE_Grids
 
     Private Sub linkGoogleEarth_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkGoogleEarth.LinkClicked
         Dim gridId As String = gridIdsComboBox.Text
-        Dim gd_proj As CartesianGrid
+        Dim selectedGrid As CartesianGrid
         If gridId = regularCartesianGridIdText.Text Then
-            gd_proj = m_currentAusModProject.ModelGrids.RegularCartesianGrid
+            selectedGrid = m_currentAusModProject.ModelGrids.RegularCartesianGrid
         ElseIf gridId = irregularCartesianGridIdText.Text Then
-            gd_proj = m_currentAusModProject.ModelGrids.IrregularCartesianGrid
+            selectedGrid = m_currentAusModProject.ModelGrids.IrregularCartesianGrid
         Else
             Exit Sub
         End If
 
-        Dim h As GeoUTMConverter.Hemisphere
+        Dim hemisphere As GeoUTMConverter.Hemisphere
         ' A latitude of 0 counts as the northern hemisphere.
         If m_currentAusModProject.DomainInfo.Latitude < 0 Then
-            h = GeoUTMConverter.Hemisphere.South
+            hemisphere = GeoUTMConverter.Hemisphere.South
         Else
-            h = GeoUTMConverter.Hemisphere.North
+            hemisphere = GeoUTMConverter.Hemisphere.North
         End If
-        Dim l_comp As ComputationalDomain = gd_proj.ComputationalDomain
-        Dim centreX As Integer = l_comp.GridCentreX
-        Dim extentX As Integer = l_comp.GridExtentX
-        Dim centreY As Integer = l_comp.GridCentreY
-        Dim extentY As Integer = l_comp.GridExtentY
+        Dim domain As ComputationalDomain = selectedGrid.ComputationalDomain
+        Dim centreX As Integer = domain.GridCentreX
+        Dim extentX As Integer = domain.GridExtentX
+        Dim centreY As Integer = domain.GridCentreY
+        Dim extentY As Integer = domain.GridExtentY
 
-        Dim gP1 As New GeoUTMConverter
+        Dim lowerLeft As New GeoUTMConverter
         ' Corners go lower-left, upper-left, upper-right, lower-right. The "/" operator is
         ' floating division, so an odd extent such as 10001 around 500000 gives 494999.5.
-        gP1.ToLatLon(centreX - extentX / 2, centreY - extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, h)
+        lowerLeft.ToLatLon(centreX - extentX / 2, centreY - extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, hemisphere)
 
-        Dim gP2 As New GeoUTMConverter
-        gP2.ToLatLon(centreX - extentX / 2, centreY + extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, h)
+        Dim upperLeft As New GeoUTMConverter
+        upperLeft.ToLatLon(centreX - extentX / 2, centreY + extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, hemisphere)
 
-        Dim gP3 As New GeoUTMConverter
-        gP3.ToLatLon(centreX + extentX / 2, centreY + extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, h)
+        Dim upperRight As New GeoUTMConverter
+        upperRight.ToLatLon(centreX + extentX / 2, centreY + extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, hemisphere)
 
-        Dim gP4 As New GeoUTMConverter
-        gP4.ToLatLon(centreX + extentX / 2, centreY - extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, h)
+        Dim lowerRight As New GeoUTMConverter
+        lowerRight.ToLatLon(centreX + extentX / 2, centreY - extentY / 2, m_currentAusModProject.DomainInfo.UTMZone, hemisphere)
 
         Dim baseKMLFilename As String = ChangeExtension(m_currentProjectFilename, "kml")
 
         Dim gridNetworkLatList As New List(Of Double)
-        gridNetworkLatList.Add(gP1.Latitude)
-        gridNetworkLatList.Add(gP2.Latitude)
-        gridNetworkLatList.Add(gP3.Latitude)
-        gridNetworkLatList.Add(gP4.Latitude)
+        gridNetworkLatList.Add(lowerLeft.Latitude)
+        gridNetworkLatList.Add(upperLeft.Latitude)
+        gridNetworkLatList.Add(upperRight.Latitude)
+        gridNetworkLatList.Add(lowerRight.Latitude)
 
         Dim gridNetworkLongList As New List(Of Double)
-        gridNetworkLongList.Add(gP1.Longitude)
-        gridNetworkLongList.Add(gP2.Longitude)
-        gridNetworkLongList.Add(gP3.Longitude)
-        gridNetworkLongList.Add(gP4.Longitude)
+        gridNetworkLongList.Add(lowerLeft.Longitude)
+        gridNetworkLongList.Add(upperLeft.Longitude)
+        gridNetworkLongList.Add(upperRight.Longitude)
+        gridNetworkLongList.Add(lowerRight.Longitude)
 
         GoogleEarthInterface.OpenInGoogleEarth(baseKMLFilename, m_currentAusModProject.DomainInfo.Latitude, m_currentAusModProject.DomainInfo.Longitude, True, gridNetworkLatList, gridNetworkLongList)
 
@@ -888,9 +888,9 @@ Public Class frmRE_Grids
 
 
     Private Sub ButNo_Click(sender As System.Object, e As System.EventArgs) Handles ButNo.Click
-        Dim doSave As DialogResult = MessageBox.Show("Any changes will be lost." & Environment.NewLine & "Are you sure want to close the form without saving changes?", "talriRel", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        Dim answer As DialogResult = MessageBox.Show("Any changes will be lost." & Environment.NewLine & "Are you sure want to close the form without saving changes?", "talriRel", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         ' Only No keeps the form open.
-        If doSave <> Windows.Forms.DialogResult.No Then
+        If answer <> Windows.Forms.DialogResult.No Then
             Me.ChangeAddressOnClose = False
             Me.Result = FormResult.Cancel
             Me.Close()

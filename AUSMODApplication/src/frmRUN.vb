@@ -634,15 +634,15 @@ Public Class frmRUN
     End Sub
 
     Private Sub viewTop100TableBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles viewTop100TableBtn.Click
-        Dim ofdPLT As New OpenFileDialog()
-        ofdPLT.Title = "View Top 100 Files"
-        ofdPLT.Filter = "Top100 files (*.rnk)|*.rnk|All files (*.*)|*.*"
-        ofdPLT.FilterIndex = 0
-        ofdPLT.InitialDirectory = Path.GetDirectoryName(m_currentProjectFilename)
-        ofdPLT.RestoreDirectory = True
+        Dim top100FileDialog As New OpenFileDialog()
+        top100FileDialog.Title = "View Top 100 Files"
+        top100FileDialog.Filter = "Top100 files (*.rnk)|*.rnk|All files (*.*)|*.*"
+        top100FileDialog.FilterIndex = 0
+        top100FileDialog.InitialDirectory = Path.GetDirectoryName(m_currentProjectFilename)
+        top100FileDialog.RestoreDirectory = True
 
-        If ofdPLT.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
-            Process.Start("notepad.exe", ofdPLT.FileName)
+        If top100FileDialog.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+            Process.Start("notepad.exe", top100FileDialog.FileName)
 
         End If
     End Sub

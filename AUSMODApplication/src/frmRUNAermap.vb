@@ -64,7 +64,7 @@ Public Class frmRUNAermap
     ''' Run and view actions stay disabled until an input file is saved. Terrain and receptor views
     ''' open only after a successful run.
     ''' </summary>
-    Private Sub frmRUN_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmRUNAermap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         viewInputButton.Enabled = False
         runBtn.Enabled = False
         viewOutputBtn.Enabled = False
@@ -224,12 +224,12 @@ Public Class frmRUNAermap
         m_cmdProcess.BeginOutputReadLine()
         m_cmdProcess.BeginErrorReadLine()
 
-        Dim aswWriter As StreamWriter = m_cmdProcess.StandardInput
+        Dim cmdInput As StreamWriter = m_cmdProcess.StandardInput
         Dim commandLine As String = String.Format("{0} {1}", Path.GetFileName(aermapSourcePath), AermapInputFilename)
-        aswWriter.WriteLine(commandLine)
+        cmdInput.WriteLine(commandLine)
         ' Exit makes cmd.exe end once aermap returns; without it WaitForExit would not return.
-        aswWriter.WriteLine("Exit")
-        aswWriter.Close()
+        cmdInput.WriteLine("Exit")
+        cmdInput.Close()
 
         ' WaitForExit without a timeout also waits for the redirected output to reach its end.
         ' Every output line is therefore queued to the UI thread before ProcessComplete is queued.

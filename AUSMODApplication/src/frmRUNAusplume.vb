@@ -52,7 +52,7 @@ Public Class frmRUNAusplume
     ''' <summary>
     ''' Run and View stay disabled until the control file is saved.
     ''' </summary>
-    Private Sub frmRUN_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmRUNAusplume_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         viewInputButton.Enabled = False
         runBtn.Enabled = False
         viewOutputBtn.Enabled = False

@@ -201,7 +201,7 @@ Public Class frmSO_Area
         End If
     End Sub
 
-    Protected Overrides Sub SourceRemoved(newSource As Source)
+    Protected Overrides Sub SourceRemoved(removedSource As Source)
         If (Not m_ignoreControlChange) Then
             SourceChanged()
             AreaSourcePreviewControl.DrawPlot()
@@ -218,14 +218,14 @@ Public Class frmSO_Area
         ' import the data
         For Each row In sourceData.Rows
             If row(1) = "Circle" Then
-                Dim radiusSrc = CType(CreateNewSource(), AreaSource)
-                radiusSrc.Shape = Shapes.Circle
-                radiusSrc.ID = row(0)
-                radiusSrc.CircleRadius = row(2)
-                radiusSrc.Xcoord = Double.Parse(row(3))
-                radiusSrc.YCoord = Double.Parse(row(4))
+                Dim circleSrc = CType(CreateNewSource(), AreaSource)
+                circleSrc.Shape = Shapes.Circle
+                circleSrc.ID = row(0)
+                circleSrc.CircleRadius = row(2)
+                circleSrc.Xcoord = Double.Parse(row(3))
+                circleSrc.YCoord = Double.Parse(row(4))
                 If sourceData.Columns.Count = 8 Then
-                    With radiusSrc
+                    With circleSrc
                         .Height = Double.Parse(row(5))
                         .VerticalSpread = Double.Parse(row(6))
                         .ConstantEmissionFactor = Double.Parse(row(7))
@@ -233,22 +233,22 @@ Public Class frmSO_Area
                 End If
                 ' The centre is taken from the source coordinates, so imported circles pass the
                 ' centre check in CheckSourceValidity.
-                radiusSrc.CircleCentreX = radiusSrc.Xcoord
-                radiusSrc.CircleCentreY = radiusSrc.YCoord
-                sources.Add(radiusSrc)
+                circleSrc.CircleCentreX = circleSrc.Xcoord
+                circleSrc.CircleCentreY = circleSrc.YCoord
+                sources.Add(circleSrc)
             End If
             ' Polygon rows are grouped by ID. The first row for an ID creates the source and sets
             ' its coordinates and other values. Every row, including that first one, adds a vertex
             ' in row order. The corner label in column 2 is not read.
             If row(1) = "Polygon" Then
-                Dim cornerID = row(0)
+                Dim sourceId = row(0)
                 Dim x = Double.Parse(row(3))
                 Dim y = Double.Parse(row(4))
-                Dim polySrc = CType(sources.SingleOrDefault(Function(s) s.ID = cornerID), AreaSource)
+                Dim polySrc = CType(sources.SingleOrDefault(Function(s) s.ID = sourceId), AreaSource)
                 If polySrc Is Nothing Then
                     polySrc = CType(CreateNewSource(), AreaSource)
                     polySrc.Shape = Shapes.Polygon
-                    polySrc.ID = cornerID
+                    polySrc.ID = sourceId
                     polySrc.Xcoord = x
                     polySrc.YCoord = y
                     If sourceData.Columns.Count = 8 Then

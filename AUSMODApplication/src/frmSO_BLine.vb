@@ -25,7 +25,7 @@ Public Class frmSO_BLine
         Me.sourceCoordsGroup.Text = "Source Coordinates - SW Corner"
     End Sub
 
-    Private Sub frmSO_Area_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmSO_BLine_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Initialise(GetType(DataModel.BLineSource))
     End Sub
 
@@ -128,7 +128,7 @@ Public Class frmSO_BLine
         End If
     End Sub
 
-    Protected Overrides Sub SourceRemoved(ByVal newSource As DataModel.Source)
+    Protected Overrides Sub SourceRemoved(ByVal removedSource As DataModel.Source)
         If Not m_ignoreControlChange Then
             Me.SourceChanged()
             Me.LineSourcePreviewControl.DrawPlot()
@@ -179,7 +179,7 @@ Public Class frmSO_BLine
         exportFile.Close()
     End Sub
 
-    Private Sub DGVertices_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles LineVertices.CellValueChanged
+    Private Sub LineVertices_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles LineVertices.CellValueChanged
         If m_ignoreControlChange Then Exit Sub
 
         ' Editing X1 or Y1 copies the value into numX or numY, which keeps the source coordinate

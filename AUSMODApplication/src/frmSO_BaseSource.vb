@@ -461,7 +461,8 @@ Public Class frmSO_BaseSource
       End If
 
       ' This duplicate check is case-sensitive and covers all source types. IDs that differ only
-      ' by case pass here but are refused at 1217.
+      ' by case pass here but are refused by the ID checks in UpdateSourceFromControls and
+      ' txtSID_TextChanged.
       If m_currentAusModProject.Sources.Where(Function(s) s.ID = source.ID).ToList().Count > 1 Then
         MessageBox.Show("Duplicate source ID: " & source.ID, "talriRel", MessageBoxButtons.OK,
                         MessageBoxIcon.Exclamation)
@@ -572,9 +573,9 @@ Public Class frmSO_BaseSource
   ''' <summary>
   ''' Updates the current source being defined
   ''' </summary>
-  ''' <param name="newSource"></param>
+  ''' <param name="removedSource"></param>
   ''' <remarks></remarks>
-  Protected Overridable Sub SourceRemoved(newSource As Source)
+  Protected Overridable Sub SourceRemoved(removedSource As Source)
 
   End Sub
 

@@ -882,9 +882,9 @@ Partial Public Class frmSO_BldInfo
         ' and is quoted because the path may contain spaces.
         Dim xmlPath As String = """" & System.IO.Path.Combine(Path.GetDirectoryName(m_currentProjectFilename), Path.GetFileNameWithoutExtension(m_currentProjectFilename) & "_norvaTecMap.xml") & """"
         ' Address, state and country are joined with spaces and passed as one quoted argument.
-        Dim argument1 As String = """" & m_currentAusModProject.DomainInfo.Address & " " & m_currentAusModProject.DomainInfo.State & " " & m_currentAusModProject.DomainInfo.Country & """"
-        Dim argument2 As String = """" & "1" & """"
-        Dim DmapArgument As String = xmlPath & " " & argument1 & " " & argument2
+        Dim addressArgument As String = """" & m_currentAusModProject.DomainInfo.Address & " " & m_currentAusModProject.DomainInfo.State & " " & m_currentAusModProject.DomainInfo.Country & """"
+        Dim zoomLevelArgument As String = """" & "1" & """"
+        Dim DmapArgument As String = xmlPath & " " & addressArgument & " " & zoomLevelArgument
 
         If (System.IO.File.Exists(norvaTecMap)) Then
             m_currentWorkingDirectory = Directory.GetCurrentDirectory()

@@ -62,14 +62,14 @@ Public Class frmSO_BldInfoOverview
                 Dim lstCurve As New ZedGraph.PointPairList()
                 For idxCorner = 0 To tier.Corners.Count - 1
                     Dim corner As BuildingCorner = tier.Corners(idxCorner)
-                    Dim x1 As Double = corner.X
-                    Dim y1 As Double = corner.Y
+                    Dim cornerX As Double = corner.X
+                    Dim cornerY As Double = corner.Y
 
-                    lstCurve.Add(x1, y1)
-                    minXCoord = Math.Min(minXCoord, x1)
-                    maxXCoord = Math.Max(maxXCoord, x1)
-                    minYCoord = Math.Min(minYCoord, y1)
-                    maxYCoord = Math.Max(maxYCoord, y1)
+                    lstCurve.Add(cornerX, cornerY)
+                    minXCoord = Math.Min(minXCoord, cornerX)
+                    maxXCoord = Math.Max(maxXCoord, cornerX)
+                    minYCoord = Math.Min(minYCoord, cornerY)
+                    maxYCoord = Math.Max(maxYCoord, cornerY)
                 Next
 
                 ' Add first point again to viusually close the polygon

@@ -26,7 +26,7 @@ Public Class frmSO_Line
     ' the current application status and the source details stored in the 
     ' currently selected source in the data grid table
     '=======================================================================
-    Private Sub frmSO_Area_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSO_Line_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Initialise(GetType(LineSource))
     End Sub
 
@@ -173,7 +173,7 @@ Public Class frmSO_Line
 
     End Sub
 
-    Protected Overrides Sub SourceRemoved(newSource As DataModel.Source)
+    Protected Overrides Sub SourceRemoved(removedSource As DataModel.Source)
 
         If Not m_ignoreControlChange Then
 
@@ -246,7 +246,7 @@ Public Class frmSO_Line
 
     End Sub
 
-    Private Sub DGVertices_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles LineVertices.CellValueChanged
+    Private Sub LineVertices_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles LineVertices.CellValueChanged
 
         If Not m_ignoreControlChange Then
 
@@ -314,17 +314,17 @@ Public Class frmSO_Line
         'Distribute area parameters (now in m_currentSource after UpdateSourceFromControls).
         'Do not rely on m_currentSource in case user changed the concerned parameters but not moved to another source.
         Me.UpdateSourceFromControls(m_currentSource)
-        Dim areaSource = DirectCast(m_currentSource, LineSource)
-        Dim allAreas = From s As Source In Me.CurrentAusModProject.Sources Where s.SourceType = SourceTypes.Line Select DirectCast(s, LineSource)
-        For Each otherAreaSource In allAreas
+        Dim currentLineSource = DirectCast(m_currentSource, LineSource)
+        Dim allLineSources = From s As Source In Me.CurrentAusModProject.Sources Where s.SourceType = SourceTypes.Line Select DirectCast(s, LineSource)
+        For Each otherLineSource In allLineSources
             ' The current source supplies the values, so it is skipped. Only the haul-road flag,
             ' vehicle height, line height and vertical spread are copied; widths and end points
             ' are kept.
-            If otherAreaSource Is areaSource Then Continue For
-            otherAreaSource.IsHaulRoad = areaSource.IsHaulRoad
-            otherAreaSource.VehicleHeight = areaSource.VehicleHeight
-            otherAreaSource.LineHeight = areaSource.LineHeight
-            otherAreaSource.VerticalSpread = areaSource.VerticalSpread
+            If otherLineSource Is currentLineSource Then Continue For
+            otherLineSource.IsHaulRoad = currentLineSource.IsHaulRoad
+            otherLineSource.VehicleHeight = currentLineSource.VehicleHeight
+            otherLineSource.LineHeight = currentLineSource.LineHeight
+            otherLineSource.VerticalSpread = currentLineSource.VerticalSpread
         Next
     End Sub
 

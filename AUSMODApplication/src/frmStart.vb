@@ -27,7 +27,7 @@ Public Class frmStart
 
 #Region "Form Events"
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmStart_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         PopulateRecentFiles()
         ' Cancel is offered only if an earlier OK saved a project. On the first showing there is
         ' nothing to return to.
@@ -53,7 +53,7 @@ Public Class frmStart
         If selectedFile IsNot Nothing Then
             ' Selecting an entry loads it at once. The list is enabled only while Existing is
             ' checked.
-            LoadAermodFile(CStr(selectedFile))
+            LoadProjectFile(CStr(selectedFile))
         End If
     End Sub
 
@@ -111,11 +111,11 @@ Public Class frmStart
             Return
         End If
 
-        LoadAermodFile(openFileDialogue.FileName)
+        LoadProjectFile(openFileDialogue.FileName)
 
     End Sub
 
-    Private Sub LoadAermodFile(filename As String)
+    Private Sub LoadProjectFile(filename As String)
         'loads a standard AUSMOD project file
         m_currentProject = ProjectFactory.LoadProject(filename)
 
@@ -151,9 +151,9 @@ Public Class frmStart
             m_currentProject = AusplumeConfigReader.ReadAusplumeFile(openFileDialogue.FileName)
 
             'automatically save project as an xml file with the same name
-            Dim cfgFile As String = openFileDialogue.FileName
-            cfgFile = Path.ChangeExtension(cfgFile, ".xml")
-            ProjectFactory.SaveProject(m_currentProject, cfgFile)
+            Dim xmlFilename As String = openFileDialogue.FileName
+            xmlFilename = Path.ChangeExtension(xmlFilename, ".xml")
+            ProjectFactory.SaveProject(m_currentProject, xmlFilename)
 
             'populate
             PopulateCurrentProject(openFileDialogue.FileName)
@@ -187,12 +187,12 @@ Public Class frmStart
             m_currentProject = GenericAermodReader.ReadGenericAermodFile(openFileDialogue.FileName)
 
             'automatically save project as an xml file with the same name
-            Dim cfgFile As String = Path.GetFileNameWithoutExtension(openFileDialogue.FileName) & "_imported.xml"
-            cfgFile = Path.Combine(Path.GetDirectoryName(openFileDialogue.FileName), cfgFile)
-            ProjectFactory.SaveProject(m_currentProject, cfgFile)
+            Dim importedProjectFilename As String = Path.GetFileNameWithoutExtension(openFileDialogue.FileName) & "_imported.xml"
+            importedProjectFilename = Path.Combine(Path.GetDirectoryName(openFileDialogue.FileName), importedProjectFilename)
+            ProjectFactory.SaveProject(m_currentProject, importedProjectFilename)
 
             'populate
-            PopulateCurrentProject(cfgFile)
+            PopulateCurrentProject(importedProjectFilename)
 
             'force startup met form to pop up
             m_currentProject.ShowMetFormOnStart = True
@@ -298,10 +298,10 @@ Public Class frmStart
                 'backup file
                 Dim newStamp As String = DateTime.Now.ToString("yyyyMMdd_HHmmss")
 
-                Dim project As String = Path.GetFileNameWithoutExtension(filename)
+                Dim projectName As String = Path.GetFileNameWithoutExtension(filename)
                 ' For example, project "Site" gives ConfigHistory\Site_backup_<stamp>.xml beside
                 ' the project file.
-                Dim backupFilename As String = Path.Combine(dir, project & "_backup_" & newStamp & ".xml")
+                Dim backupFilename As String = Path.Combine(dir, projectName & "_backup_" & newStamp & ".xml")
                 Try
                     File.Copy(filename, backupFilename, True)
                 Catch ex As Exception

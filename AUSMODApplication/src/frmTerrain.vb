@@ -265,12 +265,12 @@ Public Class frmTerrain
         Cursor.Current = Cursors.WaitCursor
 
         ' create a geocoding request
-        Dim g_Request As GeocodingRequest = New GeocodingRequest()
-        g_Request.Address = GetAddress()
-        g_Request.Sensor = "false"
+        Dim request As GeocodingRequest = New GeocodingRequest()
+        request.Address = GetAddress()
+        request.Sensor = "false"
         Try
             ' make request and update location
-            Dim response As GeocodingResponse = GeocodingService.GetResponse(g_Request)
+            Dim response As GeocodingResponse = GeocodingService.GetResponse(request)
 
             ' Any status but Ok clears the location, which stops all later map refreshes until a
             ' lookup succeeds.

@@ -20,7 +20,7 @@ Public Class frmVrbBackground
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property VariableEmissionFile() As String
+    Public Property VariableBackgroundFile() As String
     ''' <summary>
     ''' The variable background file units, as defined by the user
     ''' </summary>
@@ -82,16 +82,16 @@ Public Class frmVrbBackground
     ''' <param name="textBox"></param>
     ''' <remarks></remarks>
     Private Sub LoadFilename(ByVal filter As String, ByVal textBox As TextBox)
-        Dim lOpenFileDialog1 As New OpenFileDialog()
-        lOpenFileDialog1.Filter = filter
-        lOpenFileDialog1.FilterIndex = 0
+        Dim openFileDialog As New OpenFileDialog()
+        openFileDialog.Filter = filter
+        openFileDialog.FilterIndex = 0
         ' The process current directory is put back after the dialog closes, so later relative
         ' paths are unaffected.
-        lOpenFileDialog1.RestoreDirectory = True
+        openFileDialog.RestoreDirectory = True
 
         ' On Cancel the text box keeps its previous value.
-        If (lOpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel) Then
-            textBox.Text = lOpenFileDialog1.FileName
+        If (openFileDialog.ShowDialog() <> Windows.Forms.DialogResult.Cancel) Then
+            textBox.Text = openFileDialog.FileName
         End If
     End Sub
     ''' <summary>
@@ -125,16 +125,16 @@ Public Class frmVrbBackground
             ' For example, project C:\Proj\site.aus and chosen D:\Data\hourly.bgr give
             ' C:\Proj\hourly.bgr.
             Dim backgroundFileName As String = System.IO.Path.GetFileName(textVariableBackgroundFile.Text)
-            Dim currentDirectoryFilename As String = System.IO.Path.Combine(projectDirectory, backgroundFileName)
+            Dim projectDirectoryFilename As String = System.IO.Path.Combine(projectDirectory, backgroundFileName)
             ' The comparison ignores letter case, so a path that matches apart from case skips
             ' the copy.
-            If Not String.Equals(currentDirectoryFilename, textVariableBackgroundFile.Text, StringComparison.OrdinalIgnoreCase) Then
+            If Not String.Equals(projectDirectoryFilename, textVariableBackgroundFile.Text, StringComparison.OrdinalIgnoreCase) Then
                 ' Overwrite is on, so a same-named file already in the project folder is replaced.
-                File.Copy(textVariableBackgroundFile.Text, currentDirectoryFilename, True)
+                File.Copy(textVariableBackgroundFile.Text, projectDirectoryFilename, True)
             End If
             ' The name handed back is always the project-folder path, never the path the user
             ' browsed to.
-            Me.VariableEmissionFile = currentDirectoryFilename
+            Me.VariableBackgroundFile = projectDirectoryFilename
         End If
         ' This is the reverse of the constructor's index mapping, so the two must change together.
         ' When nothing is selected, SelectedIndex is -1 and the cast keeps -1.

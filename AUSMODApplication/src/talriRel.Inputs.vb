@@ -119,11 +119,11 @@ Partial Public Class talriRel
         ' project file. A project that has no file name yet always counts as having no buildings.
         If Not m_currentProjectFilename Is Nothing Then
 
-            Dim p1Path As String = Path.GetDirectoryName(m_currentProjectFilename)
+            Dim projectDirectory As String = Path.GetDirectoryName(m_currentProjectFilename)
 
-            Dim p1ExportedFileName As String = Path.Combine(p1Path, "BPIPOutput.OUT")
+            Dim bpipOutputFilename As String = Path.Combine(projectDirectory, "BPIPOutput.OUT")
 
-            If File.Exists(p1ExportedFileName) Then buildingsDefined = True
+            If File.Exists(bpipOutputFilename) Then buildingsDefined = True
 
         End If
 

@@ -228,10 +228,10 @@ Partial Public Class talriRel
         ' The zoom level is passed as a quoted "1" to keep three positional arguments.
         Dim zoomLevel As String = """1"""
 
-        Dim Str As String
-        Str = filename & " " & address & " " & zoomLevel
+        Dim arguments As String
+        arguments = filename & " " & address & " " & zoomLevel
         If File.Exists(exePath) Then
-            Process.Start(exePath, Str)
+            Process.Start(exePath, arguments)
         Else
             MessageBox.Show("norvaTecMap is not installed at the expected location: " & exePath, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
@@ -253,9 +253,9 @@ Partial Public Class talriRel
     End Sub
 
     Private Sub PlotTerrainToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlotTerrainToolStripMenuItem.Click
-        Dim m_viewPlotFilesForm = New frmPlotTerrain()
-        m_viewPlotFilesForm.ShowDialog()
-        m_viewPlotFilesForm.Dispose()
+        Dim plotTerrainForm = New frmPlotTerrain()
+        plotTerrainForm.ShowDialog()
+        plotTerrainForm.Dispose()
 
     End Sub
 
