@@ -32,7 +32,7 @@ Public Class frmSGroups
         PopulateSelectedSourcesListBox()
 
         'if the background type == none (0)
-        If (m_currentAusModProject.ModelControl.BackgroundType = 0) Then
+        If (m_currentAusModProject.ModelControl.BackgroundType = ModelBackgroudType.None) Then
             backgroundPanel.Enabled = False
         Else
             backgroundPanel.Enabled = True
@@ -117,18 +117,18 @@ Public Class frmSGroups
         ' Picks the lowest unused name, compared case-insensitively. For example, with GP01 and
         ' GP03 present, the loop stops at GP02. D2 pads to two digits, so 7 becomes GP07 and 100
         ' becomes GP100.
-        gNumber = "GP" & i.ToString("D2")
+        gNumber = SourceGroup.GroupNamePrefix & i.ToString("D2")
 
         While CurrentAusModProject.SourceGroups.Any(Function(s) s.GroupNumber.ToLower() = gNumber.ToLower())
             i = i + 1
-            gNumber = "GP" & i.ToString("D2")
+            gNumber = SourceGroup.GroupNamePrefix & i.ToString("D2")
         End While
 
         newGroup.GroupNumber = gNumber
         CurrentAusModProject.SourceGroups.Add(newGroup)
 
         ' if the model background is included, add the background to each group
-        If (m_currentAusModProject.ModelControl.BackgroundType <> 0) Then
+        If (m_currentAusModProject.ModelControl.BackgroundType <> ModelBackgroudType.None) Then
             newGroup.IsBackground = True
         End If
 

@@ -86,8 +86,8 @@ Public Class SourcePathwayScript
             ' Any other value writes no temperature field.
             sourceScript.AddIndent().AddKeyword("SRCPARAM").AddKeyword(source.ID.Replace(" ", "")).
                         AddKeyword(source.ConstantEmissionFactor.ToString("0.00000")).AddKeyword(source.Height.ToString("0.000")).
-                        AddValueIf(source.TemperatureType = 1, (0).ToString("0.000")).
-                        AddValueIf(source.TemperatureType = 0, (source.Temperature + 273.15).ToString("0.000")).
+                        AddValueIf(source.TemperatureType = TemperatureType.Ambient, (0).ToString("0.000")).
+                        AddValueIf(source.TemperatureType = TemperatureType.Fixed, (source.Temperature + 273.15).ToString("0.000")).
                         AddKeyword(source.Velocity.ToString("0.000")).AddKeyword(source.Diameter.ToString("0.000")).NewLine()
         Next
 
