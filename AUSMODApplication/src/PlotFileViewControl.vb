@@ -589,7 +589,7 @@ L0:
     Sub DrawContours()
         Dim grf As System.Drawing.Graphics
         Dim gldHeight As Double, gldWidth As Double
-        Dim GIX As Integer, GCH As String
+        Dim GIX As Integer
         Dim lTop As Integer, lBottom As Integer, lLeft As Integer, lRight As Integer
         Dim lCount As Long
         Dim dValue As Double
@@ -641,8 +641,7 @@ L0:
             ContourCanvasSetLimits(Me.GldColumnCoord(0) + dXExtent * dInsetFraction, Me.GldRowCoord(0) + dYExtent * dInsetFraction, _
                                    Me.GldColumnCoord(GlnColumnCount - 1) - dXExtent * dInsetFraction, Me.GldRowCoord(GlnRowCount - 1) - dYExtent * dInsetFraction)
 
-            GCH = "Times New Roman"
-            ContourCanvasSetFontFaceName(GCH)
+            ContourCanvasSetFontFaceName("Times New Roman")
             ContourCanvasSetFontHeight(15)
             ContourCanvasSetLineWidth(0)
 

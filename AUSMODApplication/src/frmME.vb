@@ -343,7 +343,7 @@ Public Class frmME
                 IO.File.Delete(destinationFile)
             End If
             IO.File.Copy(textBox.Text, destinationFile)
-            MessageBox.Show(String.Format("Copied file to project directory"), "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Copied file to project directory", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' From here on the text box points at the copy, which later reads and checks use.
             textBox.Text = destinationFile
         End If

@@ -397,7 +397,7 @@ Public Class frmRE_Grids
                         pl.Add(cx.X, cx.Y)
                     End If
                     Dim areaSourceCurve As LineItem = zedGraphControl.GraphPane.AddCurve("", pl, Color.Blue, ZedGraph.SymbolType.Circle)
-                    areaSourceCurve.Line.Width = CType(3, Single)
+                    areaSourceCurve.Line.Width = 3
                     areaSourceCurve.Symbol.Size = 10
                 ElseIf areaSource.Shape = Shapes.Circle Then
                     Dim pl As New PointPairList
@@ -409,7 +409,7 @@ Public Class frmRE_Grids
                         pl.Add(xCoordinate, yCoordinate)
                     Next
                     Dim areaSourceCurve As LineItem = zedGraphControl.GraphPane.AddCurve("", pl, Color.Blue, ZedGraph.SymbolType.None)
-                    areaSourceCurve.Line.Width = CType(3, Single)
+                    areaSourceCurve.Line.Width = 3
                     areaSourceCurve.Line.IsSmooth = True
                 End If
             End If
@@ -417,7 +417,7 @@ Public Class frmRE_Grids
             If src.SourceType = SourceTypes.Line Then
                 Dim lineSource As LineSource = CType(src, LineSource)
                 Dim flatLine As New LineObj(lineSource.Point1.X, lineSource.Point1.Y, lineSource.Point2.X, lineSource.Point2.Y)
-                flatLine.Line.Width = CType(3, Single)
+                flatLine.Line.Width = 3
                 flatLine.Line.Color = Color.Blue
                 zedGraphControl.GraphPane.GraphObjList.Add(flatLine)
 
@@ -425,7 +425,7 @@ Public Class frmRE_Grids
             If src.SourceType = SourceTypes.BLine Then
                 Dim lineSource As BLineSource = CType(src, BLineSource)
                 Dim flatLine As New LineObj(lineSource.Point1.X, lineSource.Point1.Y, lineSource.Point2.X, lineSource.Point2.Y)
-                flatLine.Line.Width = CType(3, Single)
+                flatLine.Line.Width = 3
                 flatLine.Line.Color = Color.Blue
                 zedGraphControl.GraphPane.GraphObjList.Add(flatLine)
             End If
@@ -494,7 +494,7 @@ Public Class frmRE_Grids
                     vertexPointList.Add(pX, pY)
                 End If
                 Dim curve As LineItem = zedGraphControl.GraphPane.AddCurve("", vertexPointList, Color.DarkGreen, ZedGraph.SymbolType.Circle)
-                curve.Line.Width = CType(3, Single)
+                curve.Line.Width = 3
                 curve.Symbol.Size = 10
             End If
         Next
@@ -515,7 +515,7 @@ Public Class frmRE_Grids
             vertexPointList.Add(pX, pY)
         End If
         Dim sbGraph As LineItem = zedGraphControl.GraphPane.AddCurve("", vertexPointList, Color.Purple, ZedGraph.SymbolType.Circle)
-        sbGraph.Line.Width = CType(3, Single)
+        sbGraph.Line.Width = 3
         sbGraph.Symbol.Size = 10
     End Sub
 
@@ -629,8 +629,8 @@ Public Class frmRE_Grids
 
             ' The line count includes both edges: extent 10000 with spacing 500 gives 10000 / 500
             ' + 1 = 21 lines. A zero spacing makes the Decimal division throw.
-            RegularXAxisControl.numLinesNumeric.Value = CType((compDomainDialog.numExtentX.Value / compDomainDialog.numSpacingX.Value) + 1, Decimal)
-            RegularYAxisControl.numLinesNumeric.Value = CType((compDomainDialog.numExtentY.Value / compDomainDialog.numSpacingY.Value) + 1, Decimal)
+            RegularXAxisControl.numLinesNumeric.Value = (compDomainDialog.numExtentX.Value / compDomainDialog.numSpacingX.Value) + 1
+            RegularYAxisControl.numLinesNumeric.Value = (compDomainDialog.numExtentY.Value / compDomainDialog.numSpacingY.Value) + 1
 
             ' The line lists are regenerated only after min, spacing and count are all set, so
             ' they reflect the new domain.

@@ -94,7 +94,7 @@ Public Class frmRUNAusplume
                 File.Delete(newFilename)
             End If
             File.Copy(textBox.Text, newFilename)
-            MessageBox.Show(String.Format("Copied file to project directory"),
+            MessageBox.Show("Copied file to project directory",
                             "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Information)
             textBox.Text = newFilename
         End If

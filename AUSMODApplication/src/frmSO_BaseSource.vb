@@ -605,11 +605,8 @@ Public Class frmSO_BaseSource
         UpdateSourceFromControls(newSource)
       End If
 
-      ' New unique ID
-      Dim id As String = GenerateNewSourceID()
-
-      ' Assign the ID to the new source
-      newSource.ID = id
+      ' Assign a new unique ID to the new source
+      newSource.ID = GenerateNewSourceID()
 
       ' Add the source to the project
       CurrentAusModProject.Sources.Add(newSource)

@@ -74,12 +74,10 @@ Public Class frmSO_BldInfoOverview
 
                 ' Add first point again to viusually close the polygon
                 If tier.Corners.Count > 0 Then
-                    Dim x2 As Double = tier.Corners(0).X
-                    Dim y2 As Double = tier.Corners(0).Y
 
                     ' The closing point repeats corner 0, which was already counted in the bounds,
                     ' so the bounds are not updated here.
-                    lstCurve.Add(x2, y2)
+                    lstCurve.Add(tier.Corners(0).X, tier.Corners(0).Y)
                 End If
 
                 ' The empty label keeps the curve out of the legend.

@@ -238,11 +238,9 @@ Public Class frmStart
     End Sub
 
     Private Sub BrowseProjectBtnClick(sender As Object, e As EventArgs) Handles browseLocationBtn.Click
-        Dim file_w As String
         Dim fdlg As New FolderBrowserDialog()
         If fdlg.ShowDialog() = DialogResult.OK Then
-            file_w = fdlg.SelectedPath
-            txtProjectLocation.Text = file_w
+            txtProjectLocation.Text = fdlg.SelectedPath
         End If
     End Sub
 

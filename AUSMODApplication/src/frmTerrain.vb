@@ -246,9 +246,7 @@ Public Class frmTerrain
         gridAxis.NumberOfLines = CDbl(numLines)
         gridAxis.ActualGridLines.Clear()
         For i = 0 To numLines - 1
-            Dim pos As Double
-            pos = swCorner + (i * spacing)
-            gridAxis.ActualGridLines.Add(pos)
+            gridAxis.ActualGridLines.Add(swCorner + (i * spacing))
         Next
     End Sub
 
@@ -699,13 +697,11 @@ Public Class frmTerrain
 #Region " Update Topography "
 
     Private Sub browseDataFolderBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles browseDataFolderBtn.Click
-        Dim folder As String
         Dim fd As FolderBrowserDialog = New FolderBrowserDialog()
         fd.SelectedPath = dataFolderText.Text
         If fd.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            folder = fd.SelectedPath
             ' update path text
-            dataFolderText.Text = folder
+            dataFolderText.Text = fd.SelectedPath
         End If
     End Sub
 

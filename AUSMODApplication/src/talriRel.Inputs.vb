@@ -9,12 +9,12 @@ Partial Public Class talriRel
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Fills the summary panel from the current run. All reads go through a cast to ModelingRun.
+    ''' Fills the summary panel from the current project.
     ''' </summary>
     Private Sub PopulateSimulationSummaryPanel()
 
-        ' Every later line casts m_currentProject to ModelingRun, so with no project the panel is
-        ' hidden and the method stops here.
+        ' Every later line reads m_currentProject, so with no project the panel is hidden and the
+        ' method stops here.
         If m_currentProject Is Nothing Then
 
             c_summaryPanel.Visible = False
@@ -27,7 +27,7 @@ Partial Public Class talriRel
         End If
 
         ' Any output type other than Concentration is shown as "Depo".
-        If CType(m_currentProject, ModelingRun).ModelControl.OutputType = ModelOutputType.Concentration Then
+        If m_currentProject.ModelControl.OutputType = ModelOutputType.Concentration Then
 
             c_concDepoLabel.Text = "Conc"
 
@@ -37,13 +37,13 @@ Partial Public Class talriRel
 
         End If
 
-        c_pollutantIDLabel.Text = Script.GetEnumDescription(CType(m_currentProject, ModelingRun).ModelControl.Pollutant)
+        c_pollutantIDLabel.Text = Script.GetEnumDescription(m_currentProject.ModelControl.Pollutant)
 
-        If CType(m_currentProject, ModelingRun).ModelControl.BackgroundType = ModelBackgroudType.Constant Then
+        If m_currentProject.ModelControl.BackgroundType = ModelBackgroudType.Constant Then
 
             c_bgrLabel.Text = "Const"
 
-        ElseIf CType(m_currentProject, ModelingRun).ModelControl.BackgroundType = ModelBackgroudType.Variable Then
+        ElseIf m_currentProject.ModelControl.BackgroundType = ModelBackgroudType.Variable Then
 
             c_bgrLabel.Text = "Var"
 
@@ -57,21 +57,21 @@ Partial Public Class talriRel
         ' When no period is selected, the label is empty.
         Dim averagingTimes As New Text.StringBuilder
 
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod1Hour Then averagingTimes.Append("1hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod2Hour Then averagingTimes.Append("2hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod3Hour Then averagingTimes.Append("3hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod4Hour Then averagingTimes.Append("4hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod6Hour Then averagingTimes.Append("6hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod8Hour Then averagingTimes.Append("8hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod12Hour Then averagingTimes.Append("12hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod24Hour Then averagingTimes.Append("24hr,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriodMonth Then averagingTimes.Append("Month,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantPeriod Then averagingTimes.Append("Period,")
-        If CType(m_currentProject, ModelingRun).ModelControl.IsPolutantYear Then averagingTimes.Append("Year,")
+        If m_currentProject.ModelControl.IsPolutantPeriod1Hour Then averagingTimes.Append("1hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriod2Hour Then averagingTimes.Append("2hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriod3Hour Then averagingTimes.Append("3hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriod4Hour Then averagingTimes.Append("4hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriod6Hour Then averagingTimes.Append("6hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriod8Hour Then averagingTimes.Append("8hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriod12Hour Then averagingTimes.Append("12hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriod24Hour Then averagingTimes.Append("24hr,")
+        If m_currentProject.ModelControl.IsPolutantPeriodMonth Then averagingTimes.Append("Month,")
+        If m_currentProject.ModelControl.IsPolutantPeriod Then averagingTimes.Append("Period,")
+        If m_currentProject.ModelControl.IsPolutantYear Then averagingTimes.Append("Year,")
 
         c_avtTimeLabel.Text = averagingTimes.ToString
 
-        If CType(m_currentProject, ModelingRun).ModelControl.TerrainType = TerrainTypes.Elevated Then
+        If m_currentProject.ModelControl.TerrainType = TerrainTypes.Elevated Then
 
             c_terrainLabel.Text = "Elevated"
 
@@ -81,11 +81,11 @@ Partial Public Class talriRel
 
         End If
 
-        c_stationNameLabel.Text = CType(m_currentProject, ModelingRun).Metfiles.SurfaceStationName
+        c_stationNameLabel.Text = m_currentProject.Metfiles.SurfaceStationName
 
-        c_stationYearLabel.Text = CType(m_currentProject, ModelingRun).Metfiles.SurfaceStationYear
+        c_stationYearLabel.Text = m_currentProject.Metfiles.SurfaceStationYear
 
-        If CType(m_currentProject, ModelingRun).ModelSetup.RunPeriodType = RunPeriodType.RunAll Then
+        If m_currentProject.ModelSetup.RunPeriodType = RunPeriodType.RunAll Then
 
             c_periodLabel.Text = "All"
 
@@ -93,25 +93,25 @@ Partial Public Class talriRel
 
             ' ToShortDateString follows the current culture, so the range text differs between
             ' machines.
-            c_periodLabel.Text = CType(m_currentProject, ModelingRun).ModelSetup.StartDate.ToShortDateString _
-                & "-" & CType(m_currentProject, ModelingRun).ModelSetup.EndDate.ToShortDateString
+            c_periodLabel.Text = m_currentProject.ModelSetup.StartDate.ToShortDateString _
+                & "-" & m_currentProject.ModelSetup.EndDate.ToShortDateString
 
         End If
 
         ' Each label counts one source type. A type that is not listed here appears in no count.
-        c_numPointLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Count.ToString
+        c_numPointLabel.Text = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Count.ToString
 
-        c_numAreaLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Area).Count.ToString
+        c_numAreaLabel.Text = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Area).Count.ToString
 
-        c_numVolumeLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Volume).Count.ToString
+        c_numVolumeLabel.Text = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Volume).Count.ToString
 
-        c_numOpenPitLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.OpenPit).Count.ToString
+        c_numOpenPitLabel.Text = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.OpenPit).Count.ToString
 
-        c_numLineLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Line).Count.ToString
+        c_numLineLabel.Text = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Line).Count.ToString
 
-        c_numBLineLabel.Text = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.BLine).Count.ToString
+        c_numBLineLabel.Text = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.BLine).Count.ToString
 
-        c_numGroupsLabel.Text = CType(m_currentProject, ModelingRun).SourceGroups.Count.ToString
+        c_numGroupsLabel.Text = m_currentProject.SourceGroups.Count.ToString
 
         Dim buildingsDefined As Boolean = False
 
@@ -129,7 +129,7 @@ Partial Public Class talriRel
 
         ' Both conditions are needed. A point source asking for building wake with no BPIP output,
         ' or BPIP output with no such source, shows "No".
-        If (CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.IncludeBuildingWakeEffect)) And buildingsDefined Then
+        If (m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.IncludeBuildingWakeEffect)) And buildingsDefined Then
 
             c_bldWakeLabel.Text = "Yes"
 
@@ -141,7 +141,7 @@ Partial Public Class talriRel
 
         Dim validGravitationalSettings As Boolean = True
 
-        For Each s As Source In CType(m_currentProject, ModelingRun).Sources
+        For Each s As Source In m_currentProject.Sources
 
             ' Every source's mass fractions must add up to 1, to the three decimals MASSFRAX is
             ' written with. For example, 0.6 + 0.3 + 0.1 passes but 0.6 + 0.3 fails. A source with
@@ -159,9 +159,9 @@ Partial Public Class talriRel
 
         ' The particle size line shows "Yes" only when the fractions are valid and the run
         ' actually uses them, which means deposition output or wet or dry depletion.
-        If validGravitationalSettings And (CType(m_currentProject, ModelingRun).ModelControl.OutputType = ModelOutputType.Deposition Or
-            CType(m_currentProject, ModelingRun).ModelControl.IsDepletionWet Or
-            CType(m_currentProject, ModelingRun).ModelControl.IsDepletionDry) Then
+        If validGravitationalSettings And (m_currentProject.ModelControl.OutputType = ModelOutputType.Deposition Or
+            m_currentProject.ModelControl.IsDepletionWet Or
+            m_currentProject.ModelControl.IsDepletionDry) Then
 
             c_psdLabel.Text = "Yes"
 
@@ -173,28 +173,28 @@ Partial Public Class talriRel
 
         ' The text is set even for a disabled grid, which is only hidden. The number label shows
         ' the line counts of the two axes, for example "11,11".
-        c_regCartGridIdLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.RegularCartesianGrid.IsEnabled
-        c_regCartGridIdLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.RegularCartesianGrid.GridId
-        c_numRegCartLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.RegularCartesianGrid.IsEnabled
-        c_numRegCartLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.RegularCartesianGrid.XAxis.NumberOfLines & "," & CType(m_currentProject, ModelingRun).ModelGrids.RegularCartesianGrid.YAxis.NumberOfLines
+        c_regCartGridIdLabel.Visible = m_currentProject.ModelGrids.RegularCartesianGrid.IsEnabled
+        c_regCartGridIdLabel.Text = m_currentProject.ModelGrids.RegularCartesianGrid.GridId
+        c_numRegCartLabel.Visible = m_currentProject.ModelGrids.RegularCartesianGrid.IsEnabled
+        c_numRegCartLabel.Text = m_currentProject.ModelGrids.RegularCartesianGrid.XAxis.NumberOfLines & "," & m_currentProject.ModelGrids.RegularCartesianGrid.YAxis.NumberOfLines
 
-        c_regPolarGridIdLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.RegularPolarGrid.IsEnabled
-        c_regPolarGridIdLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.RegularPolarGrid.GridId
-        c_numRegPolarLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.RegularPolarGrid.IsEnabled
-        c_numRegPolarLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.RegularPolarGrid.RAxis.NumberOfLines & "," & CType(m_currentProject, ModelingRun).ModelGrids.RegularPolarGrid.ThetaAxis.NumberOfLines
+        c_regPolarGridIdLabel.Visible = m_currentProject.ModelGrids.RegularPolarGrid.IsEnabled
+        c_regPolarGridIdLabel.Text = m_currentProject.ModelGrids.RegularPolarGrid.GridId
+        c_numRegPolarLabel.Visible = m_currentProject.ModelGrids.RegularPolarGrid.IsEnabled
+        c_numRegPolarLabel.Text = m_currentProject.ModelGrids.RegularPolarGrid.RAxis.NumberOfLines & "," & m_currentProject.ModelGrids.RegularPolarGrid.ThetaAxis.NumberOfLines
 
-        c_irregCartGridIdLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.IrregularCartesianGrid.IsEnabled
-        c_irregCartGridIdLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.IrregularCartesianGrid.GridId
-        c_numIrregCartLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.IrregularCartesianGrid.IsEnabled
-        c_numIrregCartLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.IrregularCartesianGrid.XAxis.NumberOfLines & "," & CType(m_currentProject, ModelingRun).ModelGrids.IrregularCartesianGrid.YAxis.NumberOfLines
+        c_irregCartGridIdLabel.Visible = m_currentProject.ModelGrids.IrregularCartesianGrid.IsEnabled
+        c_irregCartGridIdLabel.Text = m_currentProject.ModelGrids.IrregularCartesianGrid.GridId
+        c_numIrregCartLabel.Visible = m_currentProject.ModelGrids.IrregularCartesianGrid.IsEnabled
+        c_numIrregCartLabel.Text = m_currentProject.ModelGrids.IrregularCartesianGrid.XAxis.NumberOfLines & "," & m_currentProject.ModelGrids.IrregularCartesianGrid.YAxis.NumberOfLines
 
-        c_irregPolarGridIdLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.IrregularPolarGrid.IsEnabled
-        c_irregPolarGridIdLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.IrregularPolarGrid.GridId
-        c_numIrregPolarLabel.Visible = CType(m_currentProject, ModelingRun).ModelGrids.IrregularPolarGrid.IsEnabled
-        c_numIrregPolarLabel.Text = CType(m_currentProject, ModelingRun).ModelGrids.IrregularPolarGrid.RAxis.NumberOfLines & "," & CType(m_currentProject, ModelingRun).ModelGrids.IrregularPolarGrid.ThetaAxis.NumberOfLines
+        c_irregPolarGridIdLabel.Visible = m_currentProject.ModelGrids.IrregularPolarGrid.IsEnabled
+        c_irregPolarGridIdLabel.Text = m_currentProject.ModelGrids.IrregularPolarGrid.GridId
+        c_numIrregPolarLabel.Visible = m_currentProject.ModelGrids.IrregularPolarGrid.IsEnabled
+        c_numIrregPolarLabel.Text = m_currentProject.ModelGrids.IrregularPolarGrid.RAxis.NumberOfLines & "," & m_currentProject.ModelGrids.IrregularPolarGrid.ThetaAxis.NumberOfLines
 
         ' This counts discrete receptor grids, not single receptors.
-        c_numDRsLabel.Text = CType(m_currentProject, ModelingRun).DiscreteReceptors.DiscreteGrids.Count.ToString
+        c_numDRsLabel.Text = m_currentProject.DiscreteReceptors.DiscreteGrids.Count.ToString
 
     End Sub
 
@@ -205,7 +205,7 @@ Partial Public Class talriRel
         SaveOrReloadCurrentProject(m_pointSourceForm.Result)
 
         ' This is computed after the save or reload, so it reflects the sources as they now stand.
-        Dim buildingWakeIncluded = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.IncludeBuildingWakeEffect)
+        Dim buildingWakeIncluded = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.IncludeBuildingWakeEffect)
 
         If m_pointSourceForm.Result = FormResult.Ok Then
 
@@ -303,7 +303,7 @@ Partial Public Class talriRel
 
         ' The grouping reminder appears only when groups already exist, since new sources would
         ' otherwise be left out of them.
-        If sourceForm.NewSourceAdded And CType(m_currentProject, ModelingRun).SourceGroups.Count > 0 Then
+        If sourceForm.NewSourceAdded And m_currentProject.SourceGroups.Count > 0 Then
 
             msgString.AppendLine("New source(s) have been added and should be assigned to a group.")
 
@@ -313,7 +313,7 @@ Partial Public Class talriRel
 
         Dim prompt As New MsgBox(msgString.ToString, SequentialPrompt, MessageBoxIcon.Question)
 
-        Dim buildingWakeIncluded = CType(m_currentProject, ModelingRun).Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.IncludeBuildingWakeEffect)
+        Dim buildingWakeIncluded = m_currentProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Point).Cast(Of PointSource).Any(Function(s) s.IncludeBuildingWakeEffect)
 
         If sourceType = SourceTypes.Point Then
 
@@ -564,7 +564,7 @@ Partial Public Class talriRel
     ''' </summary>
     Private Sub BuildingInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BuildingInformationToolStripMenuItem.Click, buildingToolStripButton.Click
 
-        If CType(m_currentProject, ModelingRun).BuildingInfo.DisableBuildingDefinition Then
+        If m_currentProject.BuildingInfo.DisableBuildingDefinition Then
 
             MessageBox.Show("Cannot define building info when importing Generic AERMOD", "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
@@ -639,7 +639,7 @@ Partial Public Class talriRel
 
         ' This runs after the save or reload whatever the dialog result. Terrain processing stays
         ' enabled for every terrain type except Flat.
-        If CType(m_currentProject, ModelingRun).ModelControl.TerrainType = TerrainTypes.Flat Then
+        If m_currentProject.ModelControl.TerrainType = TerrainTypes.Flat Then
 
             TerrainProcessingToolStripMenuItem.Enabled = False
 

@@ -22,7 +22,7 @@ Public Class ReceptorPathwayScript
 
                 ' This gives the indent width for the grid's sub-keyword lines. A GridId of "CAR1"
                 ' gives 12 + 4 + 1 = 17.
-                Dim indentLen = 12 + CStr(modelGrids.RegularCartesianGrid.GridId).Length + 1
+                Dim indentLen = 12 + modelGrids.RegularCartesianGrid.GridId.Length + 1
 
                 ' The field order is x start, x line count, x spacing, then the same three for y.
                 script.AddIndent(indentLen).AddKeyword("XYINC").AddKeyword(modelGrids.RegularCartesianGrid.XAxis.MinValue.ToString("0.000")).AddKeyword(modelGrids.RegularCartesianGrid.XAxis.NumberOfLines).AddKeyword(modelGrids.RegularCartesianGrid.XAxis.Spacing.ToString("0.000")).AddKeyword(modelGrids.RegularCartesianGrid.YAxis.MinValue.ToString("0.000")).AddKeyword(modelGrids.RegularCartesianGrid.YAxis.NumberOfLines).AddKeyword(modelGrids.RegularCartesianGrid.YAxis.Spacing.ToString("0.000")).NewLine()
@@ -35,7 +35,7 @@ Public Class ReceptorPathwayScript
 
                 script.AddIndent().AddKeyword("GRIDCART").AddKeyword(modelGrids.IrregularCartesianGrid.GridId).AddKeyword("STA").NewLine()
 
-                Dim indentLen = 12 + CStr(modelGrids.IrregularCartesianGrid.GridId).Length + 1
+                Dim indentLen = 12 + modelGrids.IrregularCartesianGrid.GridId.Length + 1
 
                 script.AddIndent(indentLen).AddKeyword("XPNTS")
                 ' All x values go on one line, followed by the y values on the next.
@@ -59,7 +59,7 @@ Public Class ReceptorPathwayScript
 
             script.AddIndent().AddKeyword("GRIDPOLR").AddKeyword(modelGrids.RegularPolarGrid.GridId).AddKeyword("STA").NewLine()
 
-            Dim indentLen = 12 + CStr(modelGrids.RegularPolarGrid.GridId).Length + 1
+            Dim indentLen = 12 + modelGrids.RegularPolarGrid.GridId.Length + 1
 
             script.AddIndent(indentLen).AddKeyword("ORIG").AddKeyword(modelGrids.RegularPolarGrid.OriginX.ToString("0.000")).AddKeyword(modelGrids.RegularPolarGrid.OriginY.ToString("0.000")).NewLine()
             script.AddIndent(indentLen).AddKeyword("DIST")
@@ -77,7 +77,7 @@ Public Class ReceptorPathwayScript
         If modelGrids.IrregularPolarGrid.IsEnabled Then
             script.AddIndent().AddKeyword("GRIDPOLR").AddKeyword(modelGrids.IrregularPolarGrid.GridId).AddKeyword("STA").NewLine()
 
-            Dim indentLen = 12 + CStr(modelGrids.IrregularPolarGrid.GridId).Length + 1
+            Dim indentLen = 12 + modelGrids.IrregularPolarGrid.GridId.Length + 1
 
             script.AddIndent(indentLen).AddKeyword("ORIG").AddKeyword(modelGrids.IrregularPolarGrid.OriginX.ToString("0.000")).AddKeyword(modelGrids.IrregularPolarGrid.OriginY.ToString("0.000")).NewLine()
             script.AddIndent(indentLen).AddKeyword("DIST")

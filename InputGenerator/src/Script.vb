@@ -89,9 +89,7 @@ Public Class Script
     Public Function AddEnum(value As [Enum]) As Script
 
         ' Writes the enum's Description text when it has one, otherwise the member name.
-        Dim att = GetEnumDescription(value)
-
-        m_stringBuilder.Append(att & " ")
+        m_stringBuilder.Append(GetEnumDescription(value) & " ")
 
         Return Me
     End Function
