@@ -171,9 +171,9 @@ Public Class GenericAermodReader
             Case "OZONEFIL"
                 control.IsNoxConversionUsed = True
                 control.NoxConversionInfo.OzoneBackgroundType = OzoneBackgroundTypes.HourlyVarying
-                ' The last token is always dropped, so "OZONEFIL ozone.dat x" gives ozone.dat.
-                ' A line with only a file name yields an empty name.
-                control.NoxConversionInfo.HourlyVaryingFile = JoinTokens(1, tokens.Count - 2, tokens)
+                ' The last token is dropped when optional fields follow the name, so "OZONEFIL
+                ' ozone.dat x" and "OZONEFIL ozone.dat" both give ozone.dat.
+                control.NoxConversionInfo.HourlyVaryingFile = JoinTokens(1, Math.Max(1, tokens.Count - 2), tokens)
             Case "ERRORFIL"
         End Select
 
@@ -842,12 +842,13 @@ Public Class GenericAermodReader
                 Dim startDay As Integer = Convert.ToInt32(tokens(3))
                 setup.StartDate = New DateTime(startYear, startMonth, startDay)
 
-                ' Token 4 is skipped, so a start hour is expected between the two dates, as in
-                ' STARTEND yyyy mm dd hh yyyy mm dd. An impossible date throws in the DateTime
-                ' constructor and the line is reported.
-                Dim endYear As Integer = Convert.ToInt32(tokens(5))
-                Dim endMonth As Integer = Convert.ToInt32(tokens(6))
-                Dim endDay As Integer = Convert.ToInt32(tokens(7))
+                ' The end date follows the start hour, as in STARTEND yyyy mm dd hh yyyy mm dd hh,
+                ' or the start date where the hours are left out. An impossible date throws in the
+                ' DateTime constructor and the line is reported.
+                Dim endIndex As Integer = If(tokens.Count = 7, 4, 5)
+                Dim endYear As Integer = Convert.ToInt32(tokens(endIndex))
+                Dim endMonth As Integer = Convert.ToInt32(tokens(endIndex + 1))
+                Dim endDay As Integer = Convert.ToInt32(tokens(endIndex + 2))
                 setup.EndDate = New DateTime(endYear, endMonth, endDay)
             Case "WINDCATS"
                 metData.UseWindSpeedCategories = True

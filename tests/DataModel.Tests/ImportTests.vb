@@ -2,13 +2,13 @@ Public Class ImportTests
     <Fact>
     Public Sub AermodInputIsImported()
         Dim filename = WriteTempFile("run.inp",
-            "CO STARTING", "   TITLEONE First title", "   TITLETWO Second title", "   MODELOPT DFAULT DEPOS DDEP ELEV", "   POLLUTID SO2", "CO FINISHED",
+            "CO STARTING", "   TITLEONE First title", "   TITLETWO Second title", "   MODELOPT DFAULT DEPOS DDEP ELEV", "   POLLUTID SO2", "   OZONEFIL ozone.dat", "CO FINISHED",
             "SO STARTING",
             "   LOCATION STK1 POINT 10 20 5", "   LOCATION AR1 AREAPOLY 0 0 0", "   LOCATION BL1 BLINE 0 0 100 0 2",
             "   SRCPARAM STK1 1.5 30 400 12 2", "   SRCPARAM AR1 0.001 3 3 1.5", "   AREAVERT AR1 0 0 10 0 10 20", "   SRCPARAM BL1 2 15",
             "   BACKGRND ANNUAL 35", "   SRCGROUP G1 STK1 AR1", "   SRCGROUP ALL", "SO FINISHED",
             "RE STARTING", "   GRIDCART RG1 STA", "      XYINC -500 11 100 -400 9 100", "   GRIDCART RG1 END", "RE FINISHED",
-            "ME STARTING", "   SURFFILE met.sfc", "   PROFFILE met.pfl", "   DAYRANGE 3/1-5/31", "ME FINISHED",
+            "ME STARTING", "   SURFFILE met.sfc", "   PROFFILE met.pfl", "   DAYRANGE 3/1-5/31", "   STARTEND 2015 03 02 2015 11 30", "ME FINISHED",
             "OU STARTING", "   PLOTFILE 1 ALL 1ST run_1h.plt", "OU FINISHED")
 
         Dim project = WithoutMessageBox(Function() GenericAermodReader.ReadGenericAermodFile(filename))
@@ -21,6 +21,8 @@ Public Class ImportTests
             Assert.Equal(PollutantType.SO2, .Pollutant)
             Assert.Equal(35.0, .BackgroundConstant)
             Assert.Equal(ModelBackgroudType.Constant, .BackgroundType)
+            ' Optional fields left out: the ozone file without units, the run period without hours.
+            Assert.Equal("ozone.dat", .NoxConversionInfo.HourlyVaryingFile)
         End With
         Assert.Equal({"STK1", "AR1", "BL1"}, project.Sources.Select(Function(s) s.ID))
         Dim stack = DirectCast(project.Sources(0), PointSource)
@@ -32,6 +34,7 @@ Public Class ImportTests
         Assert.Equal({"STK1", "AR1"}, project.SourceGroups.Single().Sources)
         Assert.Equal(100.0, project.ModelGrids.RegularCartesianGrid.YAxis.Spacing)
         Assert.Equal("met.pfl", project.Metfiles.ProfileFile)
+        Assert.Equal({New Date(2015, 3, 2), New Date(2015, 11, 30)}, {project.ModelSetup.StartDate, project.ModelSetup.EndDate})
         Assert.True(project.Metfiles.UseDayRanges)
         Dim range = project.Metfiles.DayRanges.Single
         Assert.Equal({3, 1, 5, 31}, {range.StartMonth, range.StartDay, range.EndMonth, range.EndDay})
