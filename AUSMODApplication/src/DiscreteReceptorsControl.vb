@@ -260,15 +260,19 @@ Public Class DiscreteReceptorsControl
 
         If importFileDialog.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             ' Each CSV row is read as ID, X, Y. Z and Z-flag start at 0 and the point starts
-            ' active. Double.Parse uses the current culture and throws FormatException on bad
-            ' text. Rows added before the failing line stay in the grid.
-            Dim dataTable As DataTable = DataModel.CSVReader.ReadCSVFile(importFileDialog.FileName, True)
-            For Each row As DataRow In dataTable.Rows
-                Dim gridId = row(0)
-                Dim x As Double = Double.Parse(CStr(row(1)))
-                Dim y As Double = Double.Parse(CStr(row(2)))
-                dataGridView.Rows.Add(New String() {gridId, x, y, 0, 0, True})
-            Next
+            ' active. Double.Parse uses the current culture; a missing or non-numeric cell is
+            ' reported. Rows added before the failing line stay in the grid.
+            Try
+                Dim dataTable As DataTable = DataModel.CSVReader.ReadCSVFile(importFileDialog.FileName, True)
+                For Each row As DataRow In dataTable.Rows
+                    Dim gridId = row(0)
+                    Dim x As Double = Double.Parse(CStr(row(1)))
+                    Dim y As Double = Double.Parse(CStr(row(2)))
+                    dataGridView.Rows.Add(New String() {gridId, x, y, 0, 0, True})
+                Next
+            Catch ex As Exception
+                MessageBox.Show("Unable to import discrete receptors: " & ex.Message, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End If
     End Sub
 
@@ -429,8 +433,8 @@ Public Class DiscreteReceptorsControl
             Dim newRowIndex = cartesianGrid.RowCount
             ' This fills the X and Y cells of the row AddDiscreteReceptor just appended, which is
             ' the last row.
-            cartesianGrid.Rows(newRowIndex - 1).Cells(1).Value = addressForm.numEasting.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
-            cartesianGrid.Rows(newRowIndex - 1).Cells(2).Value = addressForm.numNorthing.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
+            cartesianGrid.Rows(newRowIndex - 1).Cells(1).Value = addressForm.numEasting.Value.ToString()
+            cartesianGrid.Rows(newRowIndex - 1).Cells(2).Value = addressForm.numNorthing.Value.ToString()
         End If
     End Sub
 

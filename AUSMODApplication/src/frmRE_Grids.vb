@@ -851,25 +851,29 @@ Public Class frmRE_Grids
         openFileDialog1.InitialDirectory = GetDirectoryName(m_currentProjectFilename)
 
         If openFileDialog1.ShowDialog() <> DialogResult.Cancel Then
-            Dim nestedGridTable As DataTable = CSVReader.ReadCSVFile(openFileDialog1.FileName, True)
-            If nestedGridTable.Rows.Count > 0 Then
-                Dim row As DataRow = nestedGridTable.Rows.Item(0)
-                ' Only the first data row is read. Columns 0 to 5 are X min, X spacing, X line
-                ' count, Y min, Y spacing and Y line count. An empty table leaves the grid
-                ' unchanged, and a non-numeric cell makes CDec throw.
-                IrregularXAxisControl.minValueNumeric.Value = CDec(row.Item(0))
-                IrregularXAxisControl.spacingNumeric.Value = CDec(row.Item(1))
-                IrregularXAxisControl.numLinesNumeric.Value = CDec(row.Item(2))
-                IrregularXAxisControl.UpdateGridLines()
+            Try
+                Dim nestedGridTable As DataTable = CSVReader.ReadCSVFile(openFileDialog1.FileName, True)
+                If nestedGridTable.Rows.Count > 0 Then
+                    Dim row As DataRow = nestedGridTable.Rows.Item(0)
+                    ' Only the first data row is read. Columns 0 to 5 are X min, X spacing, X
+                    ' line count, Y min, Y spacing and Y line count. An empty table leaves the
+                    ' grid unchanged; a missing, non-numeric or out-of-range cell is reported.
+                    IrregularXAxisControl.minValueNumeric.Value = CDec(row.Item(0))
+                    IrregularXAxisControl.spacingNumeric.Value = CDec(row.Item(1))
+                    IrregularXAxisControl.numLinesNumeric.Value = CDec(row.Item(2))
+                    IrregularXAxisControl.UpdateGridLines()
 
-                ' Y is set after X on purpose. In Local mode each X change copies X's values into
-                ' Y through OnIrregularXAxisChanged, and these assignments then overwrite that
-                ' copy with the file's Y values.
-                IrregularYAxisControl.minValueNumeric.Value = CDec(row.Item(3))
-                IrregularYAxisControl.spacingNumeric.Value = CDec(row.Item(4))
-                IrregularYAxisControl.numLinesNumeric.Value = CDec(row.Item(5))
-                IrregularYAxisControl.UpdateGridLines()
-            End If
+                    ' Y is set after X on purpose. In Local mode each X change copies X's values
+                    ' into Y through OnIrregularXAxisChanged, and these assignments then overwrite
+                    ' that copy with the file's Y values.
+                    IrregularYAxisControl.minValueNumeric.Value = CDec(row.Item(3))
+                    IrregularYAxisControl.spacingNumeric.Value = CDec(row.Item(4))
+                    IrregularYAxisControl.numLinesNumeric.Value = CDec(row.Item(5))
+                    IrregularYAxisControl.UpdateGridLines()
+                End If
+            Catch ex As Exception
+                MessageBox.Show("Unable to import nested grid: " & ex.Message, "talriRel", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End If
     End Sub
     Private Sub ExportDiscreteReceptors()

@@ -55,7 +55,7 @@ Public Class frmRUN
     Private Sub LoadAermodVersions()
         aermodVersionCombo.Items.Clear()
 
-        Dim parentDirectory = System.Environment.CurrentDirectory
+        Dim parentDirectory = My.Application.Info.DirectoryPath
         Dim aermodDirectory As IO.DirectoryInfo = New IO.DirectoryInfo(Path.Combine(parentDirectory, "AERMOD"))
         Dim files As IO.FileInfo() = aermodDirectory.GetFiles()
         For Each fi As IO.FileInfo In files
@@ -182,10 +182,10 @@ Public Class frmRUN
 
         Dim projectDirectory = Path.GetDirectoryName(m_currentProjectFilename)
         ' For example, "AERMOD\aermod.exe" with version "15181" becomes "AERMOD\aermod_15181.exe",
-        ' relative to the current directory.
+        ' beside the application.
         Dim aermodExecutableWithVersion = AermodExecutable.Replace(".exe", "_" +
                                                                    aermodVersionCombo.SelectedItem + ".exe")
-        m_sourceAermodExecutablePath = Path.Combine(Directory.GetCurrentDirectory(), aermodExecutableWithVersion)
+        m_sourceAermodExecutablePath = Path.Combine(My.Application.Info.DirectoryPath, aermodExecutableWithVersion)
         m_aermodExecutablePath = Path.Combine(projectDirectory, Path.GetFileName(AermodExecutable))
 
 
@@ -693,7 +693,8 @@ Public Class frmRUN
                     Dim source = m_currentAusModProject.Sources.SingleOrDefault(Function(s) s.ID = sourceId)
                     ' The bearing is measured clockwise from north in degrees, with Axis1 as the
                     ' distance. For example, d=100 and θ=90 give X = Xs+100 and Y ≈ Ys. The source
-                    ' is found by the receptor's GridId.
+                    ' is found by the receptor's GridId; a receptor without it is left out.
+                    If source Is Nothing Then Continue For
                     coordinateX = source.Xcoord + discreteReceptor.Axis1 * Math.Sin(discreteReceptor.Axis2 * Math.PI / 180)
                     coordinateY = source.YCoord + discreteReceptor.Axis1 * Math.Cos(discreteReceptor.Axis2 * Math.PI / 180)
                 End If
@@ -702,11 +703,11 @@ Public Class frmRUN
 
                 For Each plotFile In plotFiles
                     ' The point must match within 0.01 on both axes; a receptor on a grid node
-                    ' matches twice with the same value. First throws when no point matches.
-                    Dim plotPoint = plotFile.Value.First(Function(s) Math.Abs(s.X - coordinateX) < 0.01 And Math.Abs(s.Y - coordinateY) < 0.01)
+                    ' matches twice with the same value. With no match the cell stays empty.
+                    Dim concentration = plotFile.Value.Where(Function(s) Math.Abs(s.X - coordinateX) < 0.01 And Math.Abs(s.Y - coordinateY) < 0.01).Select(Function(s) CStr(s.Concentration)).FirstOrDefault()
                     ' Column order follows the same dictionary enumeration as the header, so
                     ' values line up with the file names.
-                    content += "," & plotPoint.Concentration
+                    content += "," & concentration
                 Next
 
                 contents.Add(content)

@@ -6,7 +6,7 @@ Imports System.Threading
 Public Class frmRUNAermap
 
     ''' <summary>
-    ''' Resolved against the current directory, not the project folder.
+    ''' Resolved against the application's folder, not the project folder.
     ''' </summary>
     Public Const AermapExecutable As String = "AERMAP\aermap.exe"
     Public Const AermapInputFilename As String = "aermap.inp"
@@ -155,7 +155,7 @@ Public Class frmRUNAermap
     Private Sub RunAermap()
         Dim projectDirectory As String = Path.GetDirectoryName(m_currentProjectFilename)
 
-        Dim aermapSourcePath As String = Path.Combine(Directory.GetCurrentDirectory, AermapExecutable)
+        Dim aermapSourcePath As String = Path.Combine(My.Application.Info.DirectoryPath, AermapExecutable)
         Dim aermapDestinationPath As String = Path.Combine(projectDirectory, Path.GetFileName(aermapSourcePath))
         ' cmd starts in the project folder and calls the executable by bare file name, so it must
         ' sit there. An existing copy is overwritten.

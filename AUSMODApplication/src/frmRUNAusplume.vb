@@ -249,9 +249,9 @@ Public Class frmRUNAusplume
         If File.Exists(outputFilename) Then File.Delete(outputFilename)
         If File.Exists(concentrationFilename) Then File.Delete(concentrationFilename)
 
-        ' Resolved against the current working directory, not the application's folder.
-        Dim ausplumePath = Path.Combine(Directory.GetCurrentDirectory(), AusplumeExecutable)
-        Dim dllPath = Path.Combine(Directory.GetCurrentDirectory(), AusplumeDll)
+        ' Resolved against the application's folder, whatever the current directory is.
+        Dim ausplumePath = Path.Combine(My.Application.Info.DirectoryPath, AusplumeExecutable)
+        Dim dllPath = Path.Combine(My.Application.Info.DirectoryPath, AusplumeDll)
 
         ' The exe and DLL are copied beside the project so the shell, started in the project
         ' directory, can run them by bare file name. Overwrite replaces copies left by an earlier

@@ -21,36 +21,39 @@ Public Class frmSO_Area
         ' Setting the controls below raises their ValueChanged handlers, so this flag stops them
         ' marking the source changed and redrawing until loading finishes.
         m_ignoreControlChange = True
-        MyBase.PopulateControlsFromSource(source)
-        Dim areaSrc = CType(source, AreaSource)
+        Try
+            MyBase.PopulateControlsFromSource(source)
+            Dim areaSrc = CType(source, AreaSource)
 
-        If (areaSrc.Shape = Shapes.Polygon) Then
-            polygonRbtn.Checked = True
-        Else
-            circleRbtn.Checked = True
-        End If
+            If (areaSrc.Shape = Shapes.Polygon) Then
+                polygonRbtn.Checked = True
+            Else
+                circleRbtn.Checked = True
+            End If
 
-        ' NumericUpDown.Value throws if the value is outside the control's range: 0 to 99 for
-        ' height and vertical spread, 0 to 9999 for radius, and ±9999999 for the centre.
-        numHeight.Value = areaSrc.Height
-        numVerticalSpread.Value = areaSrc.VerticalSpread
-        numRadius.Value = areaSrc.CircleRadius
-        numCentreX.Value = areaSrc.CircleCentreX
-        numCentreY.Value = areaSrc.CircleCentreY
+            ' NumericUpDown.Value throws if the value is outside the control's range: 0 to 99 for
+            ' height and vertical spread, 0 to 9999 for radius, and ±9999999 for the centre.
+            numHeight.Value = areaSrc.Height
+            numVerticalSpread.Value = areaSrc.VerticalSpread
+            numRadius.Value = areaSrc.CircleRadius
+            numCentreX.Value = areaSrc.CircleCentreX
+            numCentreY.Value = areaSrc.CircleCentreY
 
-        ' Rows are cleared first so vertices from the previously shown source do not stay in the
-        ' grid.
-        DGVertices.Rows.Clear()
-        For Each vertex In areaSrc.Vertices
-            DGVertices.Rows.Add(New String() {vertex.X, vertex.Y})
-        Next
-        totalVerticesText.Text = DGVertices.Rows.Count
+            ' Rows are cleared first so vertices from the previously shown source do not stay in
+            ' the grid.
+            DGVertices.Rows.Clear()
+            For Each vertex In areaSrc.Vertices
+                DGVertices.Rows.Add(New String() {vertex.X, vertex.Y})
+            Next
+            totalVerticesText.Text = DGVertices.Rows.Count
 
-        EnableDisableShapeGroupBoxes()
+            EnableDisableShapeGroupBoxes()
 
-        AreaSourcePreviewControl.SetSelectedSource(areaSrc.ID)
-        AreaSourcePreviewControl.DrawPlot()
-        m_ignoreControlChange = False
+            AreaSourcePreviewControl.SetSelectedSource(areaSrc.ID)
+            AreaSourcePreviewControl.DrawPlot()
+        Finally
+            m_ignoreControlChange = False
+        End Try
     End Sub
 
     Protected Overrides Sub UpdateSourceFromControls(ByRef source As Source)
@@ -276,7 +279,7 @@ Public Class frmSO_Area
         'Source
         For Each source As AreaSource In Me.CurrentAusModProject.Sources.Where(Function(s) s.SourceType = SourceTypes.Area)
             If source.Shape = Shapes.Circle Then
-                Dim srcItems(8) As String
+                Dim srcItems(7) As String
                 srcItems(0) = source.ID
                 srcItems(1) = "Circle"
                 srcItems(2) = source.CircleRadius
@@ -289,7 +292,7 @@ Public Class frmSO_Area
             Else
                 For pointNum = 0 To source.Vertices.Count - 1
                     Dim vert = source.Vertices(pointNum)
-                    Dim srcItems(8) As String
+                    Dim srcItems(7) As String
                     srcItems(0) = source.ID
                     srcItems(1) = "Polygon"
                     ' Polygons get one line per vertex, with corner labels CNR1, CNR2 and so on,

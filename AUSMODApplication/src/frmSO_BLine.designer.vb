@@ -485,8 +485,8 @@ Partial Class frmSO_BLine
         Me.numBuoyancyParameter.DecimalPlaces = 2
         Me.numBuoyancyParameter.Increment = New Decimal(New Integer() {1, 0, 0, 65536})
         Me.numBuoyancyParameter.Location = New System.Drawing.Point(307, 674)
-        Me.numBuoyancyParameter.Maximum = New Decimal(New Integer() {99999, 0, 0, 0})
-        Me.numBuoyancyParameter.Minimum = New Decimal(New Integer() {99999, 0, 0, -2147483648})
+        Me.numBuoyancyParameter.Maximum = New Decimal(New Integer() {-1, -1, -1, 0})
+        Me.numBuoyancyParameter.Minimum = New Decimal(New Integer() {-1, -1, -1, -2147483648})
         Me.numBuoyancyParameter.Name = "numBuoyancyParameter"
         Me.numBuoyancyParameter.ReadOnly = True
         Me.numBuoyancyParameter.Size = New System.Drawing.Size(66, 20)

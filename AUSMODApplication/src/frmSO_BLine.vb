@@ -32,27 +32,30 @@ Public Class frmSO_BLine
     Protected Overrides Sub PopulateControlsFromSource(ByRef source As DataModel.Source)
         ' Call the base class
         m_ignoreControlChange = True
-        MyBase.PopulateControlsFromSource(source)
+        Try
+            MyBase.PopulateControlsFromSource(source)
 
-        ' Update controls for specific properties
-        With CType(source, DataModel.BLineSource)
-            Me.numBLineWidth.Value = .BLineWidth
-            Me.numExitTemp.Value = .ExitTemperature
-            Me.numExitVelocity.Value = .ExitVelocity
-            Me.numAmbTemp.Value = .AmbientTemperature
-            Me.numBldLength.Value = .BuildingLength
-            Me.numBldWidth.Value = .BuildingWidth
-            Me.numBldHeight.Value = .BuildingHeight
-            Me.numBuildngSeparation.Value = .BuildingSeparation
-            ' After this the grid holds exactly one row, because users cannot add or delete rows.
-            ' Row 0 is the only row read back.
-            Me.LineVertices.Rows.Clear()
-            Me.LineVertices.Rows.Add(New String() {CStr(.Point1.X), CStr(.Point1.Y), CStr(.Point2.X), CStr(.Point2.Y)})
-            Me.LineVertices.RefreshEdit()
-        End With
-        LineSourcePreviewControl.SetSelectedSource(source.ID)
-        Me.LineSourcePreviewControl.DrawPlot()
-        m_ignoreControlChange = False
+            ' Update controls for specific properties
+            With CType(source, DataModel.BLineSource)
+                Me.numBLineWidth.Value = .BLineWidth
+                Me.numExitTemp.Value = .ExitTemperature
+                Me.numExitVelocity.Value = .ExitVelocity
+                Me.numAmbTemp.Value = .AmbientTemperature
+                Me.numBldLength.Value = .BuildingLength
+                Me.numBldWidth.Value = .BuildingWidth
+                Me.numBldHeight.Value = .BuildingHeight
+                Me.numBuildngSeparation.Value = .BuildingSeparation
+                ' After this the grid holds exactly one row, because users cannot add or delete rows.
+                ' Row 0 is the only row read back.
+                Me.LineVertices.Rows.Clear()
+                Me.LineVertices.Rows.Add(New String() {CStr(.Point1.X), CStr(.Point1.Y), CStr(.Point2.X), CStr(.Point2.Y)})
+                Me.LineVertices.RefreshEdit()
+            End With
+            LineSourcePreviewControl.SetSelectedSource(source.ID)
+            Me.LineSourcePreviewControl.DrawPlot()
+        Finally
+            m_ignoreControlChange = False
+        End Try
     End Sub
 
     Protected Overrides Sub UpdateSourceFromControls(ByRef source As DataModel.Source)
@@ -228,11 +231,11 @@ Public Class frmSO_BLine
 
     Private Sub CalculateBuoyancyParameter(sender As Object, e As EventArgs) Handles numBLineWidth.ValueChanged,
                                             numBldLength.ValueChanged, numBldHeight.ValueChanged,
-                                            numExitTemp.ValueChanged, numExitVelocity.ValueChanged
+                                            numExitTemp.ValueChanged, numExitVelocity.ValueChanged,
+                                            numAmbTemp.ValueChanged
 
-        ' The value -999.9 is shown when the exit temperature is zero and lies within the
-        ' control's ±99999 range. Any computed result must also fit that range, since
-        ' NumericUpDown.Value throws outside Minimum and Maximum.
+        ' The value -999.9 is shown when the exit temperature is zero. The control takes any
+        ' decimal, so every result of the largest inputs fits it.
         Dim buoyancy As Double = -999.9
         If numExitTemp.Value <> 0 Then
             ' Exit temperature is converted to kelvin in the divisor. For example, length 10,

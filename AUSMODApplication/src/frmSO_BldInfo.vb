@@ -665,9 +665,8 @@ Partial Public Class frmSO_BldInfo
             Return
         End If
 
-        ' This path depends on the process current directory, which graphicalAidBtn_Click changes
-        ' while the mapping tool runs.
-        Dim bpipExecutableFilename As String = Path.Combine(Directory.GetCurrentDirectory(), BpipExecutable)
+        ' The program lies beside the application, whatever the current directory is.
+        Dim bpipExecutableFilename As String = Path.Combine(My.Application.Info.DirectoryPath, BpipExecutable)
         Dim targetFilename As String = Path.Combine(directoryName, Path.GetFileName(bpipExecutableFilename))
 
         ' Copy the executable into the project folder so cmd.exe can start it by bare file name
@@ -707,7 +706,9 @@ Partial Public Class frmSO_BldInfo
         sw.WriteLine("Exit")
         sw.Close()
 
-        ' Wait for cmd.exe and BPIP to finish before checking for the output file.
+        ' Wait for cmd.exe and BPIP to finish before checking for the output file. Their console
+        ' text is read to the end, so a full pipe cannot block them.
+        bpipProcess.StandardOutput.ReadToEnd()
         bpipProcess.WaitForExit()
         bpipProcess.Close()
 

@@ -32,40 +32,42 @@ Public Class frmSO_Line
 
     Protected Overrides Sub PopulateControlsFromSource(ByRef source As DataModel.Source)
 
-        ' Change handlers check this flag and do nothing while it is set. It must be cleared at
-        ' the end, or edits stop being tracked.
+        ' Change handlers check this flag and do nothing while it is set. It is cleared at the
+        ' end, also when a value does not fit its control, or edits would stop being tracked.
         m_ignoreControlChange = True
+        Try
+            MyBase.PopulateControlsFromSource(source)
 
-        MyBase.PopulateControlsFromSource(source)
+            Dim lineSource = DirectCast(source, LineSource)
 
-        Dim lineSource = DirectCast(source, LineSource)
+            ' NumericUpDown throws when a value falls outside 0 to 99, so stored values must lie in
+            ' that range.
+            Me.numHeight.Value = CDec(lineSource.LineHeight)
 
-        ' NumericUpDown throws when a value falls outside 0 to 99, so stored values must lie in
-        ' that range.
-        Me.numHeight.Value = CDec(lineSource.LineHeight)
+            Me.numWidth.Value = CDec(lineSource.LineWidth)
 
-        Me.numWidth.Value = CDec(lineSource.LineWidth)
+            Me.numVerticalSpread.Value = CDec(lineSource.VerticalSpread)
 
-        Me.numVerticalSpread.Value = CDec(lineSource.VerticalSpread)
+            haulRoadCheckBox.Checked = lineSource.IsHaulRoad
+            numVehicleHeight.Value = CDec(lineSource.VehicleHeight)
 
-        haulRoadCheckBox.Checked = lineSource.IsHaulRoad
-        numVehicleHeight.Value = CDec(lineSource.VehicleHeight)
+            ' CheckedChanged fires only when the value actually changes, so this call is what sets the
+            ' panel's visibility for every loaded source.
+            UpdateHaulRoad()
 
-        ' CheckedChanged fires only when the value actually changes, so this call is what sets the
-        ' panel's visibility for every loaded source.
-        UpdateHaulRoad()
+            LineVertices.Rows.Clear()
+            ' The grid always holds exactly one row, with Point1 in cells 0 and 1 and Point2 in cells
+            ' 2 and 3.
+            LineVertices.Rows.Add(New String() {CStr(lineSource.Point1.X), CStr(lineSource.Point1.Y), CStr(lineSource.Point2.X), CStr(lineSource.Point2.Y)})
+            LineVertices.RefreshEdit()
+            ' Highlight current row/area according to source selected
+            LineSourcePreviewControl.SetSelectedSource(lineSource.ID)
 
-        LineVertices.Rows.Clear()
-        ' The grid always holds exactly one row, with Point1 in cells 0 and 1 and Point2 in cells
-        ' 2 and 3.
-        LineVertices.Rows.Add(New String() {CStr(lineSource.Point1.X), CStr(lineSource.Point1.Y), CStr(lineSource.Point2.X), CStr(lineSource.Point2.Y)})
-        LineVertices.RefreshEdit()
-        ' Highlight current row/area according to source selected
-        LineSourcePreviewControl.SetSelectedSource(lineSource.ID)
+            LineSourcePreviewControl.DrawPlot()
 
-        LineSourcePreviewControl.DrawPlot()
-
-        m_ignoreControlChange = False
+        Finally
+            m_ignoreControlChange = False
+        End Try
 
     End Sub
 

@@ -26,19 +26,22 @@ Public Class frmSO_OpenPit
         ' Marks control changes as programmatic while the controls are filled, and is reset at the
         ' end.
         m_ignoreControlChange = True
-        MyBase.PopulateControlsFromSource(source)
+        Try
+            MyBase.PopulateControlsFromSource(source)
 
-        Dim pitSource = DirectCast(source, DataModel.OpenPitSource)
-        ' Each value must lie within its control's range (0 to 360 for the angle, 0 upward for the
-        ' rest), or the setter throws.
-        Me.numOpenLength.Value = pitSource.OpenLength
-        Me.numOpenWidth.Value = pitSource.OpenWidth
-        Me.numVolume.Value = pitSource.Volume
-        Me.numEmissionDepth.Value = pitSource.EmissionDepth
-        Me.numPitAngle.Value = pitSource.PitAngle
+            Dim pitSource = DirectCast(source, DataModel.OpenPitSource)
+            ' Each value must lie within its control's range (0 to 360 for the angle, 0 upward for the
+            ' rest), or the setter throws.
+            Me.numOpenLength.Value = pitSource.OpenLength
+            Me.numOpenWidth.Value = pitSource.OpenWidth
+            Me.numVolume.Value = pitSource.Volume
+            Me.numEmissionDepth.Value = pitSource.EmissionDepth
+            Me.numPitAngle.Value = pitSource.PitAngle
 
 
-        m_ignoreControlChange = False
+        Finally
+            m_ignoreControlChange = False
+        End Try
     End Sub
 
     Protected Overrides Sub UpdateSourceFromControls(ByRef source As DataModel.Source)

@@ -24,35 +24,37 @@ Public Class frmSO_Point
 
     Protected Overrides Sub PopulateControlsFromSource(ByRef source As Source)
         m_ignoreControlChange = True
+        Try
+            Call MyBase.PopulateControlsFromSource(source)
 
-        Call MyBase.PopulateControlsFromSource(source)
+            Dim pointSource As PointSource = CType(source, PointSource)
+            ' NumericUpDown throws ArgumentOutOfRangeException outside its range: height 0–300,
+            ' diameter 0–99, temperature −100–9999, velocity 0–40.
+            Me.numHeight.Value = pointSource.Height
+            Me.numDiameter.Value = pointSource.Diameter
+            Me.numTemperature.Value = pointSource.Temperature
+            Me.numVelocity.Value = pointSource.Velocity
+            ' With Ambient, UpdateTemperatureNumeric below zeroes the temperature just loaded, so
+            ' ambient sources always show 0.
+            If pointSource.TemperatureType = TemperatureType.Fixed Then
+                Me.optTempFixed.Checked = True
+            Else
+                Me.optTempAmbient.Checked = True
+            End If
 
-        Dim pointSource As PointSource = CType(source, PointSource)
-        ' NumericUpDown throws ArgumentOutOfRangeException outside its range: height 0–300,
-        ' diameter 0–99, temperature −100–9999, velocity 0–40.
-        Me.numHeight.Value = pointSource.Height
-        Me.numDiameter.Value = pointSource.Diameter
-        Me.numTemperature.Value = pointSource.Temperature
-        Me.numVelocity.Value = pointSource.Velocity
-        ' With Ambient, UpdateTemperatureNumeric below zeroes the temperature just loaded, so
-        ' ambient sources always show 0.
-        If pointSource.TemperatureType = TemperatureType.Fixed Then
-            Me.optTempFixed.Checked = True
-        Else
-            Me.optTempAmbient.Checked = True
-        End If
-
-        If pointSource.ExitType = ExitType.Vertical Then
-            Me.rbtnVerticalExit.Checked = True
-        ElseIf pointSource.ExitType = ExitType.Horizontal Then
-            Me.rbtnHorizontalExit.Checked = True
-        Else
-            Me.rbtnCappedExit.Checked = True
-        End If
-        ' reset temperature enabled rule
-        UpdateTemperatureNumeric()
-        Me.buildingWakeEffectCheckbox.Checked = pointSource.IncludeBuildingWakeEffect
-        m_ignoreControlChange = False
+            If pointSource.ExitType = ExitType.Vertical Then
+                Me.rbtnVerticalExit.Checked = True
+            ElseIf pointSource.ExitType = ExitType.Horizontal Then
+                Me.rbtnHorizontalExit.Checked = True
+            Else
+                Me.rbtnCappedExit.Checked = True
+            End If
+            ' reset temperature enabled rule
+            UpdateTemperatureNumeric()
+            Me.buildingWakeEffectCheckbox.Checked = pointSource.IncludeBuildingWakeEffect
+        Finally
+            m_ignoreControlChange = False
+        End Try
     End Sub
 
     Protected Overrides Sub UpdateSourceFromControls(ByRef source As Source)

@@ -26,20 +26,21 @@ Public Class frmSO_Vol
         ' Set the _ignoreControlChange flag so that the control changed event isn't handled
         ' during programatic update of the controls
         m_ignoreControlChange = True
+        Try
+            ' Call the base version of this method to handle to main source details
+            MyBase.PopulateControlsFromSource(source)
+            ' This implicit cast throws InvalidCastException if the source is not a VolumeSource.
+            Dim volumeSource As DataModel.VolumeSource = source
 
-        ' Call the base version of this method to handle to main source details
-        MyBase.PopulateControlsFromSource(source)
-        ' This implicit cast throws InvalidCastException if the source is not a VolumeSource.
-        Dim volumeSource As DataModel.VolumeSource = source
-
-        ' Extract the values from the passed Volume Source to the various controls
-        Me.numReleaseHeight.Value = volumeSource.ReleaseHeight
-        Me.numSideLength.Value = volumeSource.SideLength
-        Me.numVerticalSpread.Value = volumeSource.VerticalSpread
-        Me.numHorizontalSpread.Value = volumeSource.HorizontalSpread
-
-        ' Have finished programatic update so reset flag
-        m_ignoreControlChange = False
+            ' Extract the values from the passed Volume Source to the various controls
+            Me.numReleaseHeight.Value = volumeSource.ReleaseHeight
+            Me.numSideLength.Value = volumeSource.SideLength
+            Me.numVerticalSpread.Value = volumeSource.VerticalSpread
+            Me.numHorizontalSpread.Value = volumeSource.HorizontalSpread
+        Finally
+            ' Have finished programatic update so reset flag
+            m_ignoreControlChange = False
+        End Try
     End Sub
 
     Protected Overrides Sub UpdateSourceFromControls(ByRef source As Source)

@@ -96,9 +96,10 @@ Public Class EditorJobTests
         Dim folder = TempFolder()
         Dim project As New AusModProject()
         Dim stack As New PointSource With {.ID = "PS01", .Height = 10, .Diameter = 1, .EmissionType = EmissionType.Variable, .VrbEmissionFile = True}
+        Dim fast As New PointSource With {.ID = "PS02", .Height = 10, .Diameter = 1, .Velocity = 45}
         Dim road As New LineSource With {.ID = "LS01", .LineWidth = 5}
         road.Point2 = New Coordinate(100, 0)
-        For Each source As Source In {stack, road}
+        For Each source As Source In {stack, fast, road}
             source.Init()
             project.Sources.Add(source)
         Next
@@ -110,6 +111,15 @@ Public Class EditorJobTests
                     Find(Of NumericUpDown)(form, "numX").Value = 1000
                     Invoke(form, "ButOK_Click_1")
                     Assert.Equal(FormResult.Ok, form.Result)
+                End Using
+                ' A source beyond a control's range is not shown; the ID box still renames the one selected.
+                Using form As New frmSO_Point(project, Path.Combine(folder, "site.xml"))
+                    form.Show()
+                    Dim list = Find(Of ListBox)(form, "ListPSources")
+                    list.ClearSelected()
+                    Assert.ThrowsAny(Of ArgumentException)(Sub() list.SelectedIndex = 1)
+                    Find(Of TextBox)(form, "txtSID").Text = "PS03"
+                    Assert.Equal("PS03", list.Items(1))
                 End Using
                 ' Shown, the vertex grid has a current cell; numX and numY write the first vertex.
                 Using form As New frmSO_Line(project, Path.Combine(folder, "site.xml"))
@@ -124,6 +134,11 @@ Public Class EditorJobTests
                     Invoke(form, "AddSourceButtonClick")
                     Find(Of NumericUpDown)(form, "numX").Value = 50
                     Find(Of NumericUpDown)(form, "numY").Value = 20
+                    ' The buoyancy follows each input, the ambient temperature last, past 99999.
+                    For Each setting In {"numBldLength", "numBldWidth", "numExitVelocity", "numExitTemp", "numAmbTemp"}.Zip({300, 20, 10, 100, 30}, Function(n, v) Tuple.Create(n, v))
+                        Find(Of NumericUpDown)(form, setting.Item1).Value = setting.Item2
+                    Next
+                    Assert.Equal(9.81 * 300 * 20 * 10 * 70 / 373.15, CDbl(Find(Of NumericUpDown)(form, "numBuoyancyParameter").Value), 2)
                     Invoke(form, "ButOK_Click_1")
                     Assert.Equal(FormResult.Ok, form.Result)
                 End Using
@@ -192,6 +207,8 @@ Public Class EditorJobTests
         Next
         Assert.StartsWith("BLS02,200,20,", File.ReadAllLines(Path.Combine(folder, "BLS.DAT"))(2))
         Assert.Equal({100.0, 100.0, 200.0, 100.0, 150.0, 180.0}, DirectCast(project.Sources(4), AreaSource).Vertices.SelectMany(Function(c) {c.X, c.Y}))
+        ' AS.DAT has the eight columns of its header on every line.
+        Assert.All(File.ReadAllLines(Path.Combine(folder, "AS.DAT")), Sub(l) Assert.Equal(8, l.Split(","c).Length))
     End Sub
 
     <Fact>
@@ -269,6 +286,18 @@ Public Class EditorJobTests
                     Invoke(receptors, "butAddCartesian_Click")
                     TypeCells(cartesian, 0, 1, "250", "-75")
                     TypeCells(cartesian, 1, 1, "300", "-75")
+                    ' A receptor from the address dialog, under a culture that writes a decimal comma.
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                    Dim answer As New Timer With {.Interval = 100}
+                    AddHandler answer.Tick, Sub()
+                                                For Each address In System.Windows.Forms.Application.OpenForms.OfType(Of frmDR_Address)().ToList()
+                                                    Find(Of NumericUpDown)(address, "numEasting").Value = 400.5D
+                                                    Invoke(address, "ButOK_Click")
+                                                Next
+                                            End Sub
+                    answer.Start()
+                    Invoke(receptors, "addressButton_Click")
+                    answer.Stop()
                     ' The Z-flag check reads each row's own Active cell, whatever the all-active box says.
                     Find(Of CheckBox)(form, "checkBoxFlagpole").Checked = True
                     Find(Of NumericUpDown)(form, "flagPoleHeightNumeric").Value = 1.5D
@@ -276,6 +305,7 @@ Public Class EditorJobTests
                     Assert.False(receptors.IsZFlagGreaterThanDomainFlagpole(cartesian))
                     cartesian.Rows(0).Cells(4).Value = "2"
                     cartesian.Rows(1).Cells(5).Value = False
+                    cartesian.Rows(2).Cells(5).Value = False
                     Invoke(form, "ButOK_Click")
                     Assert.Equal(FormResult.Ok, form.Result)
                 End Using
@@ -287,7 +317,8 @@ Public Class EditorJobTests
         End With
         Dim receptor = project.DiscreteReceptors.DiscreteGrids.First()
         Assert.Equal({250.0, -75.0, 2.0}, {receptor.Axis1, receptor.Axis2, receptor.ZFlagPole})
-        Assert.Equal({"X,Y,ID", "250,-75,CDR1", "300,-75,CDR2"}, File.ReadAllLines(Path.Combine(folder, "DR.DAT")))
+        Assert.Equal(400.5, project.DiscreteReceptors.DiscreteGrids(2).Axis1)
+        Assert.Equal({"X,Y,ID", "250,-75,CDR1", "300,-75,CDR2"}, File.ReadAllLines(Path.Combine(folder, "DR.DAT")).Take(3))
     End Sub
 
     <Fact>

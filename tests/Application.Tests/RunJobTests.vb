@@ -106,6 +106,9 @@ Public Class RunJobTests
         RunAermod(project, projectFile)
         Dim plotFile = project.OutputSpecification.PlotFileWith9Highest.ActualFilename
         Dim receptorPoint = PlotFileReader.ReadPlotFile(Path.Combine(Path.GetDirectoryName(projectFile), plotFile)).First(Function(p) p.X = 1100 And p.Y = 2000)
+        ' Added after the run: a receptor off every plot point, and a polar one whose source is gone.
+        project.DiscreteReceptors.DiscreteGrids.Add(New DiscreteGrid With {.GridId = "DR2", .Axis1 = 5000, .Axis2 = 5000, .ReceptorType = DiscreteReceptorType.Cartesian, .IsActive = True})
+        project.DiscreteReceptors.DiscreteGrids.Add(New DiscreteGrid With {.GridId = "STK9", .Axis1 = 100, .Axis2 = 90, .ReceptorType = DiscreteReceptorType.Polar, .IsActive = True})
 
         WithoutMessageBox(
             Sub()
@@ -120,7 +123,7 @@ Public Class RunJobTests
             End Sub)
 
         Dim lines = File.ReadAllLines(Path.Combine(Path.GetDirectoryName(projectFile), "DR_Results.csv"))
-        Assert.Equal({"ID," & plotFile, "DR1," & receptorPoint.Concentration}, lines)
+        Assert.Equal({"ID," & plotFile, "DR1," & receptorPoint.Concentration, "DR2,"}, lines)
     End Sub
 
     <Fact>
@@ -164,28 +167,27 @@ Public Class RunJobTests
         project.BuildingInfo.Buildings.Add(New Building With {.BuildingId = "B1"})
         project.BuildingInfo.Buildings(0).Tiers.Add(tier)
 
+        ' With terrain, the run asks nothing of buildings on a zero base.
+        project.ModelControl.TerrainType = TerrainTypes.Elevated
+
         WithoutMessageBox(
             Sub()
                 Using form As New frmSO_BldInfo(project, projectFile)
-                    Invoke(form, "btnViewInput_Click")
-                    ' The program line the Run BPIP button sends, with the program copied beside the input.
+                    ' Run from the project folder, as after a file dialog; the success box is closed as it shows.
+                    Dim answer As New Timer With {.Interval = 100}
+                    AddHandler answer.Tick, Sub() System.Windows.Forms.Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Close())
+                    answer.Start()
                     InOutputFolder(
                         Sub()
-                            File.Copy(frmSO_BldInfo.BpipExecutable, Path.Combine(folder, "Bpipprm.exe"))
-                            Using cmd = Process.Start(New ProcessStartInfo("cmd.exe") With {
-                                    .WorkingDirectory = folder, .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-                                cmd.StandardInput.WriteLine(String.Join(" ", "Bpipprm.exe", frmSO_BldInfo.BpipInputFilename, frmSO_BldInfo.BpipOutputFilename, frmSO_BldInfo.BpipSummaryFilename))
-                                cmd.StandardInput.WriteLine("Exit")
-                                cmd.StandardInput.Close()
-                                cmd.StandardOutput.ReadToEnd()
-                                cmd.WaitForExit()
-                            End Using
+                            Environment.CurrentDirectory = folder
+                            Invoke(form, "btnRunBPIP_Click")
                         End Sub)
-                    Invoke(form, "UpdateEnabledControls")
+                    answer.Stop()
                     Assert.True(Find(Of CheckBox)(form, "activeCheckBox").Enabled)
                 End Using
             End Sub)
 
+        Assert.True(project.BuildingInfo.IsActive)
         Dim lines = BpipReader.ReadBpipOutput(Path.Combine(folder, frmSO_BldInfo.BpipOutputFilename))
         Assert.Equal({"BUILDHGT", "BUILDWID", "BUILDLEN", "XBADJ", "YBADJ"}, lines.Select(Function(l) l.Split(" "c)(0)).Distinct())
         Assert.Equal(30, lines.Count)
