@@ -135,9 +135,11 @@ Public Class EditorJobTests
                     Find(Of NumericUpDown)(form, "numX").Value = 50
                     Find(Of NumericUpDown)(form, "numY").Value = 20
                     ' The buoyancy follows each input, the ambient temperature last, past 99999.
-                    For Each setting In {"numBldLength", "numBldWidth", "numExitVelocity", "numExitTemp", "numAmbTemp"}.Zip({300, 20, 10, 100, 30}, Function(n, v) Tuple.Create(n, v))
-                        Find(Of NumericUpDown)(form, setting.Item1).Value = setting.Item2
-                    Next
+                    Find(Of NumericUpDown)(form, "numBldLength").Value = 300
+                    Find(Of NumericUpDown)(form, "numBldWidth").Value = 20
+                    Find(Of NumericUpDown)(form, "numExitVelocity").Value = 10
+                    Find(Of NumericUpDown)(form, "numExitTemp").Value = 100
+                    Find(Of NumericUpDown)(form, "numAmbTemp").Value = 30
                     Assert.Equal(9.81 * 300 * 20 * 10 * 70 / 373.15, CDbl(Find(Of NumericUpDown)(form, "numBuoyancyParameter").Value), 2)
                     Invoke(form, "ButOK_Click_1")
                     Assert.Equal(FormResult.Ok, form.Result)
